@@ -1,0 +1,8 @@
+Namespace CallbackManager
+    Public Enum EndPointType
+
+        WCF
+        TCPIP
+
+    End Enum
+End Namespace

@@ -1,0 +1,57 @@
+Imports System.Xml.Serialization
+
+Namespace Server
+''' <summary>
+''' XmlSerializer matches the exact text, so "0" and "00", or "1" and "01", are different members.
+''' Numeric values are positional and differ from the text: Item00 = 4, Item79 = 45.
+''' </summary>
+<Serializable()> _
+Public Enum MTT_CAPABILITY_CODE As Integer
+    <XmlEnum("0")> Item0
+    <XmlEnum("1")> Item1
+    <XmlEnum("2")> Item2
+    <XmlEnum("3")> Item3
+    <XmlEnum("00")> Item00
+    <XmlEnum("01")> Item01
+    <XmlEnum("02")> Item02
+    <XmlEnum("03")> Item03
+    <XmlEnum("04")> Item04
+    <XmlEnum("05")> Item05
+    <XmlEnum("09")> Item09
+    <XmlEnum("10")> Item10
+    <XmlEnum("11")> Item11
+    <XmlEnum("12")> Item12
+    <XmlEnum("13")> Item13
+    <XmlEnum("14")> Item14
+    <XmlEnum("15")> Item15
+    <XmlEnum("19")> Item19
+    <XmlEnum("20")> Item20
+    <XmlEnum("21")> Item21
+    <XmlEnum("22")> Item22
+    <XmlEnum("23")> Item23
+    <XmlEnum("24")> Item24
+    <XmlEnum("25")> Item25
+    <XmlEnum("29")> Item29
+    <XmlEnum("30")> Item30
+    <XmlEnum("31")> Item31
+    <XmlEnum("32")> Item32
+    <XmlEnum("33")> Item33
+    <XmlEnum("34")> Item34
+    <XmlEnum("35")> Item35
+    <XmlEnum("39")> Item39
+    <XmlEnum("40")> Item40
+    <XmlEnum("41")> Item41
+    <XmlEnum("42")> Item42
+    <XmlEnum("43")> Item43
+    <XmlEnum("44")> Item44
+    <XmlEnum("45")> Item45
+    <XmlEnum("49")> Item49
+    <XmlEnum("70")> Item70
+    <XmlEnum("71")> Item71
+    <XmlEnum("72")> Item72
+    <XmlEnum("73")> Item73
+    <XmlEnum("74")> Item74
+    <XmlEnum("75")> Item75
+    <XmlEnum("79")> Item79
+End Enum
+End Namespace

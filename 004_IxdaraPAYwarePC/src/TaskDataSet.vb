@@ -1,0 +1,2 @@
+Partial Class TaskDataSet
+End Class
