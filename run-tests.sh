@@ -1,0 +1,12 @@
+#!/usr/bin/env bash
+# Builds every part and runs all tests under Mono with Xvfb, with the stand-ins (stubs/) the tests need
+# started first and stopped after. Usage: bash run-tests.sh
+set -euo pipefail
+cd "$(dirname "$0")"
+export LANG=en_US.UTF-8 MONO_IOMAP=all
+dotnet build All.slnx -v q -nologo
+pids=()
+cleanup() { for p in "${pids[@]}"; do kill "$p" 2>/dev/null || true; done; wait 2>/dev/null || true; }
+trap cleanup EXIT
+# stand-ins started here (each stops on SIGTERM)
+xvfb-run -a dotnet test All.slnx --no-build
