@@ -7,6 +7,7 @@ namespace GALNOTIA
     using System.Net;
     using System.Net.Mail;
     using System.Net.Security;
+    using FormStart = GALNOTIA.FormSignOff;
 
     /// <summary>
     /// Static wrapper around one shared OPOS receipt printer. All report state lives in static

@@ -11,6 +11,7 @@ using System.Net;
 using System.Net.Sockets;
 using System.Text.RegularExpressions;
 using System.Threading;
+using FormStart = GALNOTIA.FormSignOff;
 
 namespace GALNOTIA
 {

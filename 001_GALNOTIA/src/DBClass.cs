@@ -4,6 +4,7 @@ using System.Linq;
 using System.Windows.Forms;
 using System.Data;
 using System.Data.SqlClient;
+using FormStart = GALNOTIA.FormSignOff;
 using System.IO;
 using RXPPM;
 
@@ -448,6 +449,29 @@ namespace GALNOTIA
             }
             
             return result;
+        }
+        public static bool OpenShift(string empId)
+        {
+            string myString = "INSERT INTO tblSHIFT (EMPID, TIMEOPEN, STATION_NAME) VALUES (@empId, @timeOpen, @stationName)";
+            try
+            {
+                SqlCommand cmd = new SqlCommand();
+                cmd.CommandType = CommandType.Text;
+                cmd.CommandText = myString;
+                cmd.Parameters.AddWithValue("@empId", empId ?? "");
+                cmd.Parameters.AddWithValue("@timeOpen", DateTime.Now.ToString("G"));
+                cmd.Parameters.AddWithValue("@stationName", Environment.MachineName);
+                con = getConnection();
+                cmd.Connection = con;
+                cmd.ExecuteNonQuery();
+                con.Close();
+                return true;
+            }
+            catch
+            {
+                DBClass.closeConnection();
+                return false;
+            }
         }
         public static string GetLastDayCloseTime(string targetTime)
         {
@@ -1696,6 +1720,49 @@ namespace GALNOTIA
             da.Fill(ds);
             con.Close();
             return ds;
+        }
+        public static bool SetStation(string stationName, string clientId, string password)
+        {
+            bool result = false;
+            try
+            {
+                SqlCommand cmd = new SqlCommand();
+                cmd.CommandType = CommandType.Text;
+                cmd.CommandText = "UPDATE tblSTATION SET PPC_CLIENT_ID = @clientId, PPC_USER_PW = @password WHERE STATION_NAME = @stationName";
+                cmd.Parameters.AddWithValue("@stationName", stationName ?? "");
+                cmd.Parameters.AddWithValue("@clientId", clientId ?? "");
+                cmd.Parameters.AddWithValue("@password", password ?? "");
+                con = getConnection();
+                cmd.Connection = con;
+                if (cmd.ExecuteNonQuery() == 0)
+                {
+                    cmd.CommandText = "INSERT INTO tblSTATION (STATION_NAME, PPC_CLIENT_ID, PPC_USER_PW) VALUES (@stationName, @clientId, @password)";
+                    cmd.ExecuteNonQuery();
+                }
+                con.Close();
+                result = true;
+            }
+            catch
+            {
+                DBClass.closeConnection();
+            }
+            return result;
+        }
+        public static bool DeleteStation(string stationName)
+        {
+            try
+            {
+                SqlCommand cmd = new SqlCommand("DELETE FROM tblSTATION WHERE STATION_NAME = @stationName", getConnection());
+                cmd.Parameters.AddWithValue("@stationName", stationName ?? "");
+                cmd.ExecuteNonQuery();
+                con.Close();
+                return true;
+            }
+            catch
+            {
+                DBClass.closeConnection();
+                return false;
+            }
         }
         public static string getStationValue(string station_name, string type)
         {

@@ -14,6 +14,10 @@ namespace GALNOTIA
         private static bool hasConnection;
         private AboutBoxStart abs;
         private String myString;
+        /// <summary>
+        /// Fuel amount reported for the shift; the shift report prints it next to fuel sales.
+        /// </summary>
+        public static decimal FUEL_INPUT;
 
         public FormSignOff()
         {
@@ -367,6 +371,8 @@ namespace GALNOTIA
                             ClassOposPrinter.Initialize();
                             ClassDrawer.Initialize();
                             ClassDisplay.Initialize();
+
+                            Enabled = true;
 
                             EnableButtons();
 

@@ -1,5 +1,6 @@
 using System.Windows.Forms;
 using System.Drawing;
+using FormStart = GALNOTIA.FormSignOff;
 
 namespace GALNOTIA
 {

@@ -4,6 +4,7 @@ using System.Drawing;
 using System.Drawing.Printing;
 using System.Threading;
 using System.Windows.Forms;
+using FormStart = GALNOTIA.FormSignOff;
 using System.Data.OleDb;
 using GALNOTIA;
 
