@@ -118,10 +118,10 @@ Namespace SystemServices.Security.UserManagement
             Dim userPrivilege As Integer
             For Each dr As DataRow In drArray
                 userPrivilege = CType(dr, UserInfoDataSet.UserRolesRow).RoleRow.privilege_bitmask
-                ' A role mask with the Privilege.System bit grants every privilege. Otherwise any
+                ' A role mask with the Privilege.All bit grants every privilege. Otherwise any
                 ' shared bit is enough: a mask of 6 against a requested value of 4 gives 6 And 4 =
                 ' 4, which is nonzero.
-                If (userPrivilege And Privilege.System) <> 0 OrElse (userPrivilege And privilege) <> 0 Then
+                If (userPrivilege And Privilege.All) <> 0 OrElse (userPrivilege And privilege) <> 0 Then
                     hasPrivilege = True
                     Exit For
                 End If
@@ -150,7 +150,7 @@ Namespace SystemServices.Security.UserManagement
                 userPrivilege = CType(dr, UserInfoDataSet.UserRolesRow).RoleRow.privilege_bitmask
                 ' Same bitmask rule as HasSystemPrivilege, limited to rows for this level and
                 ' entity.
-                If (userPrivilege And Privilege.System) <> 0 OrElse (userPrivilege And privilege) <> 0 Then
+                If (userPrivilege And Privilege.All) <> 0 OrElse (userPrivilege And privilege) <> 0 Then
                     hasPrivilege = True
                     Exit For
                 End If
