@@ -153,9 +153,8 @@ Namespace TaskDataSetTableAdapters
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Private Sub InitConnection()
-            ' No connection string is set here; code in this assembly must assign Connection, or
-            ' fill in its connection string, before Fill, GetData, Update or Insert can open it.
             Me._connection = New Global.System.Data.SqlClient.SqlConnection()
+            Me._connection.ConnectionString = My.MySettings.Default.PAYwarePCConnectionString
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _

@@ -64,10 +64,11 @@ Public Class FileEncryption
             Dim _fsDecrypt As New FileStream(_strFilePath, FileMode.Open, FileAccess.Read)
             Dim _cryptStream As New CryptoStream(_fsDecrypt, _decryptor, CryptoStreamMode.Read)
 
-            Dim _byteBuffer(CInt(_fsDecrypt.Length)) As Byte
+            Dim _byteBuffer(CInt(_fsDecrypt.Length) - 1) As Byte
 
 
-            _cryptStream.Read(_byteBuffer, 0, _byteBuffer.Length)
+            Dim _byteCount As Integer = _cryptStream.Read(_byteBuffer, 0, _byteBuffer.Length)
+            ReDim Preserve _byteBuffer(_byteCount - 1)
             _byteResult = _byteBuffer
             _cryptStream.Close()
         Finally

@@ -135,7 +135,7 @@ Public Class TrackParser
                 If track1End < 0 Then
                     track1End = _tracks.Length
                 End If
-                _track1 = _tracks.Substring(track1Begin, track1End)
+                _track1 = _tracks.Substring(track1Begin, track1End - track1Begin)
                 sb = New StringBuilder()
                 d = Convert.ToChar(" ")
                 track1Begin = 0
