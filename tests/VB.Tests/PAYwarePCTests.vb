@@ -130,6 +130,11 @@ Public Class PAYwarePCTests
         Assert.Throws(Of ArgumentException)(Function() status.GetLastTransactionEvent("777-1"))
     End Sub
 
+    <Fact> Public Sub PayDefinitionShowsTheIdOfAMissingMessage()
+        Dim r As New [required] With {.msgresourceid = "FmtAAV"}
+        Assert.Equal("FmtAAV", r.msgresourceid)
+    End Sub
+
     <Fact> Public Sub TasksAdapterUsesTheSettingsConnection()
         Dim connection = GetType(TasksTableAdapter).GetProperty("Connection", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(New TasksTableAdapter())
         Assert.Contains("Initial Catalog=PAYwarePC", CType(connection, SqlClient.SqlConnection).ConnectionString)
