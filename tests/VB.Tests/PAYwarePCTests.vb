@@ -56,6 +56,17 @@ Public Class PAYwarePCTests
         Assert.Equal(New Object() {DBNull.Value, "Diesel", "Regular"}, d.Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToArray())
     End Sub
 
+    <Fact> Public Sub SortsListViewItemsByColumn()
+        Dim a As New Windows.Forms.ListViewItem(New String() {"1", "diesel"})
+        Dim b As New Windows.Forms.ListViewItem(New String() {"2", "Premium"})
+        Dim sorter As New ListViewColumnSorter() With {.SortColumn = 1}
+        Assert.Equal(0, sorter.Compare(a, b))
+        sorter.Order = Windows.Forms.SortOrder.Ascending
+        Assert.True(sorter.Compare(a, b) < 0)
+        sorter.Order = Windows.Forms.SortOrder.Descending
+        Assert.True(sorter.Compare(a, b) > 0)
+    End Sub
+
     Private Shared Function UserWith(ByVal roleName As String, ByVal privileges As Integer, ByVal level As AuthorizationLevel, ByVal entity As Long) As User
         Dim ds As New UserInfoDataSet
         Dim roleRow = ds.Role.AddRoleRow(roleName, privileges, False)
