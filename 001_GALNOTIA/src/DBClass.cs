@@ -5,7 +5,6 @@ using System.Windows.Forms;
 using System.Data;
 using System.Data.SqlClient;
 using System.IO;
-using RXPPM;
 
 namespace GALNOTIA
 {
@@ -32,14 +31,14 @@ namespace GALNOTIA
         public static bool CheckProductKey()
         {
             bool isRegistered = false;
-            if (!RXPPM.RXPPM.GetRXPP().Equals(DBClass.getConfig("PID")))
+            if (!RXPPM.GetRXPP().Equals(DBClass.getConfig("PID")))
             {
                 MessageBox.Show("Invalid product key. Register this product now.", "License Check", MessageBoxButtons.OK);
                 FormProductKey f = new FormProductKey();
                 f.ShowDialog();
                 if (f.IsValidPID())
                 {
-                    if (DBClass.setConfig("PID", "'" + RXPPM.RXPPM.GetRXPP() + "'"))
+                    if (DBClass.setConfig("PID", "'" + RXPPM.GetRXPP() + "'"))
                     {
                         isRegistered = true;
                         MessageBox.Show("Registered.", "Station Manager", MessageBoxButtons.OK);
@@ -61,7 +60,7 @@ namespace GALNOTIA
 
         public static void OpenDB()
         {
-            cs = RXPPM.RXPPM.GetRXPDB(Program.DB_LOCATION);
+            cs = RXPPM.GetRXPDB(Program.DB_LOCATION);
                 
             con.ConnectionString = cs;
             try
@@ -2233,7 +2232,7 @@ namespace GALNOTIA
         {
             bool result = false;
             string myString = null;
-            myString = "UPDATE tblSTATION SET STATION_PID = '" + RXPPM.RXPPM.GetRXPP() +
+            myString = "UPDATE tblSTATION SET STATION_PID = '" + RXPPM.GetRXPP() +
                        "' WHERE STATION_NAME = '" + Environment.MachineName + "'";
             if (UpdateData(myString))
             {

@@ -1,6 +1,7 @@
 using System;
 using System.Windows.Forms;
 using System.ComponentModel;
+using MiviTia_Installer;
 
 namespace GALNOTIA {
     public class FormAtmIdCheck : Form {

@@ -2,6 +2,7 @@ using System;
 using System.Linq;
 using System.Data;
 using System.Windows.Forms;
+using MiviTia_Installer;
 
 namespace GALNOTIA
 {

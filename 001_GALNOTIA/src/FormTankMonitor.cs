@@ -5,6 +5,7 @@ using System.Data;
 using System.Linq;
 using System.Windows.Forms;
 using System.IO;
+using MiviTia_Installer;
 
 
 namespace GALNOTIA

@@ -3,6 +3,7 @@ using System.Reflection.Emit;
 using System.Windows.Forms;
 using System.IO;
 using VELMERIX;
+using MiviTia_Installer;
 
 namespace VELMERIX
 {

@@ -47,11 +47,10 @@ namespace MiviTia_Installer
         private static System.IO.StreamWriter logWriter;
         
         /// <summary>
-        /// Set only by the option click handlers: 1 standard user, 2 admin user, 3 and 5 by their
-        /// handlers, 4 test database. Until one of them runs it keeps its default of 0, which
-        /// matches no case in the switches below.
+        /// Set by the option click handlers: 1 standard user, 2 admin user, 3 and 5 by their
+        /// handlers, 4 test database. It starts at 1, as the standard user option starts checked.
         /// </summary>
-        public static int INSTALL_TYPE;
+        public static int INSTALL_TYPE = 1;
         /// <summary>
         /// Static, so the static WriteLogFile can read it. It is created in the Load handler, so
         /// any step that sets its Text must run after the form has loaded.
@@ -841,13 +840,13 @@ namespace MiviTia_Installer
         }
 
         /// <summary>
-        /// LicenseInfo.POS is set for every type, type 5 included. The company dialog then runs for
+        /// RXPPM.POS is set for every type, type 5 included. The company dialog then runs for
         /// all types except 5, and its result decides whether the flow goes on.
         /// </summary>
         private bool GetCompanyInfo()
         {
             bool ok = false;
-            LicenseInfo.POS = ResourceKeys.GetString(6924);
+            RXPPM.POS = ResourceKeys.GetString(6924);
 
             if (INSTALL_TYPE != 5)
             {
@@ -1042,10 +1041,10 @@ namespace MiviTia_Installer
                 try
                 {
                     this.Refresh();
-                    // The user name comes from LicenseInfo.GetRXPDS and is joined without quotes,
+                    // The user name comes from RXPPM.GetRXPDS and is joined without quotes,
                     // so it must not contain spaces. The script path is rooted at the current
                     // drive.
-                    string args = "-U " + LicenseInfo.GetRXPDS() + " -i \"\\MiviTia\\RXPSDBC.sql\"";
+                    string args = "-U " + RXPPM.GetRXPDS() + " -i \"\\MiviTia\\RXPSDBC.sql\"";
                     Process updtProcess = new Process();
                     updtProcess.StartInfo.FileName = "SQLCMD";
                     updtProcess.StartInfo.Arguments = args;
