@@ -101,6 +101,182 @@ namespace Device
     public class OCXDeviceClass : _OCXDevice, OCXDevice, __OCXDevice_Event
     {
         
+        // Properties
+        [DispId(0x6803000d)]
+        public virtual extern string Port
+        {
+            [DispId(0x6803000d)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x6803000d)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x6803000c)]
+        public virtual extern string Baud
+        {
+            [DispId(0x6803000c)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x6803000c)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x6803000b)]
+        public virtual extern DeviceType Device
+        {
+            [DispId(0x6803000b)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x6803000b)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x6803000a)]
+        public virtual extern string Parity
+        {
+            [DispId(0x6803000a)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x6803000a)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030009)]
+        public virtual extern string DataBits
+        {
+            [DispId(0x68030009)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030009)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030008)]
+        public virtual extern string DisplayString
+        {
+            [DispId(0x68030008)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030008)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030007)]
+        public virtual extern string Card
+        {
+            [DispId(0x68030007)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030007)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030006)]
+        public virtual extern string Amount
+        {
+            [DispId(0x68030006)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030006)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030005)]
+        public virtual extern PinPadManagement EncryptMethod
+        {
+            [DispId(0x68030005)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030005)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030004)]
+        public virtual extern string WorkingKey
+        {
+            [DispId(0x68030004)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030004)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030003)]
+        public virtual extern short MasterKey
+        {
+            [DispId(0x68030003)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030003)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030002)]
+        public virtual extern bool Demo
+        {
+            [DispId(0x68030002)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030002)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030001)]
+        public virtual extern int TimeOut
+        {
+            [DispId(0x68030001)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030001)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030000)]
+        public virtual extern string DefaultMessage
+        {
+            [DispId(0x68030000)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030000)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        // Events
+        public virtual extern event __OCXDevice_ErrorEventHandler Error;
+        public virtual extern event __OCXDevice_CardSwipeEventHandler CardSwipe;
         // Methods
         [DispId(0x60030018)]
         [return: MarshalAs(UnmanagedType.Struct)]
@@ -207,6 +383,179 @@ namespace Device
     public interface _OCXDevice
     {
         
+        // Properties
+        [DispId(0x6803000d)]
+        string Port
+        {
+            [DispId(0x6803000d)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x6803000d)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x6803000c)]
+        string Baud
+        {
+            [DispId(0x6803000c)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x6803000c)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x6803000b)]
+        DeviceType Device
+        {
+            [DispId(0x6803000b)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x6803000b)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x6803000a)]
+        string Parity
+        {
+            [DispId(0x6803000a)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x6803000a)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030009)]
+        string DataBits
+        {
+            [DispId(0x68030009)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030009)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030008)]
+        string DisplayString
+        {
+            [DispId(0x68030008)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030008)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030007)]
+        string Card
+        {
+            [DispId(0x68030007)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030007)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030006)]
+        string Amount
+        {
+            [DispId(0x68030006)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030006)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030005)]
+        PinPadManagement EncryptMethod
+        {
+            [DispId(0x68030005)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030005)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030004)]
+        string WorkingKey
+        {
+            [DispId(0x68030004)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030004)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030003)]
+        short MasterKey
+        {
+            [DispId(0x68030003)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030003)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030002)]
+        bool Demo
+        {
+            [DispId(0x68030002)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030002)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030001)]
+        int TimeOut
+        {
+            [DispId(0x68030001)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030001)]
+            [param: In]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(0x68030000)]
+        string DefaultMessage
+        {
+            [DispId(0x68030000)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [DispId(0x68030000)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
         // Methods
         [DispId(0x60030018)]
         [return: MarshalAs(UnmanagedType.Struct)]
