@@ -32,7 +32,7 @@ Public Class frmMain
     ''' -s picks the certificate by subject and -a names the account given key access, so both must
     ''' match the installed pfx and the service account.
     ''' </summary>
-    Private Const WIN_CERT_ARGS As String = "-g -c LOCAL_MACHINE\\My -s PPCSignedByCA2 -a pwpc_server_user"
+    Private Const WIN_CERT_ARGS As String = "-g -c LOCAL_MACHINE\My -s PPCSignedByCA2 -a pwpc_server_user"
     Private Const WIN_CERT_EXE_NAME As String = "winhttpcertcfg.exe"
 
 #End Region
