@@ -9,4 +9,14 @@ pids=()
 cleanup() { for p in "${pids[@]}"; do kill "$p" 2>/dev/null || true; done; wait 2>/dev/null || true; }
 trap cleanup EXIT
 # stand-ins started here (each stops on SIGTERM)
+# SQL Server stand-in (stubs/SqlServer) on a temp data dir; the login password is the machine setting's
+conf=${RXPPM_CONF:-/etc/mivitia/rxppm.conf}
+if [ ! -f "$conf" ]; then
+  mkdir -p "$(dirname "$conf")"
+  printf 'DB_PASSWORD=%s\nPOOL_LOCATION=%s\\SQLEXPRESS\n' "$(od -An -N12 -tx1 /dev/urandom | tr -d ' \n')" "$(hostname)" > "$conf"
+fi
+pw=$(sed -n 's/^DB_PASSWORD=//p' "$conf")
+sqldata=$(mktemp -d)
+dotnet stubs/SqlServer/bin/SqlServer.dll --data "$sqldata" --login "sa:$pw" --login "cxp:$pw" & pids+=($!)
+for _ in $(seq 60); do (echo > /dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.5; done
 xvfb-run -a dotnet test All.slnx --no-build

@@ -70,10 +70,12 @@ namespace SqlServerStandIn
             foreach (var chunk in Regex.Split(batch, @"^\s*GO\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
             {
                 var cur = new List<Tok>();
+                int depth = 0;
                 foreach (var t in Tokenize(chunk))
                 {
-                    if (t.Is(";")) { if (cur.Count > 0) stmts.Add(cur); cur = new List<Tok>(); }
-                    else cur.Add(t);
+                    if (t.Is("(")) depth++; else if (t.Is(")")) depth--;
+                    if (t.Is(";") || (depth == 0 && StartsStatement(cur, t))) { if (cur.Count > 0) stmts.Add(cur); cur = new List<Tok>(); }
+                    if (!t.Is(";")) cur.Add(t);
                 }
                 if (cur.Count > 0) stmts.Add(cur);
             }
@@ -97,6 +99,25 @@ namespace SqlServerStandIn
             }
             if (rpc) { w.ReturnStatus(0); w.Done(0, 0, 0, 0xFE); }
             else if (stmts.Count == 0) w.Done(0, 0, 0);
+        }
+
+        // T-SQL needs no ';' between statements: a statement keyword at depth 0 starts the next one.
+        static bool StartsStatement(List<Tok> cur, Tok t)
+        {
+            if (cur.Count == 0 || t.Type != T.Word) return false;
+            string first = cur[0].Text.ToUpperInvariant(), prev = cur[^1].Text.ToUpperInvariant();
+            switch (t.Text.ToUpperInvariant())
+            {
+                case "INSERT": case "CREATE": case "DROP": case "TRUNCATE": case "USE": case "BACKUP": case "RESTORE": case "PRINT": case "COMMIT": case "ROLLBACK":
+                    return true;
+                case "ALTER": case "BEGIN": return prev != "END";
+                case "UPDATE": case "DELETE": return prev != "ON" && prev != "FOR";
+                case "SET": return first != "UPDATE" && first != "ALTER";
+                case "SELECT":
+                    return prev != "UNION" && prev != "ALL" && prev != "EXCEPT" && prev != "INTERSECT"
+                        && !(first == "INSERT" && !cur.Any(x => x.Is("VALUES") || x.Is("SELECT")));
+            }
+            return false;
         }
 
         // ---- tokens ----
@@ -282,7 +303,11 @@ namespace SqlServerStandIn
                 if (at + 1 < t.Count && (t[at + 1].Is("VALUES") || t[at + 1].Is("SELECT")))
                 {
                     var cols = InsertColumns(t[at].Text);
-                    if (cols != null)
+                    int values = 1;
+                    if (cols != null && t[at + 1].Is("VALUES") && t[at + 2].Is("("))
+                        for (int i = at + 3, depth = 0, end = Close(t, at + 2); i < end; i++)
+                            if (t[i].Is("(")) depth++; else if (t[i].Is(")")) depth--; else if (depth == 0 && t[i].Is(",")) values++;
+                    if (cols != null && values != cols.Count + 1)   // all values given: the identity too
                     {
                         var list = new List<Tok> { new Tok(T.Punct, "(") };
                         foreach (var c in cols) { if (list.Count > 1) list.Add(new Tok(T.Punct, ",")); list.Add(new Tok(T.Ident, c)); }
