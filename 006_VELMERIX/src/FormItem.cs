@@ -6,6 +6,7 @@ using System.Data.SqlClient;
 using System.Drawing;
 using System.Windows.Forms;
 using GALNOTIA;
+using MiviTia_Installer;
 
 namespace VELMERIX
 {
