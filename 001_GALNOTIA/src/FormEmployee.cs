@@ -1234,7 +1234,7 @@ namespace GALNOTIA
             domainUpDownWage.Text = foundRows[0]["HOURWAGE"].ToString();
             if (DBNull.Value.Equals(foundRows[0]["DAYEND"]))
             {
-                dateTimePickerDischarge.Text = "1/1/2000";
+                dateTimePickerDischarge.Text = "1/1/2000 12:0:0 AM";
             }
             comboBoxCurrently.Text = foundRows[0]["EMPSTATE"].ToString();
             comboBoxNotification.Text = foundRows[0]["NOTIFY"].ToString();
@@ -1258,7 +1258,7 @@ namespace GALNOTIA
             comboBoxAllowance.SelectedIndex = -1;
             comboBoxHourly.SelectedIndex = -1;
             domainUpDownWage.Text = "5.00";
-            dateTimePickerDischarge.Text = "1/1/2000";
+            dateTimePickerDischarge.Text = "1/1/2000 12:0:0 AM";
             comboBoxCurrently.SelectedIndex = -1;
             comboBoxNotification.SelectedIndex = -1;
             listViewTimeCard.Items.Clear();
