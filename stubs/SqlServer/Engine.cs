@@ -529,8 +529,9 @@ namespace SqlServerStandIn
                 if (rc != raw.SQLITE_DONE) throw Fail(h);
                 if (n == 0 || w == null) return raw.sqlite3_changes(h);
                 var cols = new List<Column>();
-                for (int c = 0; c < n; c++)
-                    cols.Add(ColumnFor(raw.sqlite3_column_name(st, c).utf8_to_string(), raw.sqlite3_column_decltype(st, c).utf8_to_string(), rows, c));
+                for (int c = 0; c < n; c++)   // an expression without alias has no name
+                    cols.Add(ColumnFor(Regex.Replace(raw.sqlite3_column_name(st, c).utf8_to_string(), @"^.*[ (].*$", ""),
+                        raw.sqlite3_column_decltype(st, c).utf8_to_string(), rows, c));
                 w.ColMetadata(cols);
                 foreach (var row in rows)
                 {

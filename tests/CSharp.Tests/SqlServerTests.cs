@@ -40,7 +40,7 @@ namespace Tests
         public void LoginFailuresAndUnknownDatabaseAreSqlExceptions()
         {
             Assert.Equal(18456, Assert.Throws<SqlException>(() => new SqlConnection(TestDatabase.ConnectionString(Galnotia, "cxp", "wrong")).Open()).Number);
-            Assert.Equal(4060, Assert.Throws<SqlException>(() => Open("nosuchdb")).Number);
+            Assert.Equal(4060, Assert.Throws<SqlException>(() => new SqlConnection(TestDatabase.ConnectionString("nosuchdb") + ";ConnectRetryCount=0").Open()).Number);
             using (var con = Open(Galnotia))
                 Assert.Equal(208, Assert.Throws<SqlException>(() => Scalar(con, "SELECT * FROM tblNONE")).Number);
         }
