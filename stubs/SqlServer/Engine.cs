@@ -30,6 +30,7 @@ namespace SqlServerStandIn
         SqliteConnection con;
         string db;
         bool noCount;
+        public string LastError;
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
 
         public void Dispose() => con?.Dispose();
@@ -92,6 +93,7 @@ namespace SqlServerStandIn
                 catch (Exception e)
                 {
                     var err = e as SqlError ?? new SqlError(50000, e.Message);
+                    LastError = err.Message;
                     w.Error(err.Number, 16, err.Message, 1);
                     if (rpc) { w.ReturnStatus(-6); w.Done(2, 0, 0, 0xFE); } else w.Done(2, 0, 0);
                     return;

@@ -1,7 +1,8 @@
 // Stand-in for SQL Server (not the real server): listens on TCP 1433 for TDS clients (Mono's
 // System.Data.SqlClient) and answers the SQL Browser (UDP 1434) for the instance SQLEXPRESS.
 // Each database is one SQLite file in the --data folder; the T-SQL is rewritten for SQLite (Engine.cs).
-// Usage: dotnet SqlServer.dll --data DIR --login user:password [--login ...] [--port 1433]
+// Usage: dotnet SqlServer.dll --data DIR --login user:password [--login ...] [--port 1433] [--run script.sql ...]
+// (--run: runs each T-SQL script on master before serving, e.g. to make the databases from the schema scripts)
 using System.Net;
 using System.Net.Sockets;
 using System.Runtime.InteropServices;
@@ -14,6 +15,7 @@ namespace SqlServerStandIn
         public static string DataDir = ".";
         public static readonly Dictionary<string, string> Logins = new(StringComparer.OrdinalIgnoreCase);
         public static int Port = 1433;
+        static readonly List<string> scripts = new();
 
         static int Main(string[] args)
         {
@@ -23,6 +25,7 @@ namespace SqlServerStandIn
                 {
                     case "--data": DataDir = Path.GetFullPath(args[i + 1]); break;
                     case "--port": Port = int.Parse(args[i + 1]); break;
+                    case "--run": scripts.Add(args[i + 1]); break;
                     case "--login":
                         int c = args[i + 1].IndexOf(':');
                         Logins[args[i + 1].Substring(0, c)] = args[i + 1].Substring(c + 1);
@@ -32,6 +35,13 @@ namespace SqlServerStandIn
             }
             Directory.CreateDirectory(DataDir);
             SQLitePCL.Batteries_V2.Init();
+            foreach (var script in scripts)
+            {
+                using var engine = new Engine();
+                engine.Use("master", null);
+                engine.Execute(File.ReadAllText(script), new Dictionary<string, object>(), new TokenWriter(), false);
+                Console.WriteLine(script + ": " + (engine.LastError ?? "done"));
+            }
             var stop = new ManualResetEventSlim();
             using var term = PosixSignalRegistration.Create(PosixSignal.SIGTERM, c => { c.Cancel = true; stop.Set(); });
             using var intr = PosixSignalRegistration.Create(PosixSignal.SIGINT, c => { c.Cancel = true; stop.Set(); });
