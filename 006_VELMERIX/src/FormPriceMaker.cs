@@ -4,6 +4,7 @@ using System.ComponentModel;
 using System.Data;
 using System.Windows.Forms;
 using MiviTia_Installer;
+using GALNOTIA;
 
 namespace VELMERIX
 {
