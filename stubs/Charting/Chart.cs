@@ -202,6 +202,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
             int places = columns.Count + (Series.Any(s => s.ChartType == SeriesChartType.StackedColumn) ? 1 : 0);
             float barWidth = slot * 0.8f / Math.Max(1, places);
             double[] ups = new double[count], downs = new double[count];
+            List<Action> labels = new List<Action>();
             for (int n = 0; n < Series.Count; n++)
             {
                 Series s = Series[n];
@@ -222,7 +223,9 @@ namespace System.Windows.Forms.DataVisualization.Charting
                         {
                             if (s.MarkerStyle != MarkerStyle.None)
                                 g.FillEllipse(brush, points[i].X - 3, points[i].Y - 3, 6, 6);
-                            DrawPointLabel(g, s, s.Points[i], points[i].X, points[i].Y);
+                            PointF at = points[i];
+                            DataPoint point = s.Points[i];
+                            labels.Add(() => DrawPointLabel(g, s, point, at.X, at.Y));
                         }
                         continue;
                     }
@@ -238,10 +241,13 @@ namespace System.Windows.Forms.DataVisualization.Charting
                         float x = plot.Left + i * slot + slot * 0.1f + place * barWidth;
                         float y1 = yOf(from), y2 = yOf(from + v);
                         g.FillRectangle(brush, x, Math.Min(y1, y2), barWidth, Math.Abs(y1 - y2));
-                        DrawPointLabel(g, s, s.Points[i], x + barWidth / 2, Math.Min(y1, y2));
+                        DataPoint point = s.Points[i];
+                        labels.Add(() => DrawPointLabel(g, s, point, x + barWidth / 2, Math.Min(y1, y2)));
                     }
                 }
             }
+            // The labels go over all the columns and lines.
+            labels.ForEach(draw => draw());
         }
 
         private void DrawPointLabel(Graphics g, Series series, DataPoint point, float x, float top)
