@@ -636,6 +636,16 @@ namespace GALNOTIA
             con.Close();
             return foundRows;
         }
+        public static DataRow[] GetDataRows(string myString, params SqlParameter[] parameters)
+        {
+            DataSet ds = new DataSet();
+            con = getConnection();
+            da.SelectCommand = new SqlCommand(myString, con);
+            da.SelectCommand.Parameters.AddRange(parameters);
+            da.Fill(ds);
+            con.Close();
+            return ds.Tables[0].Select();
+        }
         public static DataSet GetDataSet(string myString)
         {
             DataSet ds = new DataSet();
@@ -2224,6 +2234,22 @@ namespace GALNOTIA
                 return true;
             }
             catch 
+            {
+                DBClass.closeConnection();
+                return false;
+            }
+        }
+        public static bool UpdateData(string myString, params SqlParameter[] parameters)
+        {
+            try
+            {
+                SqlCommand cmd = new SqlCommand(myString, getConnection());
+                cmd.Parameters.AddRange(parameters);
+                cmd.ExecuteNonQuery();
+                con.Close();
+                return true;
+            }
+            catch
             {
                 DBClass.closeConnection();
                 return false;

@@ -1234,7 +1234,7 @@ namespace GALNOTIA
             domainUpDownWage.Text = foundRows[0]["HOURWAGE"].ToString();
             if (DBNull.Value.Equals(foundRows[0]["DAYEND"]))
             {
-                dateTimePickerDischarge.Text = "1/1/2000";
+                dateTimePickerDischarge.Value = Convert.ToDateTime("1/1/2000");
             }
             comboBoxCurrently.Text = foundRows[0]["EMPSTATE"].ToString();
             comboBoxNotification.Text = foundRows[0]["NOTIFY"].ToString();
@@ -1258,7 +1258,7 @@ namespace GALNOTIA
             comboBoxAllowance.SelectedIndex = -1;
             comboBoxHourly.SelectedIndex = -1;
             domainUpDownWage.Text = "5.00";
-            dateTimePickerDischarge.Text = "1/1/2000";
+            dateTimePickerDischarge.Value = Convert.ToDateTime("1/1/2000");
             comboBoxCurrently.SelectedIndex = -1;
             comboBoxNotification.SelectedIndex = -1;
             listViewTimeCard.Items.Clear();
@@ -1411,7 +1411,7 @@ namespace GALNOTIA
         {
             ListViewItem item = listViewTimeCard.SelectedItems[0];
             btnInOut.Text = item.SubItems[0].Text;
-            dateTimePickerTimeStamp.Text = item.SubItems[1].Text;
+            dateTimePickerTimeStamp.Value = Convert.ToDateTime(item.SubItems[1].Text);
             listViewTimeCard.Select();
         }
 

@@ -7,6 +7,7 @@ using System.Drawing;
 using System.Drawing.Drawing2D;
 using System.Drawing.Printing;
 using System.Data;
+using VELMERIX;
 
 namespace GALNOTIA
 {

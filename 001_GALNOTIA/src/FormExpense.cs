@@ -118,7 +118,7 @@ namespace GALNOTIA
             comboBoxType.Text = targetItem[0]["TYPE"].ToString();
             comboBoxCategory.Text = targetItem[0]["CATEGORY"].ToString();
             comboBoxTitle.Text = targetItem[0]["TITLE"].ToString();
-            dateTimePicker1.Text = Convert.ToDateTime(targetItem[0]["DATE"]).ToString("d");
+            dateTimePicker1.Value = Convert.ToDateTime(targetItem[0]["DATE"]).Date;
             txtInvoiceNumber.Text = targetItem[0]["INVOICENUM"].ToString();
             comboBoxPaidBy.Text = targetItem[0]["PAIDBY"].ToString();
             txtCheckNumber.Text = targetItem[0]["CHECKNUM"].ToString();

@@ -835,7 +835,7 @@ namespace GALNOTIA
                 items[listNum].SubItems.Add(foundItem[listNum]["NAME"].ToString());
                 items[listNum].SubItems.Add(foundItem[listNum]["PRICE"].ToString());
                 items[listNum].SubItems.Add(foundItem[listNum]["FORPRICE"].ToString());
-                items[listNum].SubItems.Add(((Convert.ToDecimal(foundItem[listNum]["PRICE"]) - Convert.ToDecimal(foundItem[listNum]["COST"])) /
+                items[listNum].SubItems.Add(Convert.ToDecimal(foundItem[listNum]["PRICE"]) == 0 ? "" : ((Convert.ToDecimal(foundItem[listNum]["PRICE"]) - Convert.ToDecimal(foundItem[listNum]["COST"])) /
                     Convert.ToDecimal(foundItem[listNum]["PRICE"])).ToString("P"));
 
                 listViewItem.Items.Add(items[listNum]);
@@ -957,7 +957,7 @@ namespace GALNOTIA
                     BPOSDpmtNum = ClassUtility.GetDataValue(myString);
                     if (BPOSDpmtNum == null)
                     {
-                        myString = "SELECT TOP(1) DPMTNUM FROM tblITEM WHERE BARCODE LIKE '" + BARCODE.Remove(4) + "%'";
+                        myString = "SELECT TOP(1) DPMTNUM FROM tblITEM WHERE BARCODE LIKE '" + BARCODE.Substring(1, 4) + "%'";
                         BPOSDpmtNum = ClassUtility.GetDataValue(myString);
 
                         if (BPOSDpmtNum == null)

@@ -325,6 +325,7 @@ namespace GALNOTIA
             this.Name = "FormManager";
             this.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
             this.Text = "Manager";
+            this.Resize += new System.EventHandler(this.FormManager_Resize);
             this.panelMain.ResumeLayout(false);
             this.ResumeLayout(false);
 

@@ -4,6 +4,7 @@ namespace VELMERIX
     using System.ComponentModel;
     using System.Drawing;
     using System.Windows.Forms;
+    using GALNOTIA;
 
     public class FormFuelPrice : Form
     {

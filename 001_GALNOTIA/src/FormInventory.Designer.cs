@@ -1,0 +1,188 @@
+namespace GALNOTIA
+{
+    partial class FormInventory
+    {
+        /// <summary>
+        /// Required designer variable.
+        /// </summary>
+        private System.ComponentModel.IContainer components = null;
+        private System.Windows.Forms.Panel panelMain;
+        private System.Windows.Forms.Label labelDpmt;
+        private System.Windows.Forms.ComboBox comboBoxDpmt;
+        private System.Windows.Forms.ListView listViewItems;
+        private System.Windows.Forms.ColumnHeader columnHeaderName;
+        private System.Windows.Forms.ColumnHeader columnHeaderBarcode;
+        private System.Windows.Forms.ColumnHeader columnHeaderPrice;
+        private System.Windows.Forms.ColumnHeader columnHeaderCount;
+        private System.Windows.Forms.Button btnCount;
+        private System.Windows.Forms.Button btnPrint;
+        private System.Windows.Forms.Button btnClose;
+        private System.Data.DataRow[] foundRows;
+        private System.Data.DataRow[] foundDpmt;
+        private byte dpmtNum;
+
+        /// <summary>
+        /// Clean up any resources being used.
+        /// </summary>
+        /// <param name="disposing">true if managed resources should be disposed; otherwise, false.</param>
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing && (components != null))
+            {
+                components.Dispose();
+            }
+            base.Dispose(disposing);
+        }
+
+        #region Windows Form Designer generated code
+
+        /// <summary>
+        /// Required method for Designer support - do not modify
+        /// the contents of this method with the code editor.
+        /// </summary>
+        private void InitializeComponent()
+        {
+            this.panelMain = new System.Windows.Forms.Panel();
+            this.labelDpmt = new System.Windows.Forms.Label();
+            this.comboBoxDpmt = new System.Windows.Forms.ComboBox();
+            this.listViewItems = new System.Windows.Forms.ListView();
+            this.columnHeaderName = new System.Windows.Forms.ColumnHeader();
+            this.columnHeaderBarcode = new System.Windows.Forms.ColumnHeader();
+            this.columnHeaderPrice = new System.Windows.Forms.ColumnHeader();
+            this.columnHeaderCount = new System.Windows.Forms.ColumnHeader();
+            this.btnCount = new System.Windows.Forms.Button();
+            this.btnPrint = new System.Windows.Forms.Button();
+            this.btnClose = new System.Windows.Forms.Button();
+            this.panelMain.SuspendLayout();
+            this.SuspendLayout();
+            // 
+            // panelMain
+            // 
+            this.panelMain.BackColor = System.Drawing.SystemColors.ControlDark;
+            this.panelMain.Controls.Add(this.labelDpmt);
+            this.panelMain.Controls.Add(this.comboBoxDpmt);
+            this.panelMain.Controls.Add(this.listViewItems);
+            this.panelMain.Controls.Add(this.btnCount);
+            this.panelMain.Controls.Add(this.btnPrint);
+            this.panelMain.Controls.Add(this.btnClose);
+            this.panelMain.Location = new System.Drawing.Point(12, 12);
+            this.panelMain.Name = "panelMain";
+            this.panelMain.Size = new System.Drawing.Size(640, 470);
+            this.panelMain.TabIndex = 0;
+            // 
+            // labelDpmt
+            // 
+            this.labelDpmt.AutoSize = true;
+            this.labelDpmt.Font = new System.Drawing.Font("Microsoft Sans Serif", 10F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
+            this.labelDpmt.Location = new System.Drawing.Point(16, 18);
+            this.labelDpmt.Name = "labelDpmt";
+            this.labelDpmt.TabIndex = 1;
+            this.labelDpmt.Text = "Department";
+            // 
+            // comboBoxDpmt
+            // 
+            this.comboBoxDpmt.Font = new System.Drawing.Font("Microsoft Sans Serif", 10F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
+            this.comboBoxDpmt.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList;
+            this.comboBoxDpmt.FormattingEnabled = true;
+            this.comboBoxDpmt.Location = new System.Drawing.Point(110, 15);
+            this.comboBoxDpmt.Name = "comboBoxDpmt";
+            this.comboBoxDpmt.Size = new System.Drawing.Size(250, 24);
+            this.comboBoxDpmt.TabIndex = 2;
+            this.comboBoxDpmt.SelectedIndexChanged += new System.EventHandler(this.comboBoxDpmt_SelectedIndexChanged);
+            // 
+            // listViewItems
+            // 
+            this.listViewItems.Columns.AddRange(new System.Windows.Forms.ColumnHeader[] {
+            this.columnHeaderName,
+            this.columnHeaderBarcode,
+            this.columnHeaderPrice,
+            this.columnHeaderCount});
+            this.listViewItems.Font = new System.Drawing.Font("Microsoft Sans Serif", 10F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
+            this.listViewItems.FullRowSelect = true;
+            this.listViewItems.GridLines = true;
+            this.listViewItems.HideSelection = false;
+            this.listViewItems.MultiSelect = false;
+            this.listViewItems.View = System.Windows.Forms.View.Details;
+            this.listViewItems.Location = new System.Drawing.Point(16, 50);
+            this.listViewItems.Name = "listViewItems";
+            this.listViewItems.Size = new System.Drawing.Size(608, 320);
+            this.listViewItems.TabIndex = 3;
+            // 
+            // columnHeaderName
+            // 
+            this.columnHeaderName.Text = "Name";
+            this.columnHeaderName.Width = 250;
+            // 
+            // columnHeaderBarcode
+            // 
+            this.columnHeaderBarcode.Text = "Barcode";
+            this.columnHeaderBarcode.Width = 140;
+            // 
+            // columnHeaderPrice
+            // 
+            this.columnHeaderPrice.Text = "Price";
+            this.columnHeaderPrice.Width = 80;
+            this.columnHeaderPrice.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
+            // 
+            // columnHeaderCount
+            // 
+            this.columnHeaderCount.Text = "Count";
+            this.columnHeaderCount.Width = 80;
+            this.columnHeaderCount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
+            // 
+            // btnCount
+            // 
+            this.btnCount.Font = new System.Drawing.Font("Microsoft Sans Serif", 10F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
+            this.btnCount.Location = new System.Drawing.Point(396, 384);
+            this.btnCount.Name = "btnCount";
+            this.btnCount.Size = new System.Drawing.Size(70, 70);
+            this.btnCount.TabIndex = 4;
+            this.btnCount.Text = "Count";
+            this.btnCount.UseVisualStyleBackColor = true;
+            this.btnCount.Click += new System.EventHandler(this.btnCount_Click);
+            // 
+            // btnPrint
+            // 
+            this.btnPrint.Font = new System.Drawing.Font("Microsoft Sans Serif", 10F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
+            this.btnPrint.Location = new System.Drawing.Point(472, 384);
+            this.btnPrint.Name = "btnPrint";
+            this.btnPrint.Size = new System.Drawing.Size(70, 70);
+            this.btnPrint.TabIndex = 5;
+            this.btnPrint.Text = "Print";
+            this.btnPrint.UseVisualStyleBackColor = true;
+            this.btnPrint.Click += new System.EventHandler(this.btnPrint_Click);
+            // 
+            // btnClose
+            // 
+            this.btnClose.Font = new System.Drawing.Font("Microsoft Sans Serif", 10F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, ((byte)(0)));
+            this.btnClose.Location = new System.Drawing.Point(548, 384);
+            this.btnClose.Name = "btnClose";
+            this.btnClose.Size = new System.Drawing.Size(70, 70);
+            this.btnClose.TabIndex = 6;
+            this.btnClose.Text = "Close";
+            this.btnClose.UseVisualStyleBackColor = true;
+            this.btnClose.Click += new System.EventHandler(this.btnClose_Click);
+            // 
+            // FormInventory
+            // 
+            this.AutoScaleDimensions = new System.Drawing.SizeF(6F, 13F);
+            this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
+            this.BackColor = System.Drawing.SystemColors.ControlDarkDark;
+            this.ClientSize = new System.Drawing.Size(664, 494);
+            this.Controls.Add(this.panelMain);
+            this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None;
+            this.MaximizeBox = false;
+            this.MinimizeBox = false;
+            this.Name = "FormInventory";
+            this.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
+            this.Text = "Inventory";
+            this.Load += new System.EventHandler(this.FormInventory_Load);
+            this.panelMain.ResumeLayout(false);
+            this.panelMain.PerformLayout();
+            this.ResumeLayout(false);
+
+        }
+
+        #endregion
+    }
+}
