@@ -9,4 +9,7 @@ pids=()
 cleanup() { for p in "${pids[@]}"; do kill "$p" 2>/dev/null || true; done; wait 2>/dev/null || true; }
 trap cleanup EXIT
 # stand-ins started here (each stops on SIGTERM)
+# SMTP stand-in (stubs/Smtp; machine setting: stubs/Smtp/setup.sh): each mail lands as a file in MIVITIA_MAIL_DIR
+export MIVITIA_MAIL_DIR="$(mktemp -d)"
+OPENSSL_CONF=stubs/Smtp/openssl.cnf dotnet stubs/Smtp/bin/Smtp.dll --mail "$MIVITIA_MAIL_DIR" & pids+=($!)
 xvfb-run -a dotnet test All.slnx --no-build
