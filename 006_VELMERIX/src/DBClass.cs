@@ -6,6 +6,7 @@ using System.Linq;
 using System.Windows.Forms;
 using System.Runtime.InteropServices;
 using System.IO;
+using GALNOTIA;
 
 namespace VELMERIX
 {

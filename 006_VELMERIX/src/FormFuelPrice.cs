@@ -4,6 +4,7 @@ namespace VELMERIX
     using System.ComponentModel;
     using System.Drawing;
     using System.Windows.Forms;
+    using GALNOTIA;
 
     public class FormFuelPrice : Form
     {
@@ -279,12 +280,12 @@ namespace VELMERIX
         private void SaveFuelPrices()
         {
             // The saved values come from the label text, not the decimal fields, so each label
-            // must be updated whenever its price changes. The F3 text is wrapped in single quotes
-            // before being passed on.
-            DBClass.setConfig("UNLEADED", "'" + this.lblPriceUnleaded.Text + "'");
-            DBClass.setConfig("MIDGRADE", "'" + this.lblPriceMid.Text + "'");
-            DBClass.setConfig("PREMIUM", "'" + this.lblPricePremium.Text + "'");
-            DBClass.setConfig("DIESEL", "'" + this.lblPriceDiesel.Text + "'");
+            // must be updated whenever its price changes. setConfig passes the F3 text as a
+            // parameter.
+            DBClass.setConfig("UNLEADED", this.lblPriceUnleaded.Text);
+            DBClass.setConfig("MIDGRADE", this.lblPriceMid.Text);
+            DBClass.setConfig("PREMIUM", this.lblPricePremium.Text);
+            DBClass.setConfig("DIESEL", this.lblPriceDiesel.Text);
         }
     }
 }

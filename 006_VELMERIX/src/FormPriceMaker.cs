@@ -3,6 +3,8 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
 using System.Windows.Forms;
+using GALNOTIA;
+using MiviTia_Installer;
 
 namespace VELMERIX
 {
@@ -200,7 +202,7 @@ namespace VELMERIX
 
             // The item name is stored in upper case.
             FormKeyboard k = new FormKeyboard("Enter item name.", 25); k.ShowDialog();
-            txtItem.Text = k.GetValue().ToUpper();
+            txtItem.Text = k.GetValue()?.ToUpper();
 
             /* When user inputs item name. */
             if (txtItem.Text != null)

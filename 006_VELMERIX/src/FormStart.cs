@@ -3,6 +3,8 @@ using System.Reflection.Emit;
 using System.Windows.Forms;
 using System.IO;
 using VELMERIX;
+using GALNOTIA;
+using MiviTia_Installer;
 
 namespace VELMERIX
 {
@@ -219,7 +221,7 @@ namespace VELMERIX
 
         private void fuelReportToolStripMenuItem_Click(object sender, EventArgs e)
         {
-            FormFuelReport formFuelReport = new FormFuelReport();
+            FormTankMonitor formFuelReport = new FormTankMonitor();
             formFuelReport.ShowDialog();
             formFuelReport.Dispose();
         }
@@ -273,14 +275,14 @@ namespace VELMERIX
 
         private void monthlyToolStripMenuItem_Click(object sender, EventArgs e)
         {
-            FormReportsIncome formMonthly = new FormReportsIncome();
+            FormChartIncome formMonthly = new FormChartIncome();
             formMonthly.ShowDialog();
             formMonthly.Dispose();
         }
 
         private void quarterlyToolStripMenuItem_Click(object sender, EventArgs e)
         {
-            FormReportQuarterlyIncome formQuarterly = new FormReportQuarterlyIncome();
+            FormChartQuarterlyIncome formQuarterly = new FormChartQuarterlyIncome();
             formQuarterly.ShowDialog();
             formQuarterly.Dispose();
         }
@@ -294,7 +296,7 @@ namespace VELMERIX
 
         private void monthToolStripMenuItem_Click(object sender, EventArgs e)
         {
-            FormReportSales formSales = new FormReportSales();
+            FormChartSalesByDay formSales = new FormChartSalesByDay();
             formSales.ShowDialog();
             formSales.Dispose();
         }
@@ -308,7 +310,7 @@ namespace VELMERIX
 
         private void hourToolStripMenuItem_Click(object sender, EventArgs e)
         {
-            FormReportSalesByHour formHour = new FormReportSalesByHour();
+            FormChartSalesByHour formHour = new FormChartSalesByHour();
             formHour.ShowDialog();
             formHour.Dispose();
         }
