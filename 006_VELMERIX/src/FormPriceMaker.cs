@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
 using System.Windows.Forms;
+using GALNOTIA;
 using MiviTia_Installer;
 using GALNOTIA;
 
@@ -202,7 +203,7 @@ namespace VELMERIX
 
             // The item name is stored in upper case.
             FormKeyboard k = new FormKeyboard("Enter item name.", 25); k.ShowDialog();
-            txtItem.Text = k.GetValue().ToUpper();
+            txtItem.Text = k.GetValue()?.ToUpper();
 
             /* When user inputs item name. */
             if (txtItem.Text != null)
