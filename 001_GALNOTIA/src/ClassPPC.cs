@@ -272,7 +272,7 @@ namespace GALNOTIA
             {
                 CreateStrongPassword();
                 txs.FUNCTION_TYPE = FunctionType.SYSTEM;
-                txs.COMMAND = SystemCommand.ADD_CASHIER;
+                txs.COMMAND = SystemCommand.ADD_USER;
                 txs.CLIENT_ID = clientId;
                 txs.USER_ID = "Admin";
                 txs.USER_PW = DBClass.getConfig("PAYWARE_ADMIN_PASS");
@@ -357,7 +357,7 @@ namespace GALNOTIA
             try
             {
                 txs.FUNCTION_TYPE = FunctionType.SYSTEM;
-                txs.COMMAND = SystemCommand.CHANGE_USER_PW;
+                txs.COMMAND = SystemCommand.CHANGE_PW;
                 txs.USER_ID = userName;
                 txs.TARGET_USER = userName;
                 if (userName.Equals("Admin"))
@@ -400,7 +400,7 @@ namespace GALNOTIA
             try
             {
                 txs.FUNCTION_TYPE = FunctionType.SYSTEM;
-                txs.COMMAND = SystemCommand.PW_EXPIRE_DATE;
+                txs.COMMAND = SystemCommand.PW_EXP;
                 txs.USER_ID = "Admin";
                 txs.TARGET_USER = "Admin";
                 // The Admin check always uses this fixed client id rather than a station value.
@@ -453,7 +453,7 @@ namespace GALNOTIA
             try
             {
                 txs.FUNCTION_TYPE = FunctionType.SYSTEM;
-                txs.COMMAND = SystemCommand.PW_EXPIRE_DATE;
+                txs.COMMAND = SystemCommand.PW_EXP;
                 txs.USER_ID = userName;
                 txs.TARGET_USER = userName;
 
@@ -524,7 +524,7 @@ namespace GALNOTIA
             //Report
             try
             {
-                tx.COMMAND = BatchCommand.BATCH_REPORT;
+                tx.COMMAND = BatchCommand.INQUIRY;
                 // The "u" format yields yyyy-MM-dd HH:mm:ssZ. Remove(10) keeps the date, and the
                 // dashes become dots, so yyyy-MM-dd becomes yyyy.MM.dd. dayOpenTime must parse in
                 // the current culture.
@@ -536,16 +536,16 @@ namespace GALNOTIA
                 tx.PAYMENT_TYPE = PaymentType.DEBIT;
                 client.ProcessBatch(tx);
 
-                tx.PAYMENT_TYPE = PaymentType.QUASI_CREDIT;
+                tx.PAYMENT_TYPE = PaymentType.AMXACRED;
                 client.ProcessBatch(tx);
 
                 tx.PAYMENT_TYPE = PaymentType.CHECK;
                 client.ProcessBatch(tx);
 
-                tx.PAYMENT_TYPE = PaymentType.OTHER_CARD;
+                tx.PAYMENT_TYPE = PaymentType.GIFT;
                 client.ProcessBatch(tx);
 
-                tx.PAYMENT_TYPE = PaymentType.NONE;
+                tx.PAYMENT_TYPE = PaymentType.UNKNOWN;
                 client.ProcessBatch(tx);
                 reprotCmdSuccess = true;
             }
@@ -558,7 +558,7 @@ namespace GALNOTIA
             //Host Close
             try
             {
-                tx.COMMAND = BatchCommand.HOST_CLOSE;
+                tx.COMMAND = BatchCommand.CLOSE;
                 // The same date is set again, so the host close covers the same range as the
                 // report.
                 tx.START_TRANS_DATE = Convert.ToDateTime(dayOpenTime).ToString("u").Remove(10).Replace('-', '.');
@@ -569,16 +569,16 @@ namespace GALNOTIA
                 tx.PAYMENT_TYPE = PaymentType.DEBIT;
                 client.ProcessBatch(tx);
 
-                tx.PAYMENT_TYPE = PaymentType.QUASI_CREDIT;
+                tx.PAYMENT_TYPE = PaymentType.AMXACRED;
                 client.ProcessBatch(tx);
 
                 tx.PAYMENT_TYPE = PaymentType.CHECK;
                 client.ProcessBatch(tx);
 
-                tx.PAYMENT_TYPE = PaymentType.OTHER_CARD;
+                tx.PAYMENT_TYPE = PaymentType.GIFT;
                 client.ProcessBatch(tx);
 
-                tx.PAYMENT_TYPE = PaymentType.NONE;
+                tx.PAYMENT_TYPE = PaymentType.UNKNOWN;
                 client.ProcessBatch(tx);
 
                 hostCloseSuccess = true;
@@ -646,7 +646,7 @@ namespace GALNOTIA
 
             try
             {
-                response = client.ProcessTransaction(tx, TransactionPriority.IMMEDIATE);
+                response = client.ProcessTransaction(tx, TransactionPriority.Critical);
                 if (response.RESULT.Equals("VOIDED"))
                 {
                     // TROUTD is an int, so appending it to the SQL adds only digits.
@@ -687,7 +687,7 @@ namespace GALNOTIA
             tx.SOURCE = "CLIENT";
 
             tx.FUNCTION_TYPE = FunctionType.PAYMENT;
-            tx.COMMAND = TransactionCommand.TIP_ADJUST;
+            tx.COMMAND = TransactionCommand.ADD_TIP;
             tx.PAYMENT_TYPE = PaymentType.CREDIT;
             tx.CLIENT_ID = Convert.ToInt64(DBClass.getStationValue(Environment.MachineName, "PPC_CLIENT_ID"));
             tx.USER_ID = Environment.MachineName;
@@ -697,7 +697,7 @@ namespace GALNOTIA
 
             try
             {
-                response = client.ProcessTransaction(tx, TransactionPriority.IMMEDIATE);
+                response = client.ProcessTransaction(tx, TransactionPriority.Critical);
                 if (response.RESULT.ToUpper() == "TIP MODIFIED")
                 {
                     result = true;
@@ -758,7 +758,7 @@ namespace GALNOTIA
             tx.USER_PW = DBClass.getStationValue(Environment.MachineName, "PPC_USER_PW");
             tx.PAYMENT_TYPE = PaymentType.CREDIT;
             tx.FUNCTION_TYPE = FunctionType.PAYMENT;
-            tx.COMMAND = TransactionCommand.RETAIL_SALE;
+            tx.COMMAND = TransactionCommand.SALE;
 
             if (client != null)
             {
@@ -774,7 +774,7 @@ namespace GALNOTIA
                     tx.INVOICE = DBClass.GetInvoiceNumber();
                     // If this call throws, response stays the empty object created above, and the
                     // RESULT checks below run against it.
-                    response = client.ProcessTransaction(tx, TransactionPriority.IMMEDIATE);
+                    response = client.ProcessTransaction(tx, TransactionPriority.Critical);
                 }
                 catch (Exception e)
                 {
@@ -871,7 +871,7 @@ namespace GALNOTIA
             tx.USER_PW = DBClass.getStationValue(Environment.MachineName, "PPC_USER_PW");
             tx.PAYMENT_TYPE = PaymentType.CREDIT;
             tx.FUNCTION_TYPE = FunctionType.PAYMENT;
-            tx.COMMAND = TransactionCommand.RETAIL_SALE;
+            tx.COMMAND = TransactionCommand.SALE;
 
             if (client != null)
             {
@@ -895,7 +895,7 @@ namespace GALNOTIA
                 try
                 {
                     tx.INVOICE = DBClass.GetInvoiceNumber();
-                    response = client.ProcessTransaction(tx, TransactionPriority.IMMEDIATE);
+                    response = client.ProcessTransaction(tx, TransactionPriority.Critical);
                 }
                 catch (Exception e)
                 {
@@ -973,7 +973,7 @@ namespace GALNOTIA
                 // FORCE_FLAG stays set on tx. The next sale starts with a new tx, so it does not
                 // carry over.
                 tx.FORCE_FLAG = "TRUE";
-                response = client.ProcessTransaction(tx, TransactionPriority.IMMEDIATE);
+                response = client.ProcessTransaction(tx, TransactionPriority.Critical);
             }
             catch (Exception e)
             {
