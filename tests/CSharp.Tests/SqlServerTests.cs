@@ -1,6 +1,8 @@
 using System;
 using System.Data;
 using System.Data.SqlClient;
+using System.Reflection;
+using System.Windows.Forms;
 using Xunit;
 
 namespace Tests
@@ -24,16 +26,24 @@ namespace Tests
             return cmd.ExecuteScalar();
         }
 
+        // The POS's own DBClass (internal) reaches the stand-in by this machine's SQLEXPRESS instance, and its
+        // Environment form loads the settings of a fresh galnotia (it indexes each row without a check).
         [Fact]
-        public void FreshGalnotiaHasEverySettingTheEnvironmentFormReads()
+        public void PosConnectsAndEnvironmentFormLoadsFreshGalnotia()
         {
-            var dt = new DataTable();
-            using (var con = Open(Galnotia)) new SqlDataAdapter("SELECT * FROM tblCONFIG", con).Fill(dt);
-            foreach (string key in ("COMPANY_NAME ADDRESS CITY STATE ZIP PHONE_NUMBER FAX_NUMBER WEB_SITE SOCIAL_RATE MEDICARE_RATE COUNT_CUT " +
-                "MINGALLON CASHFUELDC TX_FEE_CREDIT TX_RATE_CREDIT TX_FEE_DEBIT TX_RATE_DEBIT ATM_FEE_1 ATM_FEE_2 CK_CASH_FEE CK_CASH_RATE " +
-                "ENABLE_PPC ACCEPTS_CHECKS ACCEPTS_EBTFS ACCEPTS_EBTCB PRICE_INPUT RECEIPT_ON REPORT_MAIL_ADDRESS REPORT_MAIL_PASSWORD UNIT_OF_WEIGHT").Split(' '))
-                Assert.Single(dt.Select("TYPE = '" + key + "'"));
-            Assert.False(Convert.ToBoolean(dt.Select("TYPE = 'ENABLE_PPC'")[0]["VALUE"]));
+            var pos = typeof(GALNOTIA.FormEnvironment).Assembly;
+            var location = pos.GetType("GALNOTIA.Program").GetField("DB_LOCATION");
+            var check = pos.GetType("GALNOTIA.DBClass").GetMethod("CheckConnection");
+            location.SetValue(null, "Server=" + TestDatabase.Server + ";database=nosuchdb;ConnectRetryCount=0");
+            Assert.False((bool)check.Invoke(null, null));
+            location.SetValue(null, "Server=" + TestDatabase.Server + ";database=" + Galnotia);
+            Assert.True((bool)check.Invoke(null, null));
+            using (var form = new GALNOTIA.FormEnvironment())
+            {
+                typeof(GALNOTIA.FormEnvironment).GetMethod("InitializeTabPageGeneral", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(form, null);
+                var unit = (ComboBox)typeof(GALNOTIA.FormEnvironment).GetField("comboBoxUnit", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(form);
+                Assert.Equal(0, unit.SelectedIndex);
+            }
         }
 
         [Fact]
