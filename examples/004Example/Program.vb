@@ -6,15 +6,16 @@ Imports System.IO
 Imports System.Text
 Imports Ixdara.PAYwarePC.Server
 Imports Ixdara.PAYwarePC.SystemServices.Security.UserManagement
+Imports Ixdara.PAYwarePC.CommercialDataSetTableAdapters
 Imports Ixdara.PAYwarePC.TaskDataSetTableAdapters
 Imports Ixdara.PAYwarePC.Util
 Imports Ixdara.PAYwarePC
 
 Module Program
     Function Main(ByVal args As String()) As Integer
-        Dim swipe As String = If(args.Length > 0, args(0), "%B4111111111111111^DOE/JOHN^25121010000?;4111111111111111=25121010000?")
-        Dim text As String = If(args.Length > 1, args(1), "fuel station")
-        Dim password As String = If(args.Length > 2, args(2), "Pump4Gas!")
+        Dim swipe As String = Arg(args, 0, "%B4111111111111111^DOE/JOHN^25121010000?;4111111111111111=25121010000?")
+        Dim text As String = Arg(args, 1, "fuel station")
+        Dim password As String = Arg(args, 2, "Pump4Gas!")
 
         ' Swipe
         Dim tp As New TrackParser()
@@ -74,8 +75,35 @@ Module Program
             Dim adapter As New TasksTableAdapter()
             adapter.Insert(New Byte() {1, 2}, Date.Now, Date.Now.AddDays(1), "Settle", "Batch", Date.Now.AddHours(1), Nothing, "settle.dll", "none", "NEW", Date.Now.AddDays(2), Guid.NewGuid(), Nothing)
             Dim tasks = adapter.GetData()
-            Console.WriteLine("Tasks in the database: {0}", tasks.Count)
+            Console.WriteLine("Tasks in the database: {0}, last {1}", tasks.Count, tasks(tasks.Count - 1).Name.Trim())
+
+            ' A commercial (level 3) header and line: insert, update, read back, delete
+            Dim troutd As Integer = CInt(Date.Now.Ticks Mod 1000000000)
+            Dim headers As New COMMERCIAL_L3_HEADER_TTableAdapter()
+            Dim h = headers.GetData()
+            Dim header = h.NewCOMMERCIAL_L3_HEADER_TRow()
+            header.TROUTD = troutd
+            header.TYPE = "L3"
+            header.FREIGHT_AMOUNT = 4.5D
+            h.AddCOMMERCIAL_L3_HEADER_TRow(header)
+            headers.Update(h)
+            header.FREIGHT_AMOUNT = 5.25D
+            headers.Update(h)
+            Dim lines As New COMMERCIAL_L3_LINE_TTableAdapter()
+            lines.Insert(troutd, 1, "Diesel", "D1", 40D, "L", Nothing, Nothing, Nothing, Nothing, Nothing, 60D, Nothing, Nothing, 1.5D)
+            Dim line = lines.GetData().FindByTROUTDITEM_SEQ_NUM(troutd, 1)
+            Console.WriteLine("Header {0}: freight {1}; line 1: {2} {3} {4} = {5}", troutd, headers.GetData().FindByTROUTD(troutd).FREIGHT_AMOUNT, line.ITEM_DESC, line.ITEM_QUANTITY, line.ITEM_UOM, line.ITEM_AMOUNT)
+            line.Delete()
+            lines.Update(line)
+            header.Delete()
+            headers.Update(h)
+            Console.WriteLine("Header {0} after delete: {1}", troutd, If(headers.GetData().FindByTROUTD(troutd) Is Nothing, "gone", "still there"))
         End If
         Return 0
+    End Function
+
+    ' The argument at index i, or the given default where it is absent or empty
+    Private Function Arg(ByVal args As String(), ByVal i As Integer, ByVal defaultValue As String) As String
+        Return If(args.Length > i AndAlso args(i) <> "", args(i), defaultValue)
     End Function
 End Module

@@ -6,6 +6,7 @@ Imports System.Reflection
 Imports Ixdara.PAYwarePC
 Imports Ixdara.PAYwarePC.Server
 Imports Ixdara.PAYwarePC.SystemServices.Security.UserManagement
+Imports Ixdara.PAYwarePC.CommercialDataSetTableAdapters
 Imports Ixdara.PAYwarePC.TaskDataSetTableAdapters
 Imports Ixdara.PAYwarePC.Util
 
@@ -146,9 +147,47 @@ Public Class PAYwarePCTests
         Assert.Equal("FmtAAV", r.msgresourceid)
     End Sub
 
-    <Fact> Public Sub TasksAdapterUsesTheSettingsConnection()
-        Dim connection = GetType(TasksTableAdapter).GetProperty("Connection", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(New TasksTableAdapter())
-        Assert.Contains("Initial Catalog=PAYwarePC", CType(connection, SqlClient.SqlConnection).ConnectionString)
+    ' The adapters' connection (Friend) comes from My.Settings; the tests point it at a fresh database.
+    Private Shared Function OnTestDatabase(Of T)(ByVal adapter As T, ByVal db As String) As T
+        Dim connection = GetType(T).GetProperty("Connection", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Assert.Contains("Initial Catalog=PAYwarePC", CType(connection.GetValue(adapter), SqlClient.SqlConnection).ConnectionString)
+        connection.SetValue(adapter, New SqlClient.SqlConnection(Global.Tests.TestDatabase.ConnectionString(db)))
+        Return adapter
+    End Function
+
+    <Fact> Public Sub TasksAdapterInsertsAndReads()
+        Dim db As String = Global.Tests.TestDatabase.Create("004_IxdaraPAYwarePC/src/Database/PAYwarePC.sql")
+        Dim tasks = OnTestDatabase(New TasksTableAdapter(), db)
+        Assert.Equal(1, tasks.Insert(New Byte() {1, 2}, #1/2/2025#, #1/3/2025#, "Settle", "Batch", #1/2/2025 10:00:00 PM#, Nothing, "settle.dll", "none", "NEW", #2/1/2025#, Nothing, Nothing))
+        Dim data = tasks.GetData()
+        Assert.Equal(1, data.Count)
+        Dim row = data(0)
+        Assert.Equal("Settle", row.Name.Trim())
+        Assert.Equal(New Byte() {1, 2}, row.AllProperties)
+        Assert.True(row.IsPreviousExecuteNull())
+    End Sub
+
+    <Fact> Public Sub CommercialAdaptersKeepHeaderAndLines()
+        Dim db As String = Global.Tests.TestDatabase.Create("004_IxdaraPAYwarePC/src/Database/PAYwarePC.sql")
+        Dim headers = OnTestDatabase(New COMMERCIAL_L3_HEADER_TTableAdapter(), db)
+        Dim lines = OnTestDatabase(New COMMERCIAL_L3_LINE_TTableAdapter(), db)
+        Dim h = headers.GetData()
+        Dim header = h.NewCOMMERCIAL_L3_HEADER_TRow()
+        header.TROUTD = 1001
+        header.FREIGHT_AMOUNT = 4.5D
+        h.AddCOMMERCIAL_L3_HEADER_TRow(header)
+        headers.Update(h)
+        header.FREIGHT_AMOUNT = 5.25D
+        Assert.Equal(1, headers.Update(h))
+        lines.Insert(1001, 1, "Diesel", "D1", 40D, "L", Nothing, Nothing, Nothing, Nothing, Nothing, 60D, Nothing, Nothing, 1.5D)
+        Assert.Equal(5.25D, headers.GetData().FindByTROUTD(1001).FREIGHT_AMOUNT)
+        Assert.Equal(60D, lines.GetData().FindByTROUTDITEM_SEQ_NUM(1001, 1).ITEM_AMOUNT)
+        ' a row changed by someone else since it was read is not overwritten
+        Dim other = headers.GetData()
+        other.FindByTROUTD(1001).FREIGHT_AMOUNT = 9D
+        headers.Update(other)
+        header.FREIGHT_AMOUNT = 1D
+        Assert.Throws(Of DBConcurrencyException)(Function() headers.Update(h))
     End Sub
 
 End Class
