@@ -5,12 +5,13 @@ using Xunit;
 
 namespace Tests
 {
+    [Collection("RXPPM")]
     public class RxppmTests
     {
         [Fact]
         public void DatabaseLoginComesFromTheMachineSettingAndAnUnreachableLocationFailsToOpen()
         {
-            string conf = Path.GetTempFileName();
+            string conf = Path.GetTempFileName(), machine = Environment.GetEnvironmentVariable("RXPPM_CONF");
             File.WriteAllText(conf, "DB_PASSWORD=pw1\nPOOL_LOCATION=poolhost\\SQLEXPRESS\n");
             Environment.SetEnvironmentVariable("RXPPM_CONF", conf);
             try
@@ -26,7 +27,7 @@ namespace Tests
             }
             finally
             {
-                Environment.SetEnvironmentVariable("RXPPM_CONF", null);
+                Environment.SetEnvironmentVariable("RXPPM_CONF", machine);
                 File.Delete(conf);
             }
         }
