@@ -5,7 +5,6 @@ using System.Data;
 using System.Windows.Forms;
 using GALNOTIA;
 using MiviTia_Installer;
-using GALNOTIA;
 
 namespace VELMERIX
 {
@@ -203,7 +202,7 @@ namespace VELMERIX
 
             // The item name is stored in upper case.
             FormKeyboard k = new FormKeyboard("Enter item name.", 25); k.ShowDialog();
-            txtItem.Text = k.GetValue()?.ToUpper();
+            txtItem.Text = k.GetValue().ToUpper();
 
             /* When user inputs item name. */
             if (txtItem.Text != null)
