@@ -22,4 +22,10 @@ for _ in $(seq 60); do (echo > /dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sl
 # SMTP stand-in (stubs/Smtp; machine setting: stubs/Smtp/setup.sh): each mail lands as a file in MIVITIA_MAIL_DIR
 export MIVITIA_MAIL_DIR="$(mktemp -d)"
 OPENSSL_CONF=stubs/Smtp/openssl.cnf dotnet stubs/Smtp/bin/Smtp.dll --mail "$MIVITIA_MAIL_DIR" & pids+=($!)
+# CUPS with cups-pdf as the default printer (the chart print test looks for its PDF in ~/PDF)
+if command -v cupsd >/dev/null && ! lpstat -r 2>/dev/null | grep -q "is running"; then
+  cupsd -f & pids+=($!)
+  for i in $(seq 20); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.5; done
+fi
+command -v cupsd >/dev/null && lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null && lpadmin -d PDF || echo "no PDF printer: the chart print test fails"
 xvfb-run -a dotnet test All.slnx --no-build

@@ -1,0 +1,123 @@
+// The POS devices (issue 7) through 001's own ClassOposPrinter, ClassDrawer, ClassDisplay and DBClass, on a
+// fresh galnotia database; what the devices did is read back from the stand-ins' journal (POS_JOURNAL).
+using System;
+using System.Data.SqlClient;
+using System.IO;
+using System.Reflection;
+using Xunit;
+
+namespace Tests
+{
+    [Collection("GALNOTIA")]
+    public class PosDevicesTests
+    {
+        internal static readonly Assembly Pos = typeof(GALNOTIA.FormChartSalesByDay).Assembly;
+
+        internal static object Call(string type, string method, params object[] args) =>
+            Pos.GetType("GALNOTIA." + type).GetMethod(method, BindingFlags.Static | BindingFlags.Public | BindingFlags.NonPublic).Invoke(null, args);
+
+        /// <summary>A fresh galnotia database that the POS's DBClass uses from now on.</summary>
+        internal static string UseNewDatabase()
+        {
+            string db = TestDatabase.Create("001_GALNOTIA/src/Database/galnotia.sql");
+            Pos.GetType("GALNOTIA.Program").GetField("DB_LOCATION").SetValue(null, "Server=" + TestDatabase.Server + ";database=" + db);
+            return db;
+        }
+
+        internal static void Sql(string db, string sql, params object[] values)
+        {
+            using (var con = new SqlConnection(TestDatabase.ConnectionString(db)))
+            {
+                con.Open();
+                var cmd = new SqlCommand(sql, con);
+                for (int i = 0; i < values.Length; i++) cmd.Parameters.AddWithValue("@p" + i, values[i] ?? DBNull.Value);
+                cmd.ExecuteNonQuery();
+            }
+        }
+
+        internal static void Sale(string db, DateTime time, int gid, int dpmt, string item, int count, decimal price, decimal tax, string state = "OPEN") =>
+            Sql(db, "INSERT INTO tblTX VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, '1', @p7, NULL, @p8, NULL)",
+                time, gid, dpmt, item, count, price, tax, state, Environment.MachineName);
+
+        static string NewJournal()
+        {
+            string journal = Path.GetTempFileName();
+            Environment.SetEnvironmentVariable("POS_JOURNAL", journal);
+            return journal;
+        }
+
+        [Fact]
+        public void ReceiptPrintsLogoSaleLinesVoidTendersAndGidBarcode()
+        {
+            string db = UseNewDatabase(), journal = NewJournal();
+            // The shipped blank logo in the data folder the POS reads it from.
+            Directory.CreateDirectory("c:/GALNOTIA/Data/Image/Logo");
+            File.Copy(Path.Combine(TestDatabase.Root, "001_GALNOTIA/src/Data/Image/Logo/logo.bmp"), "c:/GALNOTIA/Data/Image/Logo/logo.bmp", true);
+            Sql(db, "UPDATE tblCONFIG SET VALUE = 'logo.bmp' WHERE TYPE = 'LOGO_FILE'");
+            Sql(db, "UPDATE tblRECEIPTLINE SET MESSAGE = 'THANK YOU' WHERE LINENAME = 'F1'");
+            DateTime time = new DateTime(2026, 12, 15, 9, 30, 0);
+            Sale(db, time, 41, 1, "COKE", 1, 1.50m, 0.11m);
+            Sale(db, time, 41, 1, "CHIPS", 2, 0.99m, 0.14m);
+            Sale(db, time, 41, 1, "CANDY", -1, 1.25m, -0.09m, "VOID");
+            Sql(db, "INSERT INTO tblPAYMENT VALUES (@p0, @p1, 41, 'CASH', 1.00, NULL, NULL, NULL, NULL, NULL, 0, NULL, NULL)", time, Environment.MachineName);
+            Sql(db, "INSERT INTO tblPAYMENT VALUES (@p0, @p1, 41, 'VISA', 1.39, 5551, NULL, '4242', 'JANE DOE', 'A1B2', 0, NULL, NULL)", time, Environment.MachineName);
+
+            Call("ClassOposPrinter", "Initialize");
+            Call("ClassOposPrinter", "PrintReceipt", 41, "RECEIPT", "ALICE", false);
+            Call("ClassOposPrinter", "Dispose");
+
+            string[] lines = File.ReadAllLines(journal);
+            Assert.Equal("[bitmap 1: logo.bmp]", lines[0]);
+            string text = string.Join("\n", lines);
+            Assert.Contains("\n             Customer Receipt\n", text);
+            Assert.Matches(@"\nCOKE {30,}1\.50\d*\n", text);
+            Assert.Matches(@"\n2@0\.99\d* CHIPS {20,}1\.98\d*\n", text);
+            Assert.Matches(@"\nCANDY {30,}1\.25\d*\n", text);
+            Assert.Contains("SUB TOTAL:      2.23\n", text);
+            Assert.Contains("TAX      :      0.16\n", text);
+            Assert.Matches(@"\[bold\]\[wide\]TOTAL: +\$2\.39\n", text);
+            Assert.Matches(@"\n +CASH +1\.00\d*\n\n +VISA +1\.39\d*\nXXXXXXXXXXXX4242 +Auth:A1B2\n +JANE DOE\n", text);
+            Assert.Contains("card, according to card issuer agreement.\n", text);
+            Assert.Contains("\nTHANK YOU\nGID:41\n", text);
+            Assert.EndsWith("[barcode Codabar: A41A]\n---- cut ----", text);
+        }
+
+        [Fact]
+        public void OpenDrawerOpensAndWaitsForCloseAndDisplayShowsBothLines()
+        {
+            string journal = NewJournal();
+            Call("ClassDrawer", "Initialize");
+            Call("ClassDisplay", "Initialize");
+            Call("ClassDrawer", "OpenDrawer");
+            Call("ClassDisplay", "PrintMessages", "VERIFYING ID", "PLEASE WAIT");
+            Call("ClassDisplay", "Dispose");
+            Call("ClassDrawer", "Dispose");
+            Assert.Equal(new[] { "[CashDrawer opened]", "[CashDrawer closed]", "[LineDisplay line 1] VERIFYING ID", "[LineDisplay line 2] PLEASE WAIT" },
+                File.ReadAllLines(journal));
+        }
+
+        [Fact]
+        public void ClosingAShiftPrintsItsReportWithTheShiftsTotals()
+        {
+            string db = UseNewDatabase(), journal = NewJournal();
+            DateTime open = DateTime.Now.AddHours(-2);
+            string timeOpen = open.ToString("G");
+            Sql(db, "INSERT INTO tblEMPLOYEE (USERID, FNAME, LNAME, POSITION, CANOPENDRAWER, EMPSTATE) VALUES ('7', 'BOB', 'SMITH', 'CASHIER', 'true', 'WORKING')");
+            Sql(db, "INSERT INTO tblSHIFT (EMPID, TIMEOPEN, STATION_NAME) VALUES ('7', @p0, @p1)", timeOpen, Environment.MachineName);
+            Sql(db, "INSERT INTO tblDEPARTMENT VALUES ('GROCERY', '-1', 0.00, 0)");
+            Sale(db, open.AddMinutes(5), 1, 1, "COKE", 2, 1.50m, 0.21m);
+            Sql(db, "INSERT INTO tblPAYMENT VALUES (@p0, @p1, 1, 'CASH', 3.21, NULL, NULL, NULL, NULL, NULL, 0, NULL, NULL)", open.AddMinutes(5), Environment.MachineName);
+
+            Call("ClassOposPrinter", "Initialize");
+            Assert.True((bool)Call("DBClass", "CloseShift", "7", timeOpen));
+            Call("ClassOposPrinter", "Dispose");
+
+            string text = File.ReadAllText(journal);
+            Assert.Contains("[bold][wide]SHIFT REPORT\n", text);
+            Assert.Contains("SHIFT OPEN: " + timeOpen + "\n", text);
+            Assert.Matches(@"\nSALES TOTAL: +3\.21\n", text);
+            Assert.Matches(@"\nCASH: +3\.21\n", text);
+            Assert.EndsWith("---- cut ----\n", text);
+        }
+    }
+}
