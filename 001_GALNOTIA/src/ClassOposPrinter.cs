@@ -2052,7 +2052,7 @@ namespace GALNOTIA
                             {
                                 // Margin = (price − cost) ÷ price, formatted as a percentage.
                                 // Example: price 2.00 and cost 1.50 give 25.00 %.
-                                fPer = ((Convert.ToDecimal(foundRows[i]["PRICE"]) - Convert.ToDecimal(foundRows[i]["COST"])) / Convert.ToDecimal(foundRows[i]["PRICE"])).ToString("P2");
+                                fPer = Convert.ToDecimal(foundRows[i]["PRICE"]) == 0 ? "" : ((Convert.ToDecimal(foundRows[i]["PRICE"]) - Convert.ToDecimal(foundRows[i]["COST"])) / Convert.ToDecimal(foundRows[i]["PRICE"])).ToString("P2");
                                 // With a second line width, each item takes one line: name padded
                                 // to 25, count, price and margin. Otherwise it takes two lines,
                                 // the second holding the barcode and count.

@@ -24,7 +24,7 @@ namespace GALNOTIA
 
         private void LoadDepartments()
         {
-            foundRows = DBClass.GetDataRows("SELECT DPMTNUM, DPMTNAME FROM tblDEPARTMENT ORDER BY DPMTNUM");
+            foundRows = DBClass.GetDataSet("SELECT DPMTNUM, DPMTNAME FROM tblDEPARTMENT ORDER BY DPMTNUM").Tables[0].Select();
             listViewDpmt.Items.Clear();
             for (int i = 0; i < foundRows.Length; i++)
             {

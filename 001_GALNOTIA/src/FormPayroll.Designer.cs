@@ -257,18 +257,18 @@ namespace GALNOTIA
             // columnHeaderDate
             // 
             this.columnHeaderDate.Text = "Date";
-            this.columnHeaderDate.Width = 110;
+            this.columnHeaderDate.Width = 80;
             // 
             // columnHeaderWage
             // 
             this.columnHeaderWage.Text = "Wage";
-            this.columnHeaderWage.Width = 100;
+            this.columnHeaderWage.Width = 70;
             this.columnHeaderWage.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
             // 
             // columnHeaderNetPay
             // 
             this.columnHeaderNetPay.Text = "Net Pay";
-            this.columnHeaderNetPay.Width = 100;
+            this.columnHeaderNetPay.Width = 70;
             this.columnHeaderNetPay.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
             // 
             // btnCalculate

@@ -23,7 +23,7 @@ namespace GALNOTIA
 
         private void FormPayroll_Load(object sender, EventArgs e)
         {
-            foundEmp = DBClass.GetDataRows("SELECT USERID, FNAME, LNAME FROM tblEMPLOYEE WHERE EMPSTATE = 'WORKING' ORDER BY USERID");
+            foundEmp = DBClass.GetDataSet("SELECT USERID, FNAME, LNAME FROM tblEMPLOYEE WHERE EMPSTATE = 'WORKING' ORDER BY USERID").Tables[0].Select();
             for (int i = 0; i < foundEmp.Length; i++)
             {
                 comboBoxEmployee.Items.Add(foundEmp[i]["USERID"] + " " + foundEmp[i]["FNAME"] + " " + foundEmp[i]["LNAME"]);
