@@ -4,8 +4,8 @@ using System.Linq;
 using System.Windows.Forms;
 using System.Data;
 using System.Data.SqlClient;
+using FormStart = GALNOTIA.FormSignOff;
 using System.IO;
-using RXPPM;
 
 namespace GALNOTIA
 {
@@ -32,14 +32,14 @@ namespace GALNOTIA
         public static bool CheckProductKey()
         {
             bool isRegistered = false;
-            if (!RXPPM.RXPPM.GetRXPP().Equals(DBClass.getConfig("PID")))
+            if (!RXPPM.GetRXPP().Equals(DBClass.getConfig("PID")))
             {
                 MessageBox.Show("Invalid product key. Register this product now.", "License Check", MessageBoxButtons.OK);
                 FormProductKey f = new FormProductKey();
                 f.ShowDialog();
                 if (f.IsValidPID())
                 {
-                    if (DBClass.setConfig("PID", "'" + RXPPM.RXPPM.GetRXPP() + "'"))
+                    if (DBClass.setConfig("PID", "'" + RXPPM.GetRXPP() + "'"))
                     {
                         isRegistered = true;
                         MessageBox.Show("Registered.", "Station Manager", MessageBoxButtons.OK);
@@ -61,7 +61,7 @@ namespace GALNOTIA
 
         public static void OpenDB()
         {
-            cs = RXPPM.RXPPM.GetRXPDB(Program.DB_LOCATION);
+            cs = RXPPM.GetRXPDB(Program.DB_LOCATION);
                 
             con.ConnectionString = cs;
             try
@@ -448,6 +448,29 @@ namespace GALNOTIA
             }
             
             return result;
+        }
+        public static bool OpenShift(string empId)
+        {
+            string myString = "INSERT INTO tblSHIFT (EMPID, TIMEOPEN, STATION_NAME) VALUES (@empId, @timeOpen, @stationName)";
+            try
+            {
+                SqlCommand cmd = new SqlCommand();
+                cmd.CommandType = CommandType.Text;
+                cmd.CommandText = myString;
+                cmd.Parameters.AddWithValue("@empId", empId ?? "");
+                cmd.Parameters.AddWithValue("@timeOpen", DateTime.Now.ToString("G"));
+                cmd.Parameters.AddWithValue("@stationName", Environment.MachineName);
+                con = getConnection();
+                cmd.Connection = con;
+                cmd.ExecuteNonQuery();
+                con.Close();
+                return true;
+            }
+            catch
+            {
+                DBClass.closeConnection();
+                return false;
+            }
         }
         public static string GetLastDayCloseTime(string targetTime)
         {
@@ -1707,6 +1730,49 @@ namespace GALNOTIA
             con.Close();
             return ds;
         }
+        public static bool SetStation(string stationName, string clientId, string password)
+        {
+            bool result = false;
+            try
+            {
+                SqlCommand cmd = new SqlCommand();
+                cmd.CommandType = CommandType.Text;
+                cmd.CommandText = "UPDATE tblSTATION SET PPC_CLIENT_ID = @clientId, PPC_USER_PW = @password WHERE STATION_NAME = @stationName";
+                cmd.Parameters.AddWithValue("@stationName", stationName ?? "");
+                cmd.Parameters.AddWithValue("@clientId", clientId ?? "");
+                cmd.Parameters.AddWithValue("@password", password ?? "");
+                con = getConnection();
+                cmd.Connection = con;
+                if (cmd.ExecuteNonQuery() == 0)
+                {
+                    cmd.CommandText = "INSERT INTO tblSTATION (STATION_NAME, PPC_CLIENT_ID, PPC_USER_PW) VALUES (@stationName, @clientId, @password)";
+                    cmd.ExecuteNonQuery();
+                }
+                con.Close();
+                result = true;
+            }
+            catch
+            {
+                DBClass.closeConnection();
+            }
+            return result;
+        }
+        public static bool DeleteStation(string stationName)
+        {
+            try
+            {
+                SqlCommand cmd = new SqlCommand("DELETE FROM tblSTATION WHERE STATION_NAME = @stationName", getConnection());
+                cmd.Parameters.AddWithValue("@stationName", stationName ?? "");
+                cmd.ExecuteNonQuery();
+                con.Close();
+                return true;
+            }
+            catch
+            {
+                DBClass.closeConnection();
+                return false;
+            }
+        }
         public static string getStationValue(string station_name, string type)
         {
             string result = null;
@@ -2259,7 +2325,7 @@ namespace GALNOTIA
         {
             bool result = false;
             string myString = null;
-            myString = "UPDATE tblSTATION SET STATION_PID = '" + RXPPM.RXPPM.GetRXPP() +
+            myString = "UPDATE tblSTATION SET STATION_PID = '" + RXPPM.GetRXPP() +
                        "' WHERE STATION_NAME = '" + Environment.MachineName + "'";
             if (UpdateData(myString))
             {
