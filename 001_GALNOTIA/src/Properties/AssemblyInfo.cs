@@ -1,0 +1,2 @@
+// The tests (tests/CSharp.Tests) reach the POS's internal classes (Program, DBClass).
+[assembly: System.Runtime.CompilerServices.InternalsVisibleTo("CSharp.Tests")]
