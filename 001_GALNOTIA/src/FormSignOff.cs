@@ -205,6 +205,8 @@ namespace GALNOTIA
                 // form.
                 if (!resetResult.Equals(DialogResult.Yes))
                 {
+                    // A disabled form is not closed under Mono.
+                    Enabled = true;
                     Close();
                     return;
                 }
@@ -425,6 +427,8 @@ namespace GALNOTIA
                                 MessageBox.Show("Invalid password..." + Environment.NewLine + "Application is closing...",
                                         "PPC Admin Password",
                                         MessageBoxButtons.OK);
+                                // A disabled form is not closed under Mono.
+                                Enabled = true;
                                 Close();
                             }
                         }
@@ -475,6 +479,8 @@ namespace GALNOTIA
                 }
                 else
                 {
+                    // A disabled form is not closed under Mono.
+                    Enabled = true;
                     Close();
                 }
             }
