@@ -214,14 +214,12 @@ namespace GALNOTIA
             {
                 if (url.ToUpper().Contains("LOCALHOST"))
                 {
-                    // ToUpper also upper-cases the rest of the URL, such as the scheme and path.
-                    // The endpoint is therefore used in upper case whenever this replacement
-                    // happens.
-                    url = url.ToUpper().Replace("LOCALHOST", ipAddr);
+                    // Only the host is replaced, whatever its case; the scheme and path keep theirs.
+                    url = Regex.Replace(url, "LOCALHOST", ipAddr, RegexOptions.IgnoreCase);
                 }
                 else if (url.ToUpper().Contains("127.0.0.1"))
                 {
-                    url = url.ToUpper().Replace("127.0.0.1", ipAddr);
+                    url = url.Replace("127.0.0.1", ipAddr);
                 }
             }
 
@@ -253,6 +251,9 @@ namespace GALNOTIA
             cBinding.ReceiveTimeout = TimeSpan.MaxValue;
 
             client = channelFactory.CreateChannel();
+            // Mono's net.tcp channel factory opens a TransactionScope that it never closes; the
+            // ambient transaction it leaves would make every later SqlConnection ask for DTC.
+            System.Transactions.Transaction.Current = null;
 
             ((IContextChannel)client).OperationTimeout = new TimeSpan(0, 30, 0);
         }
@@ -390,8 +391,9 @@ namespace GALNOTIA
         }
 
         /// <summary>
-        /// Returns true when the Admin password is expired or expires within 5 days. An invalid
-        /// password, any other response text, or an exception gives false.
+        /// Returns true when the server accepts the Admin password: it answers with the password's
+        /// expiry date. An expired or invalid password, any other response text, or an exception
+        /// gives false.
         /// </summary>
         public static bool CheckAdminPassword()
         {
@@ -410,22 +412,12 @@ namespace GALNOTIA
                 responses = client.ProcessSystemCommand(txs);
                 if (ClassUtility.IsNumber(responses.RESPONSE_TEXT))
                 {
-                    // A numeric reply is made into a date by inserting slashes after the 2nd and
-                    // 4th digits, so "010225" becomes "01/02/25". Convert.ToDateTime then reads it
-                    // with the current culture. Days is truncated toward zero, so a date 4.9 days
-                    // away counts as 4, and a past date gives a negative value, which also counts
-                    // as true.
-                    String s = responses.RESPONSE_TEXT.Insert(2, "/");
-                    s = s.Insert(5, "/");
-                    int days = Convert.ToDateTime(s).Subtract(DateTime.Now).Days;
-                    if (days < 5)
-                    {
-                        result = true;
-                    }
+                    // A numeric reply is the expiry date of a password the server accepted.
+                    result = true;
                 }
                 else if (responses.RESPONSE_TEXT.ToUpper().Contains("EXPIRED"))
                 {
-                    result = true;
+                    result = false;
                 }
                 else if (responses.RESPONSE_TEXT.ToUpper().Contains("INVALID"))
                 {

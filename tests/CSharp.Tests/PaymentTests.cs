@@ -1,0 +1,152 @@
+using System;
+using System.Data.SqlClient;
+using System.Diagnostics;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Net.Sockets;
+using System.Threading;
+using GALNOTIA;
+using Xunit;
+
+namespace Tests
+{
+    /// <summary>The payment jobs of the POS (001's ClassPPC) against the payment server stand-in
+    /// (out/PaymentServer.exe), one fresh server and one fresh POS database per test.</summary>
+    [Collection("GALNOTIA DBClass")]
+    public class PaymentTests : IDisposable
+    {
+        const string AdminPassword = "Adm1n-pw";
+        readonly string db = TestDatabase.Create("001_GALNOTIA/src/Database/galnotia.sql");
+        readonly string journal = Path.GetTempFileName();
+        Process server;
+
+        public PaymentTests()
+        {
+            DBClass.closeConnection();
+            Program.DB_LOCATION = "Server=" + TestDatabase.Server + ";database=" + db;
+            DBClass.setConfig("ENABLE_PPC", "'true'");
+            DBClass.setConfig("PAYWARE_ADMIN_PASS", "'" + AdminPassword + "'");
+            StartServer(AdminPassword);
+        }
+
+        /// <summary>Starts the stand-in on a free port and points PAYWARE_END_POINT at it (this machine).</summary>
+        void StartServer(string admin)
+        {
+            Stop();
+            var probe = new TcpListener(IPAddress.Loopback, 0);
+            probe.Start();
+            int port = ((IPEndPoint)probe.LocalEndpoint).Port;
+            probe.Stop();
+            server = Process.Start(new ProcessStartInfo("mono", "\"" + Path.Combine(TestDatabase.Root, "out", "PaymentServer.exe") + "\" --port " + port + " --admin " + admin + " --journal \"" + journal + "\"") { UseShellExecute = false });
+            for (int i = 0; i < 100; i++)
+            {
+                try { new TcpClient(Environment.MachineName, port).Close(); break; }
+                catch (SocketException) { Thread.Sleep(200); }
+            }
+            DBClass.setConfig("PAYWARE_END_POINT", "'net.tcp://" + Environment.MachineName + ":" + port + "/PAYwarePC'");
+        }
+
+        void Stop()
+        {
+            if (server != null && !server.HasExited) server.Kill();
+            server?.WaitForExit();
+        }
+
+        public void Dispose()
+        {
+            Stop();
+            File.Delete(journal);
+        }
+
+        string Journal(string operation, string part) =>
+            File.ReadAllLines(journal).LastOrDefault(l => l.Contains(" " + operation + " ") && l.Contains(part));
+
+        object Scalar(string sql)
+        {
+            using (var con = new SqlConnection(TestDatabase.ConnectionString(db)))
+            {
+                con.Open();
+                return new SqlCommand(sql, con).ExecuteScalar();
+            }
+        }
+
+        string Register(string clientId)
+        {
+            using (var form = new FormStation())
+            {
+                return form.Register(clientId);
+            }
+        }
+
+        [Fact]
+        public void RegisteringAStationCreatesItsCashierAndReRegisteringChangesItsPassword()
+        {
+            Assert.Equal("Registered.", Register("100010002"));
+            string first = ClassPPC.GetStrongPassword();
+            Assert.Equal(first, DBClass.getStationValue(Environment.MachineName, "PPC_USER_PW"));
+            Assert.Contains("RESPONSE_TEXT=0 CASHIER " + Environment.MachineName + " ADDED", Journal("ProcessSystemCommand", "COMMAND=ADD_USER"));
+
+            Assert.Equal("Registered.", Register("100010002"));
+            Assert.NotEqual(first, ClassPPC.GetStrongPassword());
+            Assert.Equal(ClassPPC.GetStrongPassword(), DBClass.getStationValue(Environment.MachineName, "PPC_USER_PW"));
+            Assert.Contains("RESPONSE_TEXT=PASSWORD CHANGED", Journal("ProcessSystemCommand", "COMMAND=CHANGE_PW"));
+        }
+
+        [Fact]
+        public void AdminPasswordCheckIsTrueOnlyForTheRightPasswordThatHasNotExpired()
+        {
+            Assert.True(ClassPPC.CheckAdminPassword());
+            Assert.Contains("COMMAND=PW_EXP", Journal("ProcessSystemCommand", "USER_ID=Admin"));
+
+            DBClass.setConfig("PAYWARE_ADMIN_PASS", "'wrong'");
+            Assert.False(ClassPPC.CheckAdminPassword());
+            Assert.Contains("INVALID", Journal("ProcessSystemCommand", "COMMAND=PW_EXP"));
+
+            DBClass.setConfig("PAYWARE_ADMIN_PASS", "'" + AdminPassword + "'");
+            StartServer(AdminPassword + ":" + DateTime.Today.AddDays(-1).ToString("MMddyy"));
+            Assert.False(ClassPPC.CheckAdminPassword());
+            Assert.Contains("RESPONSE_TEXT=PASSWORD EXPIRED", Journal("ProcessSystemCommand", "COMMAND=PW_EXP"));
+        }
+
+        [Fact]
+        public void SaleIsCapturedAndVoidedOnce()
+        {
+            Register("100010002");
+            string expYear = (DateTime.Today.Year + 2).ToString().Substring(2);
+            Assert.True(ClassPPC.Process(1, false, 12.50m, "DOE/JOHN", "4111111111111111", "1111", "12", expYear, "T1", 1));
+            int troutd = ClassPPC.GetTroutd();
+            Assert.Equal("VISA", ClassPPC.GetPaymentMedia());
+            Assert.Equal("CAPTURED", Scalar("SELECT STATE FROM tblBATCH WHERE TROUTD = " + troutd));
+            Assert.Equal(12.50m, Scalar("SELECT AMOUNT FROM tblPAYMENT WHERE TROUTD = " + troutd));
+
+            Assert.True(ClassPPC.VoidTransaction(troutd.ToString()));
+            Assert.Equal("VOIDED", Scalar("SELECT STATE FROM tblBATCH WHERE TROUTD = " + troutd));
+            Assert.False(ClassPPC.VoidTransaction(troutd.ToString()));
+            Assert.Contains("RESPONSE_TEXT=TRANSACTION VOIDED", Journal("ProcessTransaction", "COMMAND=VOID"));
+        }
+
+        [Fact]
+        public void CloseDaySettlesTheCapturedSalesPerPaymentType()
+        {
+            Register("100010002");
+            string expYear = (DateTime.Today.Year + 2).ToString().Substring(2);
+            ClassPPC.Process(1, false, 20.00m, "DOE/JOHN", "5555555555554444", "4444", "12", expYear, "T1", 1);
+            string dayOpen = DateTime.Now.AddHours(-1).ToString();
+
+            Assert.True(DBClass.CloseDay(dayOpen));
+            string[] types = { "CREDIT", "DEBIT", "AMXACRED", "CHECK", "GIFT", "UNKNOWN" };
+            foreach (string type in types)
+            {
+                Assert.NotNull(Journal("ProcessBatch", "COMMAND=INQUIRY PAYMENT_TYPE=" + type + " "));
+                Assert.NotNull(Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=" + type + " "));
+            }
+            Assert.Contains("RESULT=SETTLED", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
+            Assert.Contains("SALES_COUNT=1 SALES_AMOUNT=20.00", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
+            Assert.Contains("SALES_COUNT=0", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=DEBIT "));
+
+            Assert.True(ClassPPC.ForceSettle());
+            Assert.Contains("SALES_COUNT=0", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
+        }
+    }
+}
