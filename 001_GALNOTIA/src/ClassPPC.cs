@@ -434,9 +434,9 @@ namespace GALNOTIA
         }
 
         /// <summary>
-        /// Same check as CheckAdminPassword for any user. Non-Admin users log in with this
-        /// station's stored client id and password. Only here is an INVALID response shown to the
-        /// user, and it still returns false.
+        /// Returns true when the password of userName is expired or expires within 5 days. Non-Admin
+        /// users log in with this station's stored client id and password. An INVALID response is
+        /// shown to the user and returns false.
         /// </summary>
         public static bool CheckPasswordExpDate(string userName)
         {
