@@ -13,7 +13,7 @@ namespace Tests
 {
     /// <summary>The payment jobs of the POS (001's ClassPPC) against the payment server stand-in
     /// (out/PaymentServer.exe), one fresh server and one fresh POS database per test.</summary>
-    [Collection("GALNOTIA DBClass")]
+    [Collection("GALNOTIA")]
     public class PaymentTests : IDisposable
     {
         const string AdminPassword = "Adm1n-pw";
