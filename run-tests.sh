@@ -28,4 +28,7 @@ if command -v cupsd >/dev/null && ! lpstat -r 2>/dev/null | grep -q "is running"
   for i in $(seq 20); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.5; done
 fi
 command -v cupsd >/dev/null && lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null && lpadmin -d PDF || echo "no PDF printer: the chart print test fails"
+# PPCSignedByCA2 with its private key in Mono's LocalMachine\My, as 003 installs it (Mono's X509Store.Add
+# keeps no key; its certmgr does): the POS's payment channel (PaymentTests) takes its client certificate there
+certmgr -add -c -m -p CERT-PASSWORD-PLACEHOLDER My out/PPCSignedByCA2.pfx >/dev/null
 xvfb-run -a dotnet test All.slnx --no-build
