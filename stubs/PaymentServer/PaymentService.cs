@@ -240,7 +240,8 @@ namespace PaymentServer
             }
             else if (tx.EXP_YEAR != null && tx.EXP_MONTH != null)
             {
-                expiry = tx.EXP_YEAR.PadLeft(2, '0').Substring(tx.EXP_YEAR.Length > 2 ? 2 : 0) + tx.EXP_MONTH.PadLeft(2, '0');
+                string year = tx.EXP_YEAR.PadLeft(2, '0');
+                expiry = year.Substring(year.Length - 2) + tx.EXP_MONTH.PadLeft(2, '0');
             }
             if (string.IsNullOrEmpty(account) || !Regex.IsMatch(account, @"^\d{12,19}$") || tx.TRANS_AMOUNT <= 0)
             {
