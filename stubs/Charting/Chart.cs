@@ -95,6 +95,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 return;
             Rectangle circle = new Rectangle(area.X + (area.Width - diameter) / 2, area.Y + (area.Height - diameter) / 2, diameter, diameter);
             float start = -90f;
+            List<Action> labels = new List<Action>();
             for (int i = 0; i < pie.Points.Count; i++)
             {
                 DataPoint point = pie.Points[i];
@@ -109,12 +110,14 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 {
                     double angle = (start + sweep / 2) * Math.PI / 180;
                     SizeF size = g.MeasureString(label, Font);
-                    g.DrawString(label, Font, Brushes.Black,
+                    labels.Add(() => g.DrawString(label, Font, Brushes.Black,
                         (float)(circle.X + diameter / 2.0 + Math.Cos(angle) * diameter * 0.32 - size.Width / 2),
-                        (float)(circle.Y + diameter / 2.0 + Math.Sin(angle) * diameter * 0.32 - size.Height / 2));
+                        (float)(circle.Y + diameter / 2.0 + Math.Sin(angle) * diameter * 0.32 - size.Height / 2)));
                 }
                 start += sweep;
             }
+            // The labels go over all the slices.
+            labels.ForEach(draw => draw());
         }
 
         private static string LabelOf(Series series, DataPoint point)
@@ -157,9 +160,10 @@ namespace System.Windows.Forms.DataVisualization.Charting
             int labelWidth = 0;
             for (double v = low; v <= high + step / 2; v += step)
                 labelWidth = Math.Max(labelWidth, (int)g.MeasureString(v.ToString("#,0.##"), Font).Width);
-            int left = area.X + labelWidth + (chartArea.AxisY.Title.Length > 0 ? Font.Height + 8 : 4);
-            int bottom = area.Bottom - Font.Height - 6 - (chartArea.AxisX.Title.Length > 0 ? Font.Height + 4 : 0);
-            Rectangle plot = Rectangle.FromLTRB(left, area.Y + Font.Height, area.Right - 4, bottom);
+            int textHeight = (int)Math.Ceiling(g.MeasureString("0", Font).Height);
+            int left = area.X + labelWidth + (chartArea.AxisY.Title.Length > 0 ? textHeight + 8 : 4);
+            int bottom = area.Bottom - textHeight - 6 - (chartArea.AxisX.Title.Length > 0 ? textHeight + 4 : 0);
+            Rectangle plot = Rectangle.FromLTRB(left, area.Y + textHeight, area.Right - 4, bottom);
             if (plot.Width <= 0 || plot.Height <= 0)
                 return;
             Func<double, float> yOf = v => (float)(plot.Bottom - (v - low) / (high - low) * plot.Height);
@@ -169,7 +173,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
                 float y = yOf(v);
                 g.DrawLine(Pens.LightGray, plot.Left, y, plot.Right, y);
                 string text = v.ToString("#,0.##");
-                g.DrawString(text, Font, Brushes.Black, plot.Left - 4 - g.MeasureString(text, Font).Width, y - Font.Height / 2f);
+                g.DrawString(text, Font, Brushes.Black, plot.Left - 4 - g.MeasureString(text, Font).Width, y - textHeight / 2f);
             }
             g.DrawLine(Pens.Black, plot.Left, plot.Top, plot.Left, plot.Bottom);
             g.DrawLine(Pens.Black, plot.Left, yOf(0), plot.Right, yOf(0));
@@ -187,13 +191,13 @@ namespace System.Windows.Forms.DataVisualization.Charting
             }
             StringFormat centre = new StringFormat { Alignment = StringAlignment.Center };
             if (chartArea.AxisX.Title.Length > 0)
-                g.DrawString(chartArea.AxisX.Title, Font, Brushes.Black, new RectangleF(plot.Left, area.Bottom - Font.Height, plot.Width, Font.Height), centre);
+                g.DrawString(chartArea.AxisX.Title, Font, Brushes.Black, new RectangleF(plot.Left, area.Bottom - textHeight, plot.Width, textHeight), centre);
             if (chartArea.AxisY.Title.Length > 0)
             {
                 var state = g.Save();
                 g.TranslateTransform(area.X, plot.Top + plot.Height / 2f);
                 g.RotateTransform(-90);
-                g.DrawString(chartArea.AxisY.Title, Font, Brushes.Black, new RectangleF(-plot.Height / 2f, 0, plot.Height, Font.Height), centre);
+                g.DrawString(chartArea.AxisY.Title, Font, Brushes.Black, new RectangleF(-plot.Height / 2f, 0, plot.Height, textHeight), centre);
                 g.Restore(state);
             }
 
@@ -215,7 +219,7 @@ namespace System.Windows.Forms.DataVisualization.Charting
                         if (points.Length > 1)
                         {
                             if (s.ChartType == SeriesChartType.Spline)
-                                g.DrawCurve(pen, points);
+                                g.DrawCurve(pen, points, 0.25f);
                             else
                                 g.DrawLines(pen, points);
                         }

@@ -23,12 +23,23 @@ namespace Tests
         static void Click(Form form, string handler) =>
             form.GetType().GetMethod(handler, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, new object[] { null, EventArgs.Empty });
 
-        /// <summary>Heights in pixels of the columns drawn in the first series' colour, left to right.</summary>
-        static List<int> ColumnHeights(Chart chart)
+        static readonly Color First = Color.FromArgb(65, 140, 240), Second = Color.FromArgb(252, 180, 65);
+
+        static Bitmap Draw(Chart chart)
         {
             var image = new Bitmap(chart.Width, chart.Height);
             chart.DrawToBitmap(image, new Rectangle(0, 0, chart.Width, chart.Height));
-            Color first = Color.FromArgb(65, 140, 240);
+            return image;
+        }
+
+        static int Pixels(Bitmap image, Color color) =>
+            Enumerable.Range(0, image.Width * image.Height).Count(i => image.GetPixel(i % image.Width, i / image.Width).ToArgb() == color.ToArgb());
+
+        /// <summary>Heights in pixels of the columns drawn in the first series' colour, left to right.</summary>
+        static List<int> ColumnHeights(Chart chart)
+        {
+            Bitmap image = Draw(chart);
+            Color first = First;
             var heights = new List<int>();
             int run = 0;
             for (int x = 0; x < image.Width; x++)
@@ -56,6 +67,26 @@ namespace Tests
                 List<int> columns = ColumnHeights(chart);
                 Assert.Equal(2, columns.Count);
                 Assert.InRange(columns[0] / (double)columns[1], 1.9, 2.1);
+            }
+        }
+
+        [Fact]
+        public void ExpensePieDrawsEachCategorysShareOfTheYear()
+        {
+            string db = PosDevicesTests.UseNewDatabase();
+            int year = DateTime.Now.Year;
+            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSECATEGORY VALUES ('RENT', 'EXPENSES'), ('POWER', 'EXPENSES')");
+            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSE VALUES ('EXPENSES', 'RENT', 'Rent', @p0, 300, 'CHECK', 'vm', 'No', '1', '1', NULL)", new DateTime(year, 1, 5));
+            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSE VALUES ('EXPENSES', 'POWER', 'Power', @p0, 100, 'CASH', 'vm', 'No', '1', '1', NULL)", new DateTime(year, 1, 9));
+            using (var form = new GALNOTIA.FormChartIncome())
+            {
+                form.Show();
+                Field<ComboBox>(form, "comboBoxType").Text = "Expense Analisys";
+                Click(form, "btnCreate_Click");
+                Chart chart = Field<Chart>(form, "chart1");
+                Assert.Equal(new[] { "[75.00 %]", "[25.00 %]" }, chart.Series[0].Points.Select(p => p.Label));
+                Bitmap image = Draw(chart);
+                Assert.InRange(Pixels(image, First) / (double)Pixels(image, Second), 2.7, 3.3);
             }
         }
 

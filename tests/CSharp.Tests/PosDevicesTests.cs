@@ -97,6 +97,25 @@ namespace Tests
         }
 
         [Fact]
+        public void ItemListPrintsEachItemOfTheDepartmentOnTheWideLineThenCuts()
+        {
+            string db = UseNewDatabase(), journal = NewJournal();
+            Sql(db, "INSERT INTO tblDEPARTMENT VALUES ('GROCERY', '-1', 0.00, 0)");
+            Sql(db, "INSERT INTO tblITEM VALUES ('COKE', 2.00, 0, 1, 1.50, '049000000443', NULL, 24, 0, 0)");
+            Sql(db, "INSERT INTO tblITEM VALUES ('CHIPS', 1.00, 0, 1, 0.40, NULL, NULL, 40, 0, 0)");
+
+            Call("ClassOposPrinter", "Initialize");
+            Call("ClassOposPrinter", "PrintItems", "1", "GROCERY");
+            Call("ClassOposPrinter", "CutPaper");
+            Call("ClassOposPrinter", "Dispose");
+
+            string text = File.ReadAllText(journal);
+            Assert.Contains("\nITEM REPORT\nDEPARTMENT: GROCERY\n\n", text);
+            Assert.Matches(@"\nCHIPS {20}    40 +1\.00 60\.00 %\nCOKE {21}    24 +2\.00 25\.00 %\n" + Environment.MachineName + "\n---- cut ----\n$", text);
+            Assert.All(text.Split('\n'), line => Assert.True(line.Length <= 56));
+        }
+
+        [Fact]
         public void ClosingAShiftPrintsItsReportWithTheShiftsTotals()
         {
             string db = UseNewDatabase(), journal = NewJournal();
