@@ -1,0 +1,105 @@
+// The back office's start and item jobs (006, issue 12) through its own forms on a fresh galnotia database.
+using System;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using Xunit;
+using static Tests.BackOfficeReportTests;
+
+namespace Tests
+{
+    [Collection("GALNOTIA")]
+    public class BackOfficeTests
+    {
+        static string NewDatabase()
+        {
+            string db = TestDatabase.Create("001_GALNOTIA/src/Database/galnotia.sql");
+            VELMERIX.Program.DB_LOCATION = "Server=" + TestDatabase.Server + ";database=" + db;
+            return db;
+        }
+
+        static void Call(object form, string method, params object[] args) =>
+            form.GetType().GetMethod(method, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, args);
+
+        [Fact]
+        public void StartReadsTheSavedLocationAndTheCompany()
+        {
+            string db = NewDatabase();
+            Sql(db, "UPDATE tblCONFIG SET VALUE = 'CORNER GAS' WHERE TYPE = 'COMPANY_NAME'");
+            VELMERIX.Program.DB_LOCATION = null;
+            // The data folder's file, at the folder path the reader opens under MONO_IOMAP=all and under the
+            // plain name File.Exists looks for (File.Move keeps the name as given).
+            string line = "Server=" + TestDatabase.Server + ";database=" + db + Environment.NewLine, temp = Path.GetTempFileName();
+            Directory.CreateDirectory("C:/GALNOTIA/Data");
+            File.WriteAllText("C:/GALNOTIA/Data/CXP-SERVER.dat", line);
+            File.WriteAllText(temp, line);
+            File.Move(temp, "C:\\GALNOTIA\\Data\\CXP-SERVER.dat");
+            try
+            {
+                using (var start = new VELMERIX.FormStart())
+                {
+                    start.Show();
+                    Assert.Equal("CORNER GAS", RXPPM.LICENSED_ENTITY);
+                    Assert.Equal(1, RXPPM.NUM_LICENSE);
+                }
+            }
+            finally
+            {
+                File.Delete("C:/GALNOTIA/Data/CXP-SERVER.dat");
+                File.Delete("C:\\GALNOTIA\\Data\\CXP-SERVER.dat");
+            }
+        }
+
+        [Fact]
+        public void FuelPricesSavedAreReadBack()
+        {
+            string db = NewDatabase();
+            using (var form = new VELMERIX.FormFuelPrice("11"))
+            {
+                form.Show();
+                Get<Label>(form, "lblPriceUnleaded").Text = "3.199";
+                Call(form, "SaveFuelPrices");
+            }
+            using (var form = new VELMERIX.FormFuelPrice("11"))
+            {
+                form.Show();
+                Assert.Equal("3.199", Get<Label>(form, "lblPriceUnleaded").Text);
+            }
+        }
+
+        [Fact]
+        public void ItemCheckShowsTheScannedItem()
+        {
+            string db = NewDatabase();
+            Sql(db, "INSERT INTO tblDEPARTMENT VALUES ('GROCERY', '', 0, 0)");
+            Sql(db, "INSERT INTO tblITEM VALUES ('CHIPS', 1.50, 0, 1, 0.75, '012345678905', NULL, 10, 0, 0)");
+            using (var form = new VELMERIX.FormItemCheck())
+            {
+                form.Show();
+                foreach (string code in new[] { "012345678905", "999" })
+                {
+                    Get<TextBox>(form, "txtBarcode").Text = code;
+                    Call(form, "txtBarcode_KeyDown", null, new KeyEventArgs(Keys.Enter));
+                    string shown = string.Join("|", new[] { "lblName", "lblPrice", "lblDpmt" }.Select(l => Get<Label>(form, l).Text));
+                    Assert.Equal(code == "999" ? "Item not found.||" : "CHIPS|$1.50|GROCERY", shown);
+                }
+            }
+        }
+
+        [Fact]
+        public void ItemListShowsAnItemPricedZero()
+        {
+            string db = NewDatabase();
+            Sql(db, "INSERT INTO tblDEPARTMENT VALUES ('GROCERY', '', 0, 0)");
+            Sql(db, "INSERT INTO tblITEM VALUES ('CHIPS', 2.00, 0, 1, 1.50, NULL, NULL, 0, 0, 0)");
+            Sql(db, "INSERT INTO tblITEM VALUES ('FREEBIE', 0, 0, 1, 0, NULL, NULL, 0, 0, 0)");
+            using (var form = new VELMERIX.FormItem())
+            {
+                form.Show();
+                var items = Get<ListView>(form, "listViewItem").Items.Cast<ListViewItem>();
+                Assert.Equal(new[] { "CHIPS 25.00 %", "FREEBIE " }, items.Select(i => i.SubItems[1].Text + " " + i.SubItems[4].Text));
+            }
+        }
+    }
+}
