@@ -874,7 +874,7 @@ namespace VELMERIX
                 items[i2].SubItems.Add(foundItem[i2]["NAME"].ToString());
                 items[i2].SubItems.Add(foundItem[i2]["PRICE"].ToString());
                 items[i2].SubItems.Add(foundItem[i2]["FORPRICE"].ToString());               
-                items[i2].SubItems.Add(((Convert.ToDecimal(foundItem[i2]["PRICE"]) - Convert.ToDecimal(foundItem[i2]["COST"])) / Convert.ToDecimal(foundItem[i2]["PRICE"])).ToString("P"));
+                items[i2].SubItems.Add(Convert.ToDecimal(foundItem[i2]["PRICE"]) == 0 ? "" : ((Convert.ToDecimal(foundItem[i2]["PRICE"]) - Convert.ToDecimal(foundItem[i2]["COST"])) / Convert.ToDecimal(foundItem[i2]["PRICE"])).ToString("P"));
                 listViewItem.Items.Add(items[i2]);
             }
 
@@ -1050,7 +1050,7 @@ namespace VELMERIX
                     departmentNumber = ClassUtility.GetDataValue(myString);
                     if (departmentNumber == null)
                     {
-                        myString = "SELECT TOP(1) DPMTNUM FROM tblITEM WHERE BARCODE LIKE '" + BARCODE.Remove(4) + "%'";
+                        myString = "SELECT TOP(1) DPMTNUM FROM tblITEM WHERE BARCODE LIKE '" + BARCODE.Trim('\'').Remove(4) + "%'";
                         departmentNumber = ClassUtility.GetDataValue(myString);
                         if (departmentNumber == null)
                         {

@@ -82,8 +82,8 @@ namespace VELMERIX
                 BARCODE = txtBarcode.Text;
                 // A scan counts as complete only once the CR/LF that the scanner sends after the
                 // code has reached the box. txtBarcode is multiline, which keeps that Enter in the
-                // text instead of dropping it.
-                if (BARCODE.EndsWith("\r\n"))
+                // text instead of dropping it (as "\n" alone under Mono).
+                if (BARCODE.EndsWith("\n"))
                 {
                     txtBarcode.Clear();
                     // The box is cleared before the price change runs, so anything scanned during
@@ -202,7 +202,7 @@ namespace VELMERIX
 
             // The item name is stored in upper case.
             FormKeyboard k = new FormKeyboard("Enter item name.", 25); k.ShowDialog();
-            txtItem.Text = k.GetValue().ToUpper();
+            txtItem.Text = k.GetValue()?.ToUpper();
 
             /* When user inputs item name. */
             if (txtItem.Text != null)
