@@ -7,6 +7,10 @@ using System.IO;
 using System.Linq;
 using System.Text.RegularExpressions;
 
+// Tests read the machine setting through the process-wide RXPPM_CONF, which a test may point elsewhere
+// for a while: the test classes run one after another.
+[assembly: Xunit.CollectionBehavior(DisableTestParallelization = true)]
+
 namespace Tests
 {
     public static class TestDatabase
