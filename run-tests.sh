@@ -3,7 +3,10 @@
 # started first and stopped after. Usage: bash run-tests.sh
 set -euo pipefail
 cd "$(dirname "$0")"
-export LANG=en_US.UTF-8 MONO_IOMAP=all
+# Windows paths such as C:\GALNOTIA\Data\X.dat stay as written: under Mono (no MONO_IOMAP) each is a file of
+# that literal name in the current folder, so every program started from one data folder finds the others' files.
+export LANG=en_US.UTF-8
+unset MONO_IOMAP
 dotnet build All.slnx -v q -nologo
 pids=()
 cleanup() { for p in "${pids[@]}"; do kill "$p" 2>/dev/null || true; done; wait 2>/dev/null || true; }
@@ -31,4 +34,4 @@ command -v cupsd >/dev/null && lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cu
 # PPCSignedByCA2 with its private key in Mono's LocalMachine\My, as 003 installs it (Mono's X509Store.Add
 # keeps no key; its certmgr does): the POS's payment channel (PaymentTests) takes its client certificate there
 certmgr -add -c -m -p CERT-PASSWORD-PLACEHOLDER My out/PPCSignedByCA2.pfx >/dev/null
-xvfb-run -a dotnet test All.slnx --no-build
+xvfb-run -a dotnet test All.slnx --no-build -m:1

@@ -47,7 +47,6 @@ namespace Microsoft.PointOfService
             CheckEnabled();
             try
             {
-                // Read through a FileStream, which follows MONO_IOMAP for a path like c:\GALNOTIA\...
                 using (System.IO.Stream file = System.IO.File.OpenRead(fileName))
                 using (Image image = Image.FromStream(file)) { }
             }

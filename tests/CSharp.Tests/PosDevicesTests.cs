@@ -51,8 +51,7 @@ namespace Tests
         {
             string db = UseNewDatabase(), journal = NewJournal();
             // The shipped blank logo in the data folder the POS reads it from.
-            Directory.CreateDirectory("c:/GALNOTIA/Data/Image/Logo");
-            File.Copy(Path.Combine(TestDatabase.Root, "001_GALNOTIA/src/Data/Image/Logo/logo.bmp"), "c:/GALNOTIA/Data/Image/Logo/logo.bmp", true);
+            File.Copy(Path.Combine(TestDatabase.Root, "001_GALNOTIA/src/Data/Image/Logo/logo.bmp"), "c:\\GALNOTIA\\Data\\Image\\Logo\\logo.bmp", true);
             Sql(db, "UPDATE tblCONFIG SET VALUE = 'logo.bmp' WHERE TYPE = 'LOGO_FILE'");
             Sql(db, "UPDATE tblRECEIPTLINE SET MESSAGE = 'THANK YOU' WHERE LINENAME = 'F1'");
             DateTime time = new DateTime(2026, 12, 15, 9, 30, 0);
