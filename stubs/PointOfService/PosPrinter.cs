@@ -54,7 +54,7 @@ namespace Microsoft.PointOfService
             {
                 throw new PosControlException("Bitmap " + fileName + " cannot be read: " + e.Message);
             }
-            bitmaps[bitmapNumber] = System.IO.Path.GetFileName(fileName);
+            bitmaps[bitmapNumber] = fileName.Substring(fileName.LastIndexOfAny(new[] { '\\', '/' }) + 1);
         }
 
         /// <summary>Between Transaction and Normal the output is held and printed at once.</summary>
