@@ -4,6 +4,7 @@
 using System;
 using System.Collections.Generic;
 using System.Drawing;
+using System.Drawing.Printing;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -14,7 +15,6 @@ using Xunit;
 
 namespace Tests
 {
-    [Collection("GALNOTIA")]
     public class ChartTests
     {
         static T Field<T>(object form, string name) =>
@@ -95,6 +95,8 @@ namespace Tests
         {
             PosDevicesTests.UseNewDatabase();
             string pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF");
+            // Without a default printer the POS stops at its error MessageBox: fail here instead.
+            Assert.Contains(PrinterSettings.InstalledPrinters.Cast<string>(), p => new PrinterSettings { PrinterName = p }.IsDefaultPrinter);
             DateTime before = DateTime.Now.AddSeconds(-1);
             using (var form = new GALNOTIA.FormChartSalesByHour())
             {
