@@ -103,9 +103,10 @@ namespace Tests
                 form.Show();
                 Click(form, "btnPrint_Click");
             }
-            for (int i = 0; i < 60 && !(Directory.Exists(pdfs) && Directory.GetFiles(pdfs, "*.pdf").Any(f => File.GetLastWriteTime(f) >= before)); i++)
+            Func<string, bool> printed = f => File.GetLastWriteTime(f) >= before && new FileInfo(f).Length > 1000;
+            for (int i = 0; i < 60 && !(Directory.Exists(pdfs) && Directory.GetFiles(pdfs, "*.pdf").Any(printed)); i++)
                 Thread.Sleep(500);
-            Assert.Contains(Directory.GetFiles(pdfs, "*.pdf"), f => File.GetLastWriteTime(f) >= before && new FileInfo(f).Length > 1000);
+            Assert.Contains(Directory.GetFiles(pdfs, "*.pdf"), f => printed(f));
         }
     }
 }
