@@ -4,6 +4,7 @@
 using System;
 using System.Collections.Generic;
 using System.Drawing;
+using System.Drawing.Printing;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -14,7 +15,6 @@ using Xunit;
 
 namespace Tests
 {
-    [Collection("GALNOTIA")]
     public class ChartTests
     {
         static T Field<T>(object form, string name) =>
@@ -95,15 +95,18 @@ namespace Tests
         {
             PosDevicesTests.UseNewDatabase();
             string pdfs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF");
+            // Without a default printer the POS stops at its error MessageBox: fail here instead.
+            Assert.Contains(PrinterSettings.InstalledPrinters.Cast<string>(), p => new PrinterSettings { PrinterName = p }.IsDefaultPrinter);
             DateTime before = DateTime.Now.AddSeconds(-1);
             using (var form = new GALNOTIA.FormChartSalesByHour())
             {
                 form.Show();
                 Click(form, "btnPrint_Click");
             }
-            for (int i = 0; i < 60 && !(Directory.Exists(pdfs) && Directory.GetFiles(pdfs, "*.pdf").Any(f => File.GetLastWriteTime(f) >= before)); i++)
+            Func<string, bool> printed = f => File.GetLastWriteTime(f) >= before && new FileInfo(f).Length > 1000;
+            for (int i = 0; i < 60 && !(Directory.Exists(pdfs) && Directory.GetFiles(pdfs, "*.pdf").Any(printed)); i++)
                 Thread.Sleep(500);
-            Assert.Contains(Directory.GetFiles(pdfs, "*.pdf"), f => File.GetLastWriteTime(f) >= before && new FileInfo(f).Length > 1000);
+            Assert.Contains(Directory.GetFiles(pdfs, "*.pdf"), f => printed(f));
         }
     }
 }
