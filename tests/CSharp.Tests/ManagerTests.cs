@@ -17,6 +17,7 @@ namespace Tests
     {
         static readonly Assembly Pos = typeof(FormManager).Assembly;
         public static readonly List<string> Messages = new List<string>();
+        static readonly HashSet<Form> Known = new HashSet<Form>();
 
         /// <summary>A fresh galnotia database that the POS's DBClass uses from now on; the receipt printer
         /// writes to a fresh journal.</summary>
@@ -68,15 +69,16 @@ namespace Tests
         public static void Click(Form form, string control, params object[] answers)
         {
             var queue = new Queue<object>(answers);
-            var seen = new HashSet<Form>(Application.OpenForms.Cast<Form>());
+            Known.UnionWith(Application.OpenForms.Cast<Form>());
             var timer = new Timer { Interval = 100 };
             timer.Tick += (s, e) =>
             {
                 foreach (Form f in Application.OpenForms.Cast<Form>().ToArray())
                 {
-                    if (seen.Contains(f) || !f.Visible) continue;
-                    seen.Add(f);
                     var text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
+                    // A dialog that a nested click opened is left to that click's answers.
+                    if (Known.Contains(f) || !f.Visible || (text == null && queue.Count == 0)) continue;
+                    Known.Add(f);
                     if (text != null)
                     {
                         Messages.Add((string)text.GetValue(f));

@@ -1,0 +1,177 @@
+// The POS Environment window and the forms it opens (issue 11), driven through their buttons on a fresh
+// galnotia database; mails are read from the SMTP stand-in's folder (MIVITIA_MAIL_DIR, run-tests.sh).
+using System;
+using System.IO;
+using System.Linq;
+using System.Threading;
+using System.Windows.Forms;
+using GALNOTIA;
+using Xunit;
+
+namespace Tests
+{
+    [Collection("GALNOTIA")]
+    public class EnvironmentTests
+    {
+        [Fact]
+        public void DepartmentsAreAddedUpdatedAndDeletedUnderUniqueNames()
+        {
+            string db = Ui.NewDatabase();
+            using (var form = Ui.Show(new FormDpmt()))
+            {
+                Ui.Get<TextBox>(form, "txtName").Text = "dairy";
+                Ui.Get<TextBox>(form, "txtTaxRate").Text = "2.5";
+                Ui.Get<CheckBox>(form, "checkBoxEbt").Checked = true;
+                Ui.Click(form, "btnAdd");
+                Ui.Get<TextBox>(form, "txtName").Text = "Dairy";
+                Ui.Click(form, "btnAdd");
+                Assert.Equal(new[] { "Department name already exists." }, Ui.Messages);
+                Assert.Equal(1, Ui.Int(db, "SELECT COUNT(DPMTNUM) FROM tblDEPARTMENT"));
+                Assert.Equal(1, Ui.Int(db, "SELECT EBT FROM tblDEPARTMENT WHERE DPMTNAME = 'DAIRY' AND TAXRATE = 2.5"));
+
+                Ui.Select(form, "listViewDpmt", 0);
+                Ui.Get<TextBox>(form, "txtTaxRate").Text = "7";
+                Ui.Click(form, "btnUpdate");
+                Assert.Equal(7m, Ui.Dec(db, "SELECT TAXRATE FROM tblDEPARTMENT WHERE DPMTNAME = 'DAIRY'"));
+                Ui.Select(form, "listViewDpmt", 0);
+                Ui.Click(form, "btnDelete");
+                Assert.Equal(0, Ui.Int(db, "SELECT COUNT(DPMTNUM) FROM tblDEPARTMENT"));
+            }
+        }
+
+        [Fact]
+        public void ReasonsAreAddedOnceAndDeleted()
+        {
+            string db = Ui.NewDatabase();
+            using (var form = Ui.Show(new FormReasonSetup()))
+            {
+                foreach (string reason in new[] { "damaged", "DAMAGED", "wrong item" })
+                {
+                    Ui.Get<TextBox>(form, "txtReason").Text = reason;
+                    Ui.Click(form, "btnAdd");
+                }
+                Assert.Equal(new[] { "Reason already exists." }, Ui.Messages);
+                Ui.Get<ListBox>(form, "listBoxReason").SelectedIndex = 0;
+                Ui.Click(form, "btnDelete");
+            }
+            Assert.Equal("WRONG ITEM", Ui.Sql(db, "SELECT REASON FROM tblREASON"));
+            Assert.Equal(1, Ui.Int(db, "SELECT COUNT(REASON) FROM tblREASON"));
+        }
+
+        [Fact]
+        public void FuelAccountListsItsChargesWithTheirTotal()
+        {
+            string db = Ui.NewDatabase();
+            Ui.Sql(db, "INSERT INTO tblPAYMENT VALUES ('12/14/2026 10:15:00 AM', 'ST1', 7, 'FUELACCT', 40.00, NULL, NULL, NULL, 'ACME', NULL, 0, 0, 0)");
+            Ui.Sql(db, "INSERT INTO tblPAYMENT VALUES ('12/15/2026 7:45:00 AM', 'ST1', 9, 'FUELACCT', 55.50, NULL, NULL, NULL, 'ACME', NULL, 0, 0, 0)");
+            Ui.Sql(db, "INSERT INTO tblPAYMENT VALUES ('12/15/2026 7:45:00 AM', 'ST1', 9, 'CASH', 5.00, NULL, NULL, NULL, NULL, NULL, 0, 0, 0)");
+            using (var form = Ui.Show(new FormFuelAccountSetup()))
+            {
+                Ui.Get<TextBox>(form, "txtName").Text = "acme";
+                Ui.Click(form, "btnAdd");
+                Ui.Get<ListBox>(form, "listBoxAccount").SelectedIndex = 0;
+                Application.DoEvents();
+                var charges = Ui.Get<ListView>(form, "listViewCharge").Items;
+                Assert.Equal(new[] { "7", "9" }, charges.Cast<ListViewItem>().Select(i => i.SubItems[1].Text));
+                Assert.Equal("55.50", charges[1].SubItems[2].Text);
+                Assert.Equal("Total: 95.50", Ui.Get<Label>(form, "labelTotal").Text);
+            }
+            Assert.Equal("ACME", Ui.Sql(db, "SELECT NAME FROM tblFUELACCOUNT"));
+        }
+
+        [Fact]
+        public void MessageManagerSavesTheSelectedReceiptLine()
+        {
+            string db = Ui.NewDatabase();
+            using (var form = Ui.Show(new FormMessageManager()))
+            {
+                Assert.Equal("F1", Ui.Get<ListView>(form, "listViewLines").Items[6].Text);
+                Ui.Select(form, "listViewLines", 6);
+                Ui.Get<TextBox>(form, "txtMessage").Text = "THANK YOU";
+                Ui.Click(form, "btnSave");
+            }
+            Assert.Equal("THANK YOU", Ui.Sql(db, "SELECT MESSAGE FROM tblRECEIPTLINE WHERE LINENAME = 'F1'"));
+        }
+
+        /// <summary>Points the mail settings at the configured server of Environment > Apply.</summary>
+        static DateTime MailSettings(string db)
+        {
+            Ui.Sql(db, "UPDATE tblCONFIG SET VALUE = 'smtp.live.com' WHERE TYPE = 'SMTP'");
+            Ui.Sql(db, "UPDATE tblCONFIG SET VALUE = '587' WHERE TYPE = 'SMTP_PORT'");
+            Ui.Sql(db, "UPDATE tblCONFIG SET VALUE = 'true' WHERE TYPE = 'ENABLE_SSL'");
+            Ui.Sql(db, "UPDATE tblCONFIG SET VALUE = 'shop@example.com' WHERE TYPE = 'REPORT_MAIL_ADDRESS'");
+            Ui.Sql(db, "UPDATE tblCONFIG SET VALUE = 'TEST SHOP' WHERE TYPE = 'COMPANY_NAME'");
+            return DateTime.Now.AddSeconds(-1);
+        }
+
+        /// <summary>The mail that lands in the SMTP stand-in for this recipient (sent asynchronously).</summary>
+        static string Mail(DateTime since, string to, string text)
+        {
+            string dir = Environment.GetEnvironmentVariable("MIVITIA_MAIL_DIR");
+            for (int i = 0; i < 100; i++)
+            {
+                string mail = Directory.GetFiles(dir, "*.eml").Where(f => File.GetLastWriteTime(f) >= since).Select(File.ReadAllText)
+                    .FirstOrDefault(m => m.Contains("X-Envelope-To: " + to) && m.Contains(text));
+                if (mail != null) return mail;
+                Application.DoEvents();
+                Thread.Sleep(100);
+            }
+            return "";
+        }
+
+        [Fact]
+        public void FuelPriceFromEnvironmentStoresThePriceAndMailsIt()
+        {
+            string db = Ui.NewDatabase();
+            DateTime since = MailSettings(db);
+            Action<Form> fuelPrice = f =>
+            {
+                Ui.Click(f, "lblPriceUnleaded_Click", "3.199");
+                Ui.Click(f, "btnClose");
+            };
+            using (var form = Ui.Show(new FormEnvironment()))
+                Ui.Click(form, "btnGeneralFuelPrice", fuelPrice);
+            Assert.Equal("3.199", Ui.Sql(db, "SELECT VALUE FROM tblCONFIG WHERE TYPE = 'UNLEADED'"));
+            string mail = Mail(since, "shop@example.com", "Unleaded: $     3.199");
+            Assert.Contains("X-TLS: yes", mail);
+            Assert.Contains("Sent by: Manager", mail);
+        }
+
+        [Fact]
+        public void GiftCardMailGoesToTheCardHolder()
+        {
+            string db = Ui.NewDatabase();
+            DateTime since = MailSettings(db);
+            Ui.Sql(db, "INSERT INTO tblGIFT VALUES ('9999000000000001', 25.00, 'holder@example.com')");
+            Action<Form> write = f =>
+            {
+                Assert.Equal("To: holder@example.com", Ui.Get<Label>(f, "labelTo").Text);
+                Ui.Get<TextBox>(f, "txtBody").Text = "25.00 left on your card";
+                Ui.Click(f, "btnSend");
+            };
+            using (var form = Ui.Show(new FormGiftCard()))
+            {
+                Ui.Select(form, "listViewCards", 0);
+                Ui.Click(form, "btnSendMail", write);
+            }
+            Assert.Contains("Subject: Message From TEST SHOP", Mail(since, "holder@example.com", "25.00 left on your card"));
+        }
+
+        [Fact]
+        public void ItemAndExpenseListsTakeAPriceOfZeroAndAStoredDate()
+        {
+            string db = Ui.NewDatabase();
+            Ui.Sql(db, "INSERT INTO tblDEPARTMENT VALUES ('GROCERY', '-1', 8.25, 0)");
+            Ui.Sql(db, "INSERT INTO tblITEM VALUES ('FREE BAG', 0, 0, 1, 0, '99999999', NULL, 5, 5, 0)");
+            using (var form = Ui.Show(new FormItem()))
+                Assert.Equal("", Ui.Get<ListView>(form, "listViewItem").Items[0].SubItems[4].Text);
+            Ui.Sql(db, "INSERT INTO tblEXPENSE VALUES ('EXPENSES', 'RENT', 'RENT', @p0, 900, 'CHECK', 'ST1', 'No', NULL, NULL, NULL)", DateTime.Today.AddDays(-DateTime.Today.Day + 1).ToString("d"));
+            using (var form = Ui.Show(new FormExpense()))
+            {
+                Ui.Select(form, "listViewExpense", 0);
+                Ui.Click(form, "listViewExpense_Click");
+                Assert.Equal(DateTime.Today.AddDays(-DateTime.Today.Day + 1), Ui.Get<DateTimePicker>(form, "dateTimePicker1").Value);
+            }
+        }
+    }
+}
