@@ -3,7 +3,10 @@
 # started first and stopped after. Usage: bash run-tests.sh
 set -euo pipefail
 cd "$(dirname "$0")"
-export LANG=en_US.UTF-8 MONO_IOMAP=all
+# Windows paths such as C:\GALNOTIA\Data\X.dat stay as written: under Mono (no MONO_IOMAP) each is a file of
+# that literal name in the current folder, so every program started from one data folder finds the others' files.
+export LANG=en_US.UTF-8
+unset MONO_IOMAP
 dotnet build All.slnx -v q -nologo
 pids=()
 cleanup() { for p in "${pids[@]}"; do kill "$p" 2>/dev/null || true; done; wait 2>/dev/null || true; }
@@ -22,4 +25,13 @@ for _ in $(seq 60); do (echo > /dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sl
 # SMTP stand-in (stubs/Smtp; machine setting: stubs/Smtp/setup.sh): each mail lands as a file in MIVITIA_MAIL_DIR
 export MIVITIA_MAIL_DIR="$(mktemp -d)"
 OPENSSL_CONF=stubs/Smtp/openssl.cnf dotnet stubs/Smtp/bin/Smtp.dll --mail "$MIVITIA_MAIL_DIR" & pids+=($!)
-xvfb-run -a dotnet test All.slnx --no-build
+# CUPS with cups-pdf as the default printer (the chart print test looks for its PDF in ~/PDF)
+if command -v cupsd >/dev/null && ! lpstat -r 2>/dev/null | grep -q "is running"; then
+  cupsd -f & pids+=($!)
+  for i in $(seq 20); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.5; done
+fi
+command -v cupsd >/dev/null && lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null && lpadmin -d PDF || echo "no PDF printer: the chart print test fails"
+# PPCSignedByCA2 with its private key in Mono's LocalMachine\My, as 003 installs it (Mono's X509Store.Add
+# keeps no key; its certmgr does): the POS's payment channel (PaymentTests) takes its client certificate there
+certmgr -add -c -m -p CERT-PASSWORD-PLACEHOLDER My out/PPCSignedByCA2.pfx >/dev/null
+xvfb-run -a dotnet test All.slnx --no-build -m:1

@@ -7,7 +7,6 @@ using System.Drawing;
 using System.Windows.Forms;
 using GALNOTIA;
 using MiviTia_Installer;
-using GALNOTIA;
 
 namespace VELMERIX
 {

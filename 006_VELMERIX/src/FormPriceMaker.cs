@@ -5,7 +5,6 @@ using System.Data;
 using System.Windows.Forms;
 using GALNOTIA;
 using MiviTia_Installer;
-using GALNOTIA;
 
 namespace VELMERIX
 {
@@ -83,8 +82,8 @@ namespace VELMERIX
                 BARCODE = txtBarcode.Text;
                 // A scan counts as complete only once the CR/LF that the scanner sends after the
                 // code has reached the box. txtBarcode is multiline, which keeps that Enter in the
-                // text instead of dropping it.
-                if (BARCODE.EndsWith("\r\n"))
+                // text instead of dropping it (as "\n" alone under Mono).
+                if (BARCODE.EndsWith("\n"))
                 {
                     txtBarcode.Clear();
                     // The box is cleared before the price change runs, so anything scanned during

@@ -47,13 +47,14 @@ namespace Microsoft.PointOfService
             CheckEnabled();
             try
             {
-                using (Image image = Image.FromFile(fileName)) { }
+                using (System.IO.Stream file = System.IO.File.OpenRead(fileName))
+                using (Image image = Image.FromStream(file)) { }
             }
             catch (System.Exception e)
             {
                 throw new PosControlException("Bitmap " + fileName + " cannot be read: " + e.Message);
             }
-            bitmaps[bitmapNumber] = System.IO.Path.GetFileName(fileName);
+            bitmaps[bitmapNumber] = fileName.Substring(fileName.LastIndexOfAny(new[] { '\\', '/' }) + 1);
         }
 
         /// <summary>Between Transaction and Normal the output is held and printed at once.</summary>

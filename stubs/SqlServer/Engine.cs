@@ -30,6 +30,7 @@ namespace SqlServerStandIn
         SqliteConnection con;
         string db;
         bool noCount;
+        public string LastError;
         static readonly CultureInfo Inv = CultureInfo.InvariantCulture;
 
         public void Dispose() => con?.Dispose();
@@ -92,6 +93,7 @@ namespace SqlServerStandIn
                 catch (Exception e)
                 {
                     var err = e as SqlError ?? new SqlError(50000, e.Message);
+                    LastError = err.Message;
                     w.Error(err.Number, 16, err.Message, 1);
                     if (rpc) { w.ReturnStatus(-6); w.Done(2, 0, 0, 0xFE); } else w.Done(2, 0, 0);
                     return;
@@ -529,8 +531,9 @@ namespace SqlServerStandIn
                 if (rc != raw.SQLITE_DONE) throw Fail(h);
                 if (n == 0 || w == null) return raw.sqlite3_changes(h);
                 var cols = new List<Column>();
-                for (int c = 0; c < n; c++)
-                    cols.Add(ColumnFor(raw.sqlite3_column_name(st, c).utf8_to_string(), raw.sqlite3_column_decltype(st, c).utf8_to_string(), rows, c));
+                for (int c = 0; c < n; c++)   // an expression without alias has no name
+                    cols.Add(ColumnFor(Regex.Replace(raw.sqlite3_column_name(st, c).utf8_to_string(), @"^.*[ (].*$", ""),
+                        raw.sqlite3_column_decltype(st, c).utf8_to_string(), rows, c));
                 w.ColMetadata(cols);
                 foreach (var row in rows)
                 {
