@@ -6,11 +6,6 @@ using System.IO;
 using System.Reflection;
 using Xunit;
 
-// The POS keeps its database location, connection and devices in statics (Program.DB_LOCATION, DBClass,
-// ClassOposPrinter), and its error paths stop at a MessageBox: test classes that reach it must not run side
-// by side, so no test class runs in parallel with another.
-[assembly: CollectionBehavior(DisableTestParallelization = true)]
-
 namespace Tests
 {
     public class PosDevicesTests
