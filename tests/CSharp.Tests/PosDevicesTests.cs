@@ -114,6 +114,26 @@ namespace Tests
         }
 
         [Fact]
+        public void SettlementReportCountsAndListsTheDaysCardBatch()
+        {
+            string db = UseNewDatabase(), journal = NewJournal();
+            DateTime open = new DateTime(2026, 12, 14, 6, 0, 0);
+            Sql(db, "INSERT INTO tblBATCH VALUES (5551, 'VISA', '4242', 10.00, 'A1B2', @p0, 'CAPTURED', 'vm')", open.AddHours(2));
+            Sql(db, "INSERT INTO tblBATCH VALUES (5552, 'AMEX', '0005', 3.00, 'C3D4', @p0, 'VOIDED', 'vm')", open.AddHours(3));
+            Sql(db, "INSERT INTO tblBATCH VALUES (5550, 'VISA', '1111', 7.00, 'OLD1', @p0, 'CAPTURED', 'vm')", open.AddHours(-1));
+
+            Call("ClassOposPrinter", "Initialize");
+            Call("ClassOposPrinter", "PrintSettlementReport", open.ToString("G"), open.AddDays(1).ToString("G"));
+            Call("ClassOposPrinter", "Dispose");
+
+            string text = File.ReadAllText(journal);
+            Assert.Contains("[bold][wide]SETTLEMENT REPORT\n", text);
+            Assert.Matches(@"\nTOTAL :      2 +13\.00\d*\nVOID  :      1 +3\.00\d*\nREFUND:      0 +0?\.?0*\n", text);
+            Assert.Matches(@"\.\.4242      VISA\n  CAPTURED  A1B2 +10\.00\d*\n.*\.\.0005      AMEX\n  VOIDED    C3D4 +3\.00\d*\n", text);
+            Assert.DoesNotContain("1111", text);
+        }
+
+        [Fact]
         public void ClosingAShiftPrintsItsReportWithTheShiftsTotals()
         {
             string db = UseNewDatabase(), journal = NewJournal();
