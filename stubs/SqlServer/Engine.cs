@@ -239,11 +239,11 @@ namespace SqlServerStandIn
             return (cmd, cmd == 0 ? -1 : n);
         }
 
+        // A Windows path such as C:\GALNOTIA\Data\Backup\x.bak names a file of that literal name in the data
+        // folder, as Mono names it for the programs started there (so they find the backups this writes).
         static string MapPath(string p)
         {
-            if (p.Length > 1 && p[1] == ':') p = p.Substring(2);
-            if (!p.StartsWith("/") || p.Contains('\\')) p = Path.Combine(Program.DataDir, p.Replace('\\', '/').TrimStart('/'));
-            return p;
+            return p.StartsWith("/") && !p.Contains('\\') ? p : Path.Combine(Program.DataDir, p);
         }
 
         (int, long) Database(string verb, string name, string disk)
