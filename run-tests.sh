@@ -21,7 +21,7 @@ fi
 pw=$(sed -n 's/^DB_PASSWORD=//p' "$conf")
 sqldata=$(mktemp -d)
 dotnet stubs/SqlServer/bin/SqlServer.dll --data "$sqldata" --login "sa:$pw" --login "cxp:$pw" & pids+=($!)
-for _ in $(seq 60); do (echo > /dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.5; done
+for _ in $(seq 60); do (echo > /dev/tcp/127.0.0.1/49433) 2>/dev/null && break; sleep 0.5; done
 # SMTP stand-in (stubs/Smtp; machine setting: stubs/Smtp/setup.sh): each mail lands as a file in MIVITIA_MAIL_DIR
 export MIVITIA_MAIL_DIR="$(mktemp -d)"
 OPENSSL_CONF=stubs/Smtp/openssl.cnf dotnet stubs/Smtp/bin/Smtp.dll --mail "$MIVITIA_MAIL_DIR" & pids+=($!)

@@ -1,7 +1,8 @@
-// Stand-in for SQL Server (not the real server): listens on TCP 1433 for TDS clients (Mono's
+// Stand-in for SQL Server (not the real server): listens on TCP 49433 (the named instance's own port, as
+// SQL Express takes one; the default instance's 1433 stays closed) for TDS clients (Mono's
 // System.Data.SqlClient) and answers the SQL Browser (UDP 1434) for the instance SQLEXPRESS.
 // Each database is one SQLite file in the --data folder; the T-SQL is rewritten for SQLite (Engine.cs).
-// Usage: dotnet SqlServer.dll --data DIR --login user:password [--login ...] [--port 1433] [--run script.sql ...]
+// Usage: dotnet SqlServer.dll --data DIR --login user:password [--login ...] [--port 49433] [--run script.sql ...]
 // (--run: runs each T-SQL script on master before serving, e.g. to make the databases from the schema scripts)
 using System.Net;
 using System.Net.Sockets;
@@ -14,7 +15,7 @@ namespace SqlServerStandIn
     {
         public static string DataDir = ".";
         public static readonly Dictionary<string, string> Logins = new(StringComparer.OrdinalIgnoreCase);
-        public static int Port = 1433;
+        public static int Port = 49433;
         static readonly List<string> scripts = new();
 
         static int Main(string[] args)
@@ -72,7 +73,7 @@ namespace SqlServerStandIn
         }
 
         // SQL Browser: a request 0x04 <instance> 0x00 (or 0x02/0x03 for all instances) gets
-        // 0x05 <length> "ServerName;..;InstanceName;SQLEXPRESS;..;tcp;1433;;".
+        // 0x05 <length> "ServerName;..;InstanceName;SQLEXPRESS;..;tcp;<port>;;".
         static void Browse(UdpClient udp)
         {
             while (true)

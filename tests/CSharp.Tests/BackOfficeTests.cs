@@ -28,13 +28,8 @@ namespace Tests
             string db = NewDatabase();
             Sql(db, "UPDATE tblCONFIG SET VALUE = 'CORNER GAS' WHERE TYPE = 'COMPANY_NAME'");
             VELMERIX.Program.DB_LOCATION = null;
-            // The data folder's file, at the folder path the reader opens under MONO_IOMAP=all and under the
-            // plain name File.Exists looks for (File.Move keeps the name as given).
-            string line = "Server=" + TestDatabase.Server + ";database=" + db + Environment.NewLine, temp = Path.GetTempFileName();
-            Directory.CreateDirectory("C:/GALNOTIA/Data");
-            File.WriteAllText("C:/GALNOTIA/Data/CXP-SERVER.dat", line);
-            File.WriteAllText(temp, line);
-            File.Move(temp, "C:\\GALNOTIA\\Data\\CXP-SERVER.dat");
+            // The data folder's file: under Mono a file of that literal name in the current folder.
+            File.WriteAllText("C:\\GALNOTIA\\Data\\CXP-SERVER.dat", "Server=" + TestDatabase.Server + ";database=" + db + Environment.NewLine);
             try
             {
                 using (var start = new VELMERIX.FormStart())
@@ -46,7 +41,6 @@ namespace Tests
             }
             finally
             {
-                File.Delete("C:/GALNOTIA/Data/CXP-SERVER.dat");
                 File.Delete("C:\\GALNOTIA\\Data\\CXP-SERVER.dat");
             }
         }
