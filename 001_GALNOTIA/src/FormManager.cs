@@ -236,13 +236,13 @@ namespace GALNOTIA
 
                     // The file name is fixed, so a folder whose backup file has any other name is
                     // reported as not found.
-                    if (File.Exists(sourcePath + "\\galnotia_backup.bak"))
+                    if (File.Exists(Path.Combine(sourcePath, "galnotia_backup.bak")))
                     {
                         try
                         {
                             // The overwrite flag is true, so the existing local backup is replaced
                             // without a further prompt.
-                            File.Copy(sourcePath + "\\galnotia_backup.bak", destinationPath + "\\galnotia_backup.bak", true);
+                            File.Copy(Path.Combine(sourcePath, "galnotia_backup.bak"), destinationPath + "\\galnotia_backup.bak", true);
                             MessageBox.Show("Import completed.", "Import", MessageBoxButtons.OK);
                         }
                         catch
@@ -285,7 +285,7 @@ namespace GALNOTIA
                             {
                                 // Overwrites any backup file with the same name in the chosen
                                 // destination folder.
-                                System.IO.File.Copy(sourcePath + "\\galnotia_backup.bak", destinationPath + "\\galnotia_backup.bak", true);
+                                System.IO.File.Copy(sourcePath + "\\galnotia_backup.bak", Path.Combine(destinationPath, "galnotia_backup.bak"), true);
                                 MessageBox.Show("Export completed.", "Export", MessageBoxButtons.OK);
                             }
                             catch

@@ -240,9 +240,11 @@ namespace SqlServerStandIn
         }
 
         // A Windows path such as C:\GALNOTIA\Data\Backup\x.bak names a file of that literal name in the data
-        // folder, as Mono names it for the programs started there (so they find the backups this writes).
+        // folder, as Mono names it for the programs started there (so they find the backups this writes). A drive
+        // letter is of any case on Windows: it is named in lower case, as the POS looks for c:\GALNOTIA\...\x.bak.
         static string MapPath(string p)
         {
+            if (p.Length > 1 && p[1] == ':') p = char.ToLowerInvariant(p[0]) + p.Substring(1);
             return p.StartsWith("/") && !p.Contains('\\') ? p : Path.Combine(Program.DataDir, p);
         }
 
