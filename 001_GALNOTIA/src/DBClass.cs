@@ -451,26 +451,9 @@ namespace GALNOTIA
         }
         public static bool OpenShift(string empId)
         {
-            string myString = "INSERT INTO tblSHIFT (EMPID, TIMEOPEN, STATION_NAME) VALUES (@empId, @timeOpen, @stationName)";
-            try
-            {
-                SqlCommand cmd = new SqlCommand();
-                cmd.CommandType = CommandType.Text;
-                cmd.CommandText = myString;
-                cmd.Parameters.AddWithValue("@empId", empId ?? "");
-                cmd.Parameters.AddWithValue("@timeOpen", DateTime.Now.ToString("G"));
-                cmd.Parameters.AddWithValue("@stationName", Environment.MachineName);
-                con = getConnection();
-                cmd.Connection = con;
-                cmd.ExecuteNonQuery();
-                con.Close();
-                return true;
-            }
-            catch
-            {
-                DBClass.closeConnection();
-                return false;
-            }
+            return UpdateData("INSERT INTO tblSHIFT (EMPID, TIMEOPEN, STATION_NAME) VALUES (@empId, @timeOpen, @stationName)",
+                new SqlParameter("@empId", empId ?? ""), new SqlParameter("@timeOpen", DateTime.Now.ToString("G")),
+                new SqlParameter("@stationName", Environment.MachineName));
         }
         public static string GetLastDayCloseTime(string targetTime)
         {
@@ -1759,19 +1742,7 @@ namespace GALNOTIA
         }
         public static bool DeleteStation(string stationName)
         {
-            try
-            {
-                SqlCommand cmd = new SqlCommand("DELETE FROM tblSTATION WHERE STATION_NAME = @stationName", getConnection());
-                cmd.Parameters.AddWithValue("@stationName", stationName ?? "");
-                cmd.ExecuteNonQuery();
-                con.Close();
-                return true;
-            }
-            catch
-            {
-                DBClass.closeConnection();
-                return false;
-            }
+            return UpdateData("DELETE FROM tblSTATION WHERE STATION_NAME = @stationName", new SqlParameter("@stationName", stationName ?? ""));
         }
         public static string getStationValue(string station_name, string type)
         {
