@@ -1039,8 +1039,8 @@ namespace GALNOTIA
             dateTimePickerDischarge.Format = DateTimePickerFormat.Custom;
             dateTimePickerTimeStamp.CustomFormat = "ddd, dd MMM yyyy HH:mm:ss tt";
             dateTimePickerDischarge.CustomFormat = "M/d/yyyy h:m:s tt";
-            populateEmployeeId();
             populateWages();
+            populateEmployeeId();
             cBoxMonth.SelectedIndex = DateTime.Now.Month - 1;
             thisYear = DateTime.Now.Year;
             PopulateCBoxYear();

@@ -158,6 +158,17 @@ namespace Tests
         }
 
         [Fact]
+        public void EmployeeUpdateKeepsTheStoredWageOfTheEmployeeShownFirst()
+        {
+            string db = Ui.NewDatabase();
+            Ui.Sql(db, "INSERT INTO tblEMPLOYEE VALUES ('1', 'ANN', 'LEE', 'MANAGER', 'true', 'S', 'C', 'ST', '0', '0', NULL, 'SINGLE', 0, 0, 'YES', 8.00, NULL, NULL, 'WORKING', NULL)");
+            using (var form = Ui.Show(new FormEmployee()))
+                Ui.Click(form, "btnUpdate");
+            Assert.Equal(new[] { "Updated" }, Ui.Messages);
+            Assert.Equal(8m, Ui.Dec(db, "SELECT HOURWAGE FROM tblEMPLOYEE WHERE USERID = '1'"));
+        }
+
+        [Fact]
         public void ItemAndExpenseListsTakeAPriceOfZeroAndAStoredDate()
         {
             string db = Ui.NewDatabase();
