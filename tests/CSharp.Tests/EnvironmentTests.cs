@@ -138,6 +138,44 @@ namespace Tests
         }
 
         [Fact]
+        public void GeneralApplyStoresTheSettingsAndMailsSupportButRefusesANonNumber()
+        {
+            string db = Ui.NewDatabase();
+            DateTime since = MailSettings(db);
+            using (var form = Ui.Show(new FormEnvironment()))
+            {
+                Ui.Get<TextBox>(form, "txtGeneralSocial").Text = "six";
+                Ui.Click(form, "btnGeneralApply");
+                Ui.Get<TextBox>(form, "txtGeneralSocial").Text = "6.2";
+                Ui.Get<TextBox>(form, "txtGeneralCompanyName").Text = "Test Fuel";
+                Ui.Get<TextBox>(form, "txtGeneralAddress").Text = "1 Main St";
+                Ui.Click(form, "btnGeneralApply");
+            }
+            Assert.Equal(new[] { "Invalid number format.", "Apply all changes?", "Updated." }, Ui.Messages);
+            Assert.Equal("Test Fuel", Ui.Sql(db, "SELECT VALUE FROM tblCONFIG WHERE TYPE = 'COMPANY_NAME'"));
+            Assert.Equal("1 Main St", Ui.Sql(db, "SELECT MESSAGE FROM tblRECEIPTLINE WHERE LINENAME = 'H2'"));
+            Assert.Contains("Test Fuel", Mail(since, "support@vendorhost.example", "Environment updated"));
+        }
+
+        [Fact]
+        public void HeaderApplyStoresTheReceiptLinesUnlessOneHasAComma()
+        {
+            string db = Ui.NewDatabase();
+            using (var form = Ui.Show(new FormEnvironment()))
+            {
+                Ui.Get<TabControl>(form, "tabControl").SelectedIndex = 2;
+                Ui.Get<TextBox>(form, "txtHeaderLine_3").Text = "OPEN 24 HOURS";
+                Ui.Get<TextBox>(form, "txtFooterLine_1").Text = "THANK YOU";
+                Ui.Click(form, "btnHeaderApply");
+                Ui.Get<TextBox>(form, "txtFooterLine_1").Text = "THANK YOU, COME AGAIN";
+                Ui.Click(form, "btnHeaderApply");
+            }
+            Assert.Equal(new[] { "Updated.", "User input may not contain comma." }, Ui.Messages);
+            Assert.Equal("OPEN 24 HOURS", Ui.Sql(db, "SELECT MESSAGE FROM tblRECEIPTLINE WHERE LINENAME = 'H3'"));
+            Assert.Equal("THANK YOU", Ui.Sql(db, "SELECT MESSAGE FROM tblRECEIPTLINE WHERE LINENAME = 'F1'"));
+        }
+
+        [Fact]
         public void GiftCardMailGoesToTheCardHolder()
         {
             string db = Ui.NewDatabase();
@@ -166,6 +204,29 @@ namespace Tests
                 Ui.Click(form, "btnUpdate");
             Assert.Equal(new[] { "Updated" }, Ui.Messages);
             Assert.Equal(8m, Ui.Dec(db, "SELECT HOURWAGE FROM tblEMPLOYEE WHERE USERID = '1'"));
+        }
+
+        [Fact]
+        public void DataTransferCopiesThePoolItemsWhoseBarcodeIsNew()
+        {
+            string db = Ui.NewDatabase();
+            // The pool's database name is fixed ("pool" at POOL_LOCATION); only this test makes it.
+            string pool = TestDatabase.Create("001_GALNOTIA/src/Database/pool.sql", "pool");
+            Ui.Sql(pool, "INSERT INTO tblDEPARTMENT VALUES ('SNACKS', '-1', 8.25, 0)");
+            Ui.Sql(pool, "INSERT INTO tblITEM VALUES ('CHIPS', 1.99, 0, 1, 1.1, '028400090858', NULL, 0, 12, 0)");
+            Ui.Sql(pool, "INSERT INTO tblITEM VALUES ('PRETZEL', 2.49, 0, 1, 1.5, '028400090859', '10028400090859', 0, 24, 0)");
+            Ui.Sql(pool, "INSERT INTO tblITEM VALUES ('LOOSE', 1, 0, 1, 0.5, NULL, NULL, 0, 1, 0)");
+            Ui.Sql(db, "INSERT INTO tblDEPARTMENT VALUES ('GROCERY', '-1', 8.25, 0)");
+            Ui.Sql(db, "INSERT INTO tblITEM VALUES ('CHIPS OLD', 1.79, 0, 1, 1, '028400090858', NULL, 5, 12, 0)");
+            using (var form = Ui.Show(new FormDataTransfer()))
+            {
+                Ui.Get<ComboBox>(form, "cboxFrom").SelectedIndex = 0;
+                Ui.Get<ComboBox>(form, "cboxTo").SelectedIndex = 0;
+                Ui.Click(form, "btnTransfer");
+            }
+            Assert.Contains("Transfered: 1", Ui.Messages.Last());
+            Assert.Equal(2, Ui.Int(db, "SELECT COUNT(ID) FROM tblITEM"));
+            Assert.Equal(24, Ui.Int(db, "SELECT CASECOUNT FROM tblITEM WHERE NAME = 'PRETZEL' AND DPMTNUM = 1 AND CASECODE = '10028400090859'"));
         }
 
         [Fact]

@@ -41,12 +41,12 @@ namespace Tests
             "Server=" + Server + ";database=" + database + ";User Id=" + user + ";Password=" + (password ?? Password);
 
         /// <summary>Runs a script such as "001_GALNOTIA/src/Database/galnotia.sql" (batches split on GO)
-        /// with its database renamed to a fresh unique name, and returns that name.</summary>
-        public static string Create(string script)
+        /// with its database renamed to a fresh unique name (or to the given name), and returns that name.</summary>
+        public static string Create(string script, string name = null)
         {
             string text = File.ReadAllText(Path.Combine(Root, script));
             string db = Regex.Match(text, @"CREATE DATABASE (\w+)").Groups[1].Value;
-            string name = db + "_" + Guid.NewGuid().ToString("N").Substring(0, 8);
+            name = name ?? db + "_" + Guid.NewGuid().ToString("N").Substring(0, 8);
             text = Regex.Replace(text, @"\b(CREATE DATABASE|USE) " + db + @"\b", "$1 " + name);
             using (var con = new SqlConnection(ConnectionString("master")))
             {
