@@ -167,11 +167,11 @@ namespace GALNOTIA
                 {
                     sourcePath = fbd.SelectedPath;
 
-                    if (File.Exists(sourcePath + "\\" + "galnotia_backup.bak"))
+                    if (File.Exists(Path.Combine(sourcePath, "galnotia_backup.bak")))
                     {
                         try
                         {
-                            File.Copy(sourcePath + "\\" + "galnotia_backup.bak", importPath + "\\" + "galnotia_backup.bak", true);
+                            File.Copy(Path.Combine(sourcePath, "galnotia_backup.bak"), importPath + "\\" + "galnotia_backup.bak", true);
 
                             done = true;
                             MessageBox.Show("Import completed.", "Import", MessageBoxButtons.OK);

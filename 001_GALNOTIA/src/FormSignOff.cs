@@ -177,8 +177,10 @@ namespace GALNOTIA
                 // and devices are ready.
                 Enabled = false;
 
-                // Centres the button panel on the primary screen. On a 1920x1080 screen the
+                // Covers the primary screen (Mono keeps a maximized borderless window at its
+                // designer size) and centres the button panel on it. On a 1920x1080 screen the
                 // 441x230 panel goes to (739, 425).
+                Bounds = Screen.PrimaryScreen.Bounds;
                 panelMain.Location = new System.Drawing.Point((Screen.PrimaryScreen.Bounds.Width - panelMain.Width) / 2,
                                                                (Screen.PrimaryScreen.Bounds.Height - panelMain.Height) / 2);
 
@@ -560,6 +562,8 @@ namespace GALNOTIA
                 if (DBClass.IsWorkingNow(pad.GetInputValue()))
                 {
                     FormManager manager = new FormManager(pad.GetInputValue());
+                    // Covers the screen under Mono too; its Resize centres the panel.
+                    manager.Bounds = Screen.PrimaryScreen.Bounds;
                     manager.ShowDialog(this);
                     manager.Dispose();
                 }

@@ -65,7 +65,8 @@ namespace Tests
 
         /// <summary>Clicks a button (or calls a handler of the form, e.g. "lblPriceUnleaded_Click"). Each
         /// dialog that opens meanwhile takes the next answer: a number pad gets it typed and Enter, any
-        /// other form is given to an Action&lt;Form&gt; answer, and a message box is noted and answered OK.</summary>
+        /// other form is given to an Action&lt;Form&gt; answer, and a message box is noted and answered OK, or
+        /// with the DialogResult that is next in line.</summary>
         public static void Click(Form form, string control, params object[] answers)
         {
             var queue = new Queue<object>(answers);
@@ -82,7 +83,7 @@ namespace Tests
                     if (text != null)
                     {
                         Messages.Add((string)text.GetValue(f));
-                        f.DialogResult = DialogResult.OK;
+                        f.DialogResult = queue.Count > 0 && queue.Peek() is DialogResult ? (DialogResult)queue.Dequeue() : DialogResult.OK;
                     }
                     else if (f is FormNumberPad)
                     {
@@ -234,19 +235,6 @@ namespace Tests
                 foreach (string button in new[] { "btnIncome", "btnQuarterlyIncome", "btnPayroll", "btnSalesByDay", "btnSalesByHour", "btnTankMonitor" })
                     Ui.Click(form, button, close);
             Assert.Equal(new[] { "FormChartIncome", "FormChartQuarterlyIncome", "FormChartPayroll", "FormChartSalesByDay", "FormChartSalesByHour", "FormTankMonitor" }, opened);
-        }
-
-        [Fact]
-        public void ManagerMenuRecentresItsPanelOnResize()
-        {
-            // Maximizing needs a window manager (none under Xvfb), so the form keeps the size it is given.
-            using (var form = Ui.Show(new FormManager("1")))
-            {
-                form.Size = new System.Drawing.Size(800, 600);
-                Application.DoEvents();
-                var panel = Ui.Get<Panel>(form, "panelMain");
-                Assert.Equal(new System.Drawing.Point((800 - panel.Width) / 2, (600 - panel.Height) / 2), panel.Location);
-            }
         }
     }
 }

@@ -1,5 +1,9 @@
 using System;
 using System.Data.SqlClient;
+using System.Drawing;
+using System.IO;
+using System.Reflection;
+using System.Windows.Forms;
 using GALNOTIA;
 using Xunit;
 
@@ -66,6 +70,72 @@ namespace Tests
             Assert.True(DBClass.IsStationRegistered(Environment.MachineName));
             Assert.Equal(1, Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM tblSTATION")));
             Assert.Equal("100010002", db.Scalar("SELECT PPC_CLIENT_ID FROM tblSTATION WHERE STATION_NAME = @v", Environment.MachineName));
+        }
+
+        /// <summary>The main window as Program starts it on this database, with a working manager '1'; the
+        /// location comes from the data folder's file (under Mono a file of that literal name here).</summary>
+        static FormSignOff Start(string db)
+        {
+            Ui.Sql(db, "INSERT INTO tblEMPLOYEE VALUES ('1', 'ANN', 'LEE', 'MANAGER', 'true', 'S', 'C', 'ST', '0', '0', NULL, 'SINGLE', 0, 0, 'YES', 8.00, NULL, NULL, 'WORKING', NULL)");
+            File.WriteAllText("C:\\GALNOTIA\\Data\\CXP-SERVER.dat", "Server=" + TestDatabase.Server + ";database=" + db + Environment.NewLine);
+            return new FormSignOff();
+        }
+
+        [Fact]
+        public void MainWindowAndTheManagerMenuCoverTheScreen()
+        {
+            string db = Ui.NewDatabase();
+            Ui.Sql(db, "INSERT INTO tblSTATION VALUES (@p0, '100010001', NULL)", Environment.MachineName);
+            Ui.Sql(db, "INSERT INTO tblTIMECARD VALUES ('1', 'IN', @p0, NULL)", DateTime.Now.AddHours(-1).ToString("G"));
+            Rectangle screen = Screen.PrimaryScreen.Bounds, manager = Rectangle.Empty, panel = Rectangle.Empty;
+            try
+            {
+                using (var form = Ui.Show(Start(db)))
+                {
+                    Assert.Equal(screen, form.Bounds);
+                    Ui.Click(form, "btnManager", "1", (Action<Form>)(f =>
+                    {
+                        manager = f.Bounds;
+                        panel = Ui.Get<Panel>(f, "panelMain").Bounds;
+                        f.Close();
+                    }));
+                }
+            }
+            finally
+            {
+                File.Delete("C:\\GALNOTIA\\Data\\CXP-SERVER.dat");
+            }
+            Assert.Equal(screen, manager);
+            Assert.Equal(new Point((screen.Width - panel.Width) / 2, (screen.Height - panel.Height) / 2), panel.Location);
+        }
+
+        [Fact]
+        public void StartOfAnUnregisteredStationImportsTheBackupFromTheChosenFolder()
+        {
+            string db = Ui.NewDatabase();
+            string folder = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(folder);
+            File.WriteAllText(Path.Combine(folder, "galnotia_backup.bak"), "backup " + db);
+            // The splash stays open behind the first message; Environment is closed unchanged.
+            Action<Form> splash = f => { }, closeEnvironment = f => f.Close();
+            Action<Form> chooseFolder = f =>
+            {
+                ((FolderBrowserDialog)f.GetType().GetField("owner", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(f)).SelectedPath = folder;
+                ((Button)f.AcceptButton).PerformClick();
+            };
+            try
+            {
+                using (var form = Start(db))
+                    Ui.Click(form, "FormSignOff_Load", splash, closeEnvironment, DialogResult.Yes, chooseFolder);
+                Assert.Contains("Import completed.", Ui.Messages);
+                Assert.Equal("backup " + db, File.ReadAllText("c:\\GALNOTIA\\Data\\Backup\\galnotia_backup.bak"));
+            }
+            finally
+            {
+                File.Delete("C:\\GALNOTIA\\Data\\CXP-SERVER.dat");
+                File.Delete("c:\\GALNOTIA\\Data\\Backup\\galnotia_backup.bak");
+                Directory.Delete(folder, true);
+            }
         }
     }
 }
