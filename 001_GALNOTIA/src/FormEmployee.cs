@@ -1232,6 +1232,8 @@ namespace GALNOTIA
             comboBoxDependents.Text = foundRows[0]["NUMOFDEPT"].ToString();
             comboBoxHourly.Text = foundRows[0]["HOURLYPAID"].ToString();
             domainUpDownWage.Text = foundRows[0]["HOURWAGE"].ToString();
+            // Mono's arrows step from the selected item, not from the text.
+            domainUpDownWage.SelectedIndex = domainUpDownWage.Items.IndexOf(foundRows[0]["HOURWAGE"]);
             if (DBNull.Value.Equals(foundRows[0]["DAYEND"]))
             {
                 dateTimePickerDischarge.Value = Convert.ToDateTime("1/1/2000");
@@ -1257,7 +1259,7 @@ namespace GALNOTIA
             comboBoxDependents.SelectedIndex = -1;
             comboBoxAllowance.SelectedIndex = -1;
             comboBoxHourly.SelectedIndex = -1;
-            domainUpDownWage.Text = "5.00";
+            domainUpDownWage.SelectedIndex = domainUpDownWage.Items.IndexOf(5.00M);
             dateTimePickerDischarge.Value = Convert.ToDateTime("1/1/2000");
             comboBoxCurrently.SelectedIndex = -1;
             comboBoxNotification.SelectedIndex = -1;

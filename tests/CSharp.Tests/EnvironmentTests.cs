@@ -196,14 +196,21 @@ namespace Tests
         }
 
         [Fact]
-        public void EmployeeUpdateKeepsTheStoredWageOfTheEmployeeShownFirst()
+        public void EmployeeWageStepsFromTheStoredWageOfTheEmployeeShownFirstAndFromClear()
         {
             string db = Ui.NewDatabase();
             Ui.Sql(db, "INSERT INTO tblEMPLOYEE VALUES ('1', 'ANN', 'LEE', 'MANAGER', 'true', 'S', 'C', 'ST', '0', '0', NULL, 'SINGLE', 0, 0, 'YES', 8.00, NULL, NULL, 'WORKING', NULL)");
             using (var form = Ui.Show(new FormEmployee()))
+            {
+                var wage = Ui.Get<DomainUpDown>(form, "domainUpDownWage");
+                wage.DownButton();
                 Ui.Click(form, "btnUpdate");
+                Ui.Click(form, "btnClear");
+                wage.DownButton();
+                Assert.Equal("4.99", wage.Text);
+            }
             Assert.Equal(new[] { "Updated" }, Ui.Messages);
-            Assert.Equal(8m, Ui.Dec(db, "SELECT HOURWAGE FROM tblEMPLOYEE WHERE USERID = '1'"));
+            Assert.Equal(7.99m, Ui.Dec(db, "SELECT HOURWAGE FROM tblEMPLOYEE WHERE USERID = '1'"));
         }
 
         [Fact]
