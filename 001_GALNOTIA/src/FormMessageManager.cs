@@ -50,6 +50,12 @@ namespace GALNOTIA
                 MessageBox.Show("Please select line.", "Message", MessageBoxButtons.OK);
                 return;
             }
+            // Header & Footer's Apply refuses a comma in these lines too.
+            if (txtMessage.Text.Contains(','))
+            {
+                MessageBox.Show("User input may not contain comma.", "Message", MessageBoxButtons.OK);
+                return;
+            }
             int index = listViewLines.SelectedIndices[0];
             DBClass.updateReceiptLine(listViewLines.SelectedItems[0].Text, txtMessage.Text.Trim());
             LoadLines();

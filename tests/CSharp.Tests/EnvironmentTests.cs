@@ -80,7 +80,7 @@ namespace Tests
         }
 
         [Fact]
-        public void MessageManagerSavesTheSelectedReceiptLine()
+        public void MessageManagerSavesTheSelectedReceiptLineUnlessItHasAComma()
         {
             string db = Ui.NewDatabase();
             using (var form = Ui.Show(new FormMessageManager()))
@@ -89,7 +89,10 @@ namespace Tests
                 Ui.Select(form, "listViewLines", 6);
                 Ui.Get<TextBox>(form, "txtMessage").Text = "THANK YOU";
                 Ui.Click(form, "btnSave");
+                Ui.Get<TextBox>(form, "txtMessage").Text = "THANK YOU, COME AGAIN";
+                Ui.Click(form, "btnSave");
             }
+            Assert.Equal(new[] { "User input may not contain comma." }, Ui.Messages);
             Assert.Equal("THANK YOU", Ui.Sql(db, "SELECT MESSAGE FROM tblRECEIPTLINE WHERE LINENAME = 'F1'"));
         }
 
