@@ -57,13 +57,13 @@ namespace VELMERIX
             client.Port = Convert.ToInt32(DBClass.getConfig("SMTP_PORT")); //587
             client.EnableSsl = Convert.ToBoolean(DBClass.getConfig("ENABLE_SSL")); //true
 
-            //arguments for mail message object (account from, account to)
-            MailMessage msg = new MailMessage(emailAddress,emailAddress);
-
-            msg.Subject = mytitle;
-            msg.Body = mBody;
             try
             {
+                //arguments for mail message object (account from, account to)
+                MailMessage msg = new MailMessage(emailAddress,emailAddress);
+
+                msg.Subject = mytitle;
+                msg.Body = mBody;
                 if (msg.Body != null && msg.Body.Length > 0)
                 {
                     // The sender line is added only after the empty-body check, so it can never be

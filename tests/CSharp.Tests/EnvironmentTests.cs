@@ -141,6 +141,23 @@ namespace Tests
         }
 
         [Fact]
+        public void FuelPriceClosesAndStoresThePriceWhenNoReportMailIsSet()
+        {
+            string db = Ui.NewDatabase();
+            bool open = true;
+            Action<Form> fuelPrice = f =>
+            {
+                Ui.Click(f, "lblPriceUnleaded_Click", "3.199");
+                Ui.Click(f, "btnClose");
+                open = f.Visible;
+            };
+            using (var form = Ui.Show(new FormEnvironment()))
+                Ui.Click(form, "btnGeneralFuelPrice", fuelPrice);
+            Assert.False(open);
+            Assert.Equal("3.199", Ui.Sql(db, "SELECT VALUE FROM tblCONFIG WHERE TYPE = 'UNLEADED'"));
+        }
+
+        [Fact]
         public void GeneralApplyStoresTheSettingsAndMailsSupportButRefusesANonNumber()
         {
             string db = Ui.NewDatabase();
