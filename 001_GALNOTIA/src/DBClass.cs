@@ -1740,10 +1740,6 @@ namespace GALNOTIA
             }
             return result;
         }
-        public static bool DeleteStation(string stationName)
-        {
-            return UpdateData("DELETE FROM tblSTATION WHERE STATION_NAME = @stationName", new SqlParameter("@stationName", stationName ?? ""));
-        }
         public static string getStationValue(string station_name, string type)
         {
             string result = null;

@@ -6,7 +6,7 @@ namespace GALNOTIA
     /// <summary>
     /// Registers this machine as a station: its tblSTATION row (STATION_NAME, PPC_CLIENT_ID,
     /// PPC_USER_PW). When PAYwarePC is enabled, the station's PAYware cashier is created and its
-    /// password stored in PPC_USER_PW; if that fails, a new registration is taken back.
+    /// password stored in PPC_USER_PW.
     /// </summary>
     public partial class FormStation : Form
     {
@@ -62,7 +62,6 @@ namespace GALNOTIA
         internal string Register(string clientId)
         {
             string stationName = Environment.MachineName;
-            bool wasRegistered = DBClass.IsStationRegistered(stationName);
 
             if (clientId.Length == 0)
             {
@@ -77,11 +76,6 @@ namespace GALNOTIA
                 if (!ClassPPC.CreatePPCUserAndPasswordForStation(clientId)
                     || !DBClass.SetStation(stationName, clientId, ClassPPC.GetStrongPassword()))
                 {
-                    if (!wasRegistered)
-                    {
-                        DBClass.DeleteStation(stationName);
-                    }
-                    registered = wasRegistered;
                     return "Failed to create the PAYware user of this station.";
                 }
             }
