@@ -5,7 +5,7 @@ namespace MiviTia_Installer
 {
     /// <summary>
     /// Company and licence entry of the install: the licensed company, its street address and the
-    /// number of licences go to RXPPM when OK is pressed on a filled-in form.
+    /// number of licences go to RXPPM when OK is pressed.
     /// </summary>
     public partial class CompanyInfo : Form
     {
@@ -23,11 +23,6 @@ namespace MiviTia_Installer
 
         private void btnOK_Click(object sender, EventArgs e)
         {
-            if (txtCompanyName.Text.Trim().Length == 0 || txtAddress.Text.Trim().Length == 0)
-            {
-                MessageBox.Show("Enter the company name and the street address.", "Company", MessageBoxButtons.OK);
-                return;
-            }
             RXPPM.LICENSED_ENTITY = txtCompanyName.Text.Trim();
             RXPPM.STREET_ADDRESS = txtAddress.Text.Trim();
             RXPPM.NUM_LICENSE = Convert.ToInt32(numLicenses.Value);
