@@ -125,7 +125,7 @@ namespace PaymentServer
             Match m = Regex.Match(spec, @"CASHIER_NAME (?<name>\S+) PASSWORD (?<pw>\S+) ROLE (?<role>\S+)");
             if (!m.Success)
             {
-                return "1 INVALID CASHIER " + Mask(spec);
+                return "1 INVALID CASHIER " + spec;
             }
             string name = m.Groups["name"].Value;
             if (users.ContainsKey(name))
@@ -312,7 +312,7 @@ namespace PaymentServer
             File.AppendAllText(journal, DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss", Inv) + " " + operation + " " + Describe(request) + " -> " + answer + Environment.NewLine);
         }
 
-        /// <summary>The simple members that are set, as NAME=value; passwords and card data masked.</summary>
+        /// <summary>The simple members that are set, as NAME=value.</summary>
         static string Describe(object o)
         {
             var parts = new List<string>();
@@ -328,18 +328,10 @@ namespace PaymentServer
                 bool set = specified != null ? (bool)specified.GetValue(o) : v != null && !v.Equals(t.IsValueType ? Activator.CreateInstance(t) : null);
                 if (set && v != null)
                 {
-                    string text = Convert.ToString(v, Inv);
-                    parts.Add(p.Name + "=" + (p.Name.Contains("_PW") || p.Name == "TRACK_DATA" ? "***"
-                        : p.Name == "ACCT_NUM" && text.Length > 4 ? "***" + text.Substring(text.Length - 4)
-                        : p.Name.StartsWith("ADD_CASHIER") ? Mask(text) : text));
+                    parts.Add(p.Name + "=" + Convert.ToString(v, Inv));
                 }
             }
             return string.Join(" ", parts);
-        }
-
-        static string Mask(string text)
-        {
-            return Regex.Replace(text, @"PASSWORD \S+", "PASSWORD ***");
         }
     }
 }

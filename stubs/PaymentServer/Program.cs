@@ -2,7 +2,6 @@
 // implementing 004's Ixdara.PAYwarePC.Server.IPAYwarePCServiceEndpoint through 004's own assembly, with
 // the transport security and certificate credentials that 001's ClassPPC.InitializeConnection uses.
 // Usage: mono PaymentServer.exe --admin PASSWORD[:MMddyy] [--port 31405] [--journal FILE]
-//        [--expiry-days 90] [--pfx FILE] [--pfx-password PW]
 // --admin is the password of the server's user "Admin" (the POS's PAYWARE_ADMIN_PASS), optionally with
 // the day it expires; every call is written to the journal (default PaymentServer.journal).
 using System;
@@ -33,14 +32,11 @@ namespace PaymentServer
                     case "--port": port = int.Parse(args[i + 1]); break;
                     case "--admin": admin = args[i + 1]; break;
                     case "--journal": journal = args[i + 1]; break;
-                    case "--expiry-days": expiryDays = int.Parse(args[i + 1]); break;
-                    case "--pfx": pfx = args[i + 1]; break;
-                    case "--pfx-password": pfxPassword = args[i + 1]; break;
                 }
             }
             if (admin == null)
             {
-                Console.Error.WriteLine("usage: PaymentServer --admin PASSWORD[:MMddyy] [--port N] [--journal FILE] [--expiry-days N] [--pfx FILE] [--pfx-password PW]");
+                Console.Error.WriteLine("usage: PaymentServer --admin PASSWORD[:MMddyy] [--port N] [--journal FILE]");
                 return 2;
             }
 
