@@ -120,7 +120,7 @@ namespace GALNOTIA
         private void btnEnter_Click(object sender, EventArgs e)
         {
             ClassSound.PlayDefault();
-            string message = Enter(txtInput.Text);
+            string message = EnterInput(txtInput.Text);
             if (message != null)
             {
                 MessageBox.Show(this, message, labelTitle.Text, MessageBoxButtons.OK);
@@ -132,7 +132,7 @@ namespace GALNOTIA
         /// Takes the entered text and does the work of the mode. Returns the message to show, or
         /// null when there is none.
         /// </summary>
-        internal string Enter(string text)
+        internal string EnterInput(string text)
         {
             inputValue = text.Length > 0 ? text : null;
 

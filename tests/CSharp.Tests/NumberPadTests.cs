@@ -15,7 +15,7 @@ namespace Tests
         {
             using (var pad = new FormNumberPad(mode))
             {
-                return pad.Enter(id);
+                return pad.EnterInput(id);
             }
         }
 
@@ -80,7 +80,7 @@ namespace Tests
             {
                 using (var pad = new FormNumberPad(4))
                 {
-                    pad.Enter(entry.Item1);
+                    pad.EnterInput(entry.Item1);
                     Assert.Equal(entry.Item2, pad.GetIsManager());
                 }
             }
