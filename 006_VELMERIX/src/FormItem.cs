@@ -1050,7 +1050,7 @@ namespace VELMERIX
                     departmentNumber = ClassUtility.GetDataValue(myString);
                     if (departmentNumber == null)
                     {
-                        myString = "SELECT TOP(1) DPMTNUM FROM tblITEM WHERE BARCODE LIKE '" + BARCODE.Trim('\'').Remove(4) + "%'";
+                        myString = "SELECT TOP(1) DPMTNUM FROM tblITEM WHERE BARCODE LIKE '" + BARCODE.Substring(1, 4) + "%'";
                         departmentNumber = ClassUtility.GetDataValue(myString);
                         if (departmentNumber == null)
                         {
