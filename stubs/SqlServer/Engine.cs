@@ -110,7 +110,7 @@ namespace SqlServerStandIn
             string first = cur[0].Text.ToUpperInvariant(), prev = cur[^1].Text.ToUpperInvariant();
             switch (t.Text.ToUpperInvariant())
             {
-                case "INSERT": case "CREATE": case "DROP": case "TRUNCATE": case "USE": case "BACKUP": case "RESTORE": case "PRINT": case "COMMIT": case "ROLLBACK":
+                case "INSERT": case "CREATE": case "TRUNCATE": case "USE": case "BACKUP": case "RESTORE": case "PRINT": case "COMMIT": case "ROLLBACK":
                     return true;
                 case "ALTER": case "BEGIN": return prev != "END";
                 case "UPDATE": case "DELETE": return prev != "ON" && prev != "FOR";
@@ -158,13 +158,6 @@ namespace SqlServerStandIn
                 int st = i;
                 if (char.IsDigit(c) || (c == '.' && i + 1 < s.Length && char.IsDigit(s[i + 1])))
                 {
-                    if (c == '0' && i + 1 < s.Length && (s[i + 1] == 'x' || s[i + 1] == 'X'))
-                    {
-                        i += 2;
-                        while (i < s.Length && Uri.IsHexDigit(s[i])) i++;
-                        r.Add(new Tok(T.Num, "X'" + s.Substring(st + 2, i - st - 2) + "'"));
-                        continue;
-                    }
                     while (i < s.Length && (char.IsDigit(s[i]) || s[i] == '.')) i++;
                     if (i + 1 < s.Length && (s[i] == 'e' || s[i] == 'E') && (char.IsDigit(s[i + 1]) || s[i + 1] == '-' || s[i + 1] == '+')) { i += 2; while (i < s.Length && char.IsDigit(s[i])) i++; }
                     r.Add(new Tok(T.Num, s.Substring(st, i - st)));
@@ -178,9 +171,9 @@ namespace SqlServerStandIn
                     continue;
                 }
                 string two = i + 1 < s.Length ? s.Substring(i, 2) : "";
-                if (two == "<>" || two == "<=" || two == ">=" || two == "!=" || two == "||" || two == "!<" || two == "!>")
+                if (two == "<>" || two == "<=" || two == ">=" || two == "!=" || two == "||")
                 {
-                    r.Add(new Tok(T.Punct, two == "!<" ? ">=" : two == "!>" ? "<=" : two));
+                    r.Add(new Tok(T.Punct, two));
                     i += 2;
                     continue;
                 }
@@ -212,7 +205,7 @@ namespace SqlServerStandIn
                 if (!Use(Name(t[1]), w)) throw new SqlError(911, "Database '" + Name(t[1]) + "' does not exist. Make sure that the name is entered correctly.");
                 return (0, -1);
             }
-            if (k1 == "DATABASE" && (k0 == "CREATE" || k0 == "DROP" || k0 == "BACKUP" || k0 == "RESTORE"))
+            if (k1 == "DATABASE" && (k0 == "CREATE" || k0 == "BACKUP" || k0 == "RESTORE"))
                 return Database(k0, Name(t[2]), t.Count > 6 ? t[6].Text : null);
             if (k0 == "ALTER" && (k1 == "DATABASE" || k1 == "LOGIN" || k1 == "USER") || k0 == "SET" || k0 == "PRINT" || (k0 == "CREATE" && (k1 == "LOGIN" || k1 == "USER")))
             {
@@ -258,11 +251,6 @@ namespace SqlServerStandIn
                     if (File.Exists(file)) throw new SqlError(1801, "Database '" + name + "' already exists. Choose a different database name.");
                     Open(file).Dispose();
                     break;
-                case "DROP":
-                    if (!File.Exists(file)) throw new SqlError(3701, "Cannot drop the database '" + name + "', because it does not exist or you do not have permission.");
-                    if (string.Equals(db, name, StringComparison.OrdinalIgnoreCase)) throw new SqlError(3702, "Cannot drop database \"" + name + "\" because it is currently in use.");
-                    File.Delete(file);
-                    break;
                 case "BACKUP":
                 case "RESTORE":
                     if (disk == null) throw new SqlError(102, "Incorrect syntax near '" + verb + "'.");
@@ -290,7 +278,6 @@ namespace SqlServerStandIn
                 int endTop = t[i + 1].Is("(") ? Close(t, i + 1) : i + 1;
                 var n = t.GetRange(i + 1, endTop - i);
                 t.RemoveRange(i, endTop - i + 1);
-                if (i < t.Count && t[i].Is("PERCENT")) t.RemoveAt(i);
                 int depth = 0, end = i;
                 for (; end < t.Count; end++)
                 {
@@ -394,7 +381,7 @@ namespace SqlServerStandIn
             return r;
         }
 
-        // Writes tokens as SQLite text, rewriting T-SQL functions and date literals.
+        // Writes tokens as SQLite text, rewriting DATEPART and date literals.
         void Emit(List<Tok> t, int from, int to, StringBuilder sb)
         {
             for (int i = from; i < to; i++)
@@ -402,45 +389,16 @@ namespace SqlServerStandIn
                 var x = t[i];
                 string u = x.Text.ToUpperInvariant();
                 bool call = i + 1 < to && t[i + 1].Is("(") && x.Type == T.Word;
-                if (call && (u == "DATEPART" || u == "YEAR" || u == "MONTH" || u == "DAY"))
+                if (call && u == "DATEPART")
                 {
                     int c = Close(t, i + 1);
-                    string part = u == "DATEPART" ? t[i + 2].Text.ToUpperInvariant() : u;
+                    string part = t[i + 2].Text.ToUpperInvariant();
                     var arg = new StringBuilder();
-                    Emit(t, u == "DATEPART" ? i + 4 : i + 2, c, arg);
+                    Emit(t, i + 4, c, arg);
                     sb.Append(DatePart(part, arg.ToString())).Append(' ');
                     i = c;
                     continue;
                 }
-                if (call && (u == "CAST" || u == "CONVERT"))
-                {
-                    int c = Close(t, i + 1), split = i + 2;
-                    for (int d = 0; split < c; split++)
-                    {
-                        if (t[split].Is("(")) d++; else if (t[split].Is(")")) d--;
-                        else if (d == 0 && (u == "CAST" ? t[split].Is("AS") : t[split].Is(","))) break;
-                    }
-                    int style = split + 1;
-                    for (int d = 0; u == "CONVERT" && style < c; style++)
-                    {
-                        if (t[style].Is("(")) d++; else if (t[style].Is(")")) d--; else if (d == 0 && t[style].Is(",")) break;
-                    }
-                    var val = new StringBuilder();
-                    if (u == "CAST") Emit(t, i + 2, split, val); else Emit(t, split + 1, style, val);
-                    string type = (u == "CAST" ? t[split + 1] : t[i + 2]).Text.ToUpperInvariant();
-                    string to2 = type.Contains("DATE") ? null : type.Contains("CHAR") || type.Contains("TEXT") ? "TEXT" : type.Contains("INT") || type == "BIT" ? "INTEGER" : "REAL";
-                    sb.Append(to2 == null ? "(" + val + ")" : "CAST(" + val + " AS " + to2 + ")").Append(' ');
-                    i = c;
-                    continue;
-                }
-                if (call && u == "GETDATE") { sb.Append("datetime('now','localtime') "); i = Close(t, i + 1); continue; }
-                if (call && u == "SCOPE_IDENTITY") { sb.Append("last_insert_rowid() "); i = Close(t, i + 1); continue; }
-                if (call && u == "ISNULL") { sb.Append("IFNULL "); continue; }
-                if (call && u == "LEN") { sb.Append("LENGTH "); continue; }
-                if (x.Type == T.Var && u == "@@IDENTITY") { sb.Append("last_insert_rowid() "); continue; }
-                if (x.Type == T.Var && u == "@@ROWCOUNT") { sb.Append("changes() "); continue; }
-                if (x.Type == T.Var && u == "@@VERSION") { sb.Append("'SQL Server stand-in on SQLite ' || sqlite_version() "); continue; }
-                if (x.Is("+") && ((i > from && t[i - 1].Type == T.Str) || (i + 1 < to && t[i + 1].Type == T.Str))) { sb.Append("|| "); continue; }
                 switch (x.Type)
                 {
                     case T.Str: sb.Append('\'').Append(NormalizeDate(x.Text).Replace("'", "''")).Append('\''); break;
@@ -456,16 +414,8 @@ namespace SqlServerStandIn
             string f(string fmt) => "CAST(strftime('" + fmt + "', " + arg + ") AS INTEGER)";
             switch (part)
             {
-                case "YEAR": case "YY": case "YYYY": return f("%Y");
-                case "MONTH": case "MM": case "M": return f("%m");
-                case "DAY": case "DD": case "D": return f("%d");
-                case "HOUR": case "HH": return f("%H");
-                case "MINUTE": case "MI": case "N": return f("%M");
-                case "SECOND": case "SS": case "S": return f("%S");
-                case "DAYOFYEAR": case "DY": case "Y": return f("%j");
-                case "WEEKDAY": case "DW": case "W": return "(" + f("%w") + " + 1)";
-                case "WEEK": case "WK": case "WW": return "(" + f("%U") + " + 1)";
-                case "QUARTER": case "QQ": case "Q": return "((" + f("%m") + " + 2) / 3)";
+                case "YEAR": return f("%Y");
+                case "MONTH": return f("%m");
             }
             throw new SqlError(155, "'" + part + "' is not a recognized datepart option.");
         }
