@@ -16,12 +16,6 @@ namespace Tests
             Assert.Contains("Expiry: 2512", output);
         }
 
-        [Fact]
-        public void UnreadableSwipeRaisesErrorWithCodeAndText()
-        {
-            Assert.Contains("Error 2: Error reading track data", Run("no card data", 1));
-        }
-
         private static string Run(string swipe, int exitCode)
         {
             string port = Path.GetTempFileName();

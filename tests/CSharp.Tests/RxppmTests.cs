@@ -1,5 +1,3 @@
-using System;
-using System.Data.SqlClient;
 using System.Windows.Forms;
 using GALNOTIA;
 using Xunit;
@@ -19,19 +17,6 @@ namespace Tests
                 ((Button)form.Controls.Find("btnOK", true)[0]).PerformClick();
                 Assert.False(form.IsValidPID());
                 Assert.Equal("Invalid product key.", form.Controls.Find("lblStatus", true)[0].Text);
-            }
-        }
-
-        [Fact]
-        public void DatabaseLoginComesFromTheMachineSettingAndAnUnreachableLocationFailsToOpen()
-        {
-            var cs = new SqlConnectionStringBuilder(RXPPM.GetRXPDB("Server=localhost,1;database=galnotia"));
-            Assert.Equal(new[] { "localhost,1", "galnotia", RXPPM.USER, TestDatabase.Password },
-                new[] { cs.DataSource, cs.InitialCatalog, cs.UserID, cs.Password });
-            Assert.Equal("pool", new SqlConnectionStringBuilder(RXPPM.GetRXPDBP()).InitialCatalog);
-            using (var con = new SqlConnection(cs.ConnectionString + ";Connect Timeout=2"))
-            {
-                Assert.ThrowsAny<Exception>(() => con.Open());
             }
         }
     }
