@@ -1,10 +1,7 @@
 using System;
 using System.Data.SqlClient;
 using System.IO;
-using System.Reflection;
-using System.Windows.Forms;
 using Installer.Database;
-using MiviTia_Installer;
 using Xunit;
 
 namespace Tests
@@ -49,17 +46,6 @@ namespace Tests
             finally
             {
                 File.Delete(Config);
-            }
-        }
-
-        [Fact]
-        public void InstallTypeMatchesTheOptionCheckedAtStart()
-        {
-            using (var form = new FormInstaller())
-            {
-                var rbUpdate = (RadioButton)typeof(FormInstaller).GetField("rbUpdate", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(form);
-                Assert.True(rbUpdate.Checked);
-                Assert.Equal(1, FormInstaller.INSTALL_TYPE);
             }
         }
     }

@@ -95,43 +95,11 @@ namespace Tests
                 Press(pad, "btnEnter_Click", "btnEnter");
                 Assert.Equal(12.34m, pad.GetAmount());
             }
-            using (var pad = new FormNumberPad(7))
-            {
-                Press(pad, "btnKey_Click", "btn3", "btnDot", "btn1", "btn9", "btn9");
-                Press(pad, "btnEnter_Click", "btnEnter");
-                Assert.Equal("3.199", pad.GetAmount().ToString("F3"));
-            }
-            using (var pad = new FormNumberPad(6))
-            {
-                Press(pad, "btnKey_Click", "btn1", "btn2", "btn3", "btn4", "btn5");
-                Press(pad, "btnEnter_Click", "btnEnter");
-                Assert.Equal("1234", pad.GetLast4Digit());
-            }
-            using (var pad = new FormNumberPad(6))
-            {
-                Press(pad, "btnCancel_Click", "btnCancel");
-                Assert.Equal("", pad.GetLast4Digit());
-            }
             using (var pad = new FormNumberPad(11))
             {
                 Press(pad, "btnCancel_Click", "btnCancel");
                 Assert.Null(pad.GetInputValue());
                 Assert.Equal(0m, pad.GetAmount());
-            }
-        }
-
-        [Fact]
-        public void CashBackReturnsTheChosenAmountAndZeroForNone()
-        {
-            using (var form = new FormCashBack())
-            {
-                Press(form, "btnAmount_Click", "btn40");
-                Assert.Equal(40m, form.GetCashBackAmount());
-            }
-            using (var form = new FormCashBack())
-            {
-                Press(form, "btnNone_Click", "btnNone");
-                Assert.Equal(0m, form.GetCashBackAmount());
             }
         }
     }

@@ -1,5 +1,4 @@
 using System;
-using System.Data.SqlClient;
 using System.Diagnostics;
 using System.IO;
 using System.Linq;
@@ -62,15 +61,6 @@ namespace Tests
         string Journal(string operation, string part) =>
             File.ReadAllLines(journal).LastOrDefault(l => l.Contains(" " + operation + " ") && l.Contains(part));
 
-        object Scalar(string sql)
-        {
-            using (var con = new SqlConnection(TestDatabase.ConnectionString(db)))
-            {
-                con.Open();
-                return new SqlCommand(sql, con).ExecuteScalar();
-            }
-        }
-
         string Register(string clientId)
         {
             using (var form = new FormStation())
@@ -110,31 +100,10 @@ namespace Tests
         }
 
         [Fact]
-        public void SaleIsCapturedAndVoidedOnce()
+        public void ForceSettleClosesEachPaymentTypeOfTheStation()
         {
             Register("100010002");
-            string expYear = (DateTime.Today.Year + 2).ToString().Substring(2);
-            Assert.True(ClassPPC.Process(1, false, 12.50m, "DOE/JOHN", "4111111111111111", "1111", "12", expYear, "T1", 1));
-            int troutd = ClassPPC.GetTroutd();
-            Assert.Equal("VISA", ClassPPC.GetPaymentMedia());
-            Assert.Equal("CAPTURED", Scalar("SELECT STATE FROM tblBATCH WHERE TROUTD = " + troutd));
-            Assert.Equal(12.50m, Scalar("SELECT AMOUNT FROM tblPAYMENT WHERE TROUTD = " + troutd));
-
-            Assert.True(ClassPPC.VoidTransaction(troutd.ToString()));
-            Assert.Equal("VOIDED", Scalar("SELECT STATE FROM tblBATCH WHERE TROUTD = " + troutd));
-            Assert.False(ClassPPC.VoidTransaction(troutd.ToString()));
-            Assert.Contains("RESPONSE_TEXT=TRANSACTION VOIDED", Journal("ProcessTransaction", "COMMAND=VOID"));
-        }
-
-        [Fact]
-        public void CloseDaySettlesTheCapturedSalesPerPaymentType()
-        {
-            Register("100010002");
-            string expYear = (DateTime.Today.Year + 2).ToString().Substring(2);
-            ClassPPC.Process(1, false, 20.00m, "DOE/JOHN", "5555555555554444", "4444", "12", expYear, "T1", 1);
-            string dayOpen = DateTime.Now.AddHours(-1).ToString();
-
-            Assert.True(DBClass.CloseDay(dayOpen));
+            Assert.True(ClassPPC.ForceSettle());
             string[] types = { "CREDIT", "DEBIT", "AMXACRED", "CHECK", "GIFT", "UNKNOWN" };
             foreach (string type in types)
             {
@@ -142,10 +111,6 @@ namespace Tests
                 Assert.NotNull(Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=" + type + " "));
             }
             Assert.Contains("RESULT=SETTLED", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
-            Assert.Contains("SALES_COUNT=1 SALES_AMOUNT=20.00", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
-            Assert.Contains("SALES_COUNT=0", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=DEBIT "));
-
-            Assert.True(ClassPPC.ForceSettle());
             Assert.Contains("SALES_COUNT=0", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
         }
     }

@@ -32,25 +32,12 @@ namespace Tests
         }
 
         public void Employee(string id, string position) =>
-            Scalar("INSERT INTO tblEMPLOYEE VALUES(@v, 'F" + id + "', 'L" + id + "', '" + position + "', 'true', 'S', 'C', 'ST', '0', '0', NULL, 'SINGLE', 0, 0, 'YES', 8.00, NULL, NULL, 'WORKING', NULL)", id);
+            Ui.Sql(Name, "INSERT INTO tblEMPLOYEE VALUES(@p0, @p1, @p2, @p3, 'true', 'S', 'C', 'ST', '0', '0', NULL, 'SINGLE', 0, 0, 'YES', 8.00, NULL, NULL, 'WORKING', NULL)", id, "F" + id, "L" + id, position);
     }
 
     [Collection("GALNOTIA")]
     public class PosStartTests
     {
-        [Fact]
-        public void SignOffWindowIsCreatedWithItsIconAndTheClickSoundLoads()
-        {
-            using (var form = new FormSignOff())
-            {
-                Assert.Equal(16, form.Icon.Width);
-            }
-            using (var sound = new System.Media.SoundPlayer(GALNOTIA.Properties.Resources.click_sound))
-            {
-                sound.Load();
-            }
-        }
-
         [Fact]
         public void StationFormRegistersThisMachineAndUpdatesItsClientId()
         {

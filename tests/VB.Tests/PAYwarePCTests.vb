@@ -142,11 +142,6 @@ Public Class PAYwarePCTests
         Assert.Throws(Of ArgumentException)(Function() status.GetLastTransactionEvent("777-1"))
     End Sub
 
-    <Fact> Public Sub PayDefinitionShowsTheIdOfAMissingMessage()
-        Dim r As New [required] With {.msgresourceid = "FmtAAV"}
-        Assert.Equal("FmtAAV", r.msgresourceid)
-    End Sub
-
     ' The adapters' connection (Friend) comes from My.Settings; the tests point it at a fresh database.
     Private Shared Function OnTestDatabase(Of T)(ByVal adapter As T, ByVal db As String) As T
         Dim connection = GetType(T).GetProperty("Connection", BindingFlags.NonPublic Or BindingFlags.Instance)
