@@ -15,7 +15,6 @@ namespace Tests
     /// <summary>Drives the POS's forms: clicks their buttons and answers the dialogs they open.</summary>
     internal static class Ui
     {
-        static readonly Assembly Pos = typeof(FormManager).Assembly;
         public static readonly List<string> Messages = new List<string>();
         static readonly HashSet<Form> Known = new HashSet<Form>();
 
@@ -24,9 +23,9 @@ namespace Tests
         public static string NewDatabase()
         {
             string db = TestDatabase.Create("001_GALNOTIA/src/Database/galnotia.sql");
-            Pos.GetType("GALNOTIA.Program").GetField("DB_LOCATION").SetValue(null, "Server=" + TestDatabase.Server + ";database=" + db);
+            Program.DB_LOCATION = "Server=" + TestDatabase.Server + ";database=" + db;
             Environment.SetEnvironmentVariable("POS_JOURNAL", Path.GetTempFileName());
-            Pos.GetType("GALNOTIA.ClassOposPrinter").GetMethod("Initialize").Invoke(null, null);
+            ClassOposPrinter.Initialize();
             Messages.Clear();
             return db;
         }

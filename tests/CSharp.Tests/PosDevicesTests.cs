@@ -3,23 +3,18 @@
 using System;
 using System.Data.SqlClient;
 using System.IO;
-using System.Reflection;
+using GALNOTIA;
 using Xunit;
 
 namespace Tests
 {
     public class PosDevicesTests
     {
-        internal static readonly Assembly Pos = typeof(GALNOTIA.FormChartSalesByDay).Assembly;
-
-        internal static object Call(string type, string method, params object[] args) =>
-            Pos.GetType("GALNOTIA." + type).GetMethod(method, BindingFlags.Static | BindingFlags.Public | BindingFlags.NonPublic).Invoke(null, args);
-
         /// <summary>A fresh galnotia database that the POS's DBClass uses from now on.</summary>
         internal static string UseNewDatabase()
         {
             string db = TestDatabase.Create("001_GALNOTIA/src/Database/galnotia.sql");
-            Pos.GetType("GALNOTIA.Program").GetField("DB_LOCATION").SetValue(null, "Server=" + TestDatabase.Server + ";database=" + db);
+            Program.DB_LOCATION = "Server=" + TestDatabase.Server + ";database=" + db;
             return db;
         }
 
@@ -60,9 +55,9 @@ namespace Tests
             Sql(db, "INSERT INTO tblPAYMENT VALUES (@p0, @p1, 41, 'CASH', 1.00, NULL, NULL, NULL, NULL, NULL, 0, NULL, NULL)", time, Environment.MachineName);
             Sql(db, "INSERT INTO tblPAYMENT VALUES (@p0, @p1, 41, 'VISA', 1.39, 5551, NULL, '4242', 'JANE DOE', 'A1B2', 0, NULL, NULL)", time, Environment.MachineName);
 
-            Call("ClassOposPrinter", "Initialize");
-            Call("ClassOposPrinter", "PrintReceipt", 41, "RECEIPT", "ALICE", false);
-            Call("ClassOposPrinter", "Dispose");
+            ClassOposPrinter.Initialize();
+            ClassOposPrinter.PrintReceipt(41, "RECEIPT", "ALICE", false);
+            ClassOposPrinter.Dispose();
 
             string[] lines = File.ReadAllLines(journal);
             Assert.Equal("[bitmap 1: logo.bmp]", lines[0]);
@@ -84,12 +79,12 @@ namespace Tests
         public void OpenDrawerOpensAndWaitsForCloseAndDisplayShowsBothLines()
         {
             string journal = NewJournal();
-            Call("ClassDrawer", "Initialize");
-            Call("ClassDisplay", "Initialize");
-            Call("ClassDrawer", "OpenDrawer");
-            Call("ClassDisplay", "PrintMessages", "VERIFYING ID", "PLEASE WAIT");
-            Call("ClassDisplay", "Dispose");
-            Call("ClassDrawer", "Dispose");
+            ClassDrawer.Initialize();
+            ClassDisplay.Initialize();
+            ClassDrawer.OpenDrawer();
+            ClassDisplay.PrintMessages("VERIFYING ID", "PLEASE WAIT");
+            ClassDisplay.Dispose();
+            ClassDrawer.Dispose();
             Assert.Equal(new[] { "[CashDrawer opened]", "[CashDrawer closed]", "[LineDisplay line 1] VERIFYING ID", "[LineDisplay line 2] PLEASE WAIT" },
                 File.ReadAllLines(journal));
         }
@@ -102,10 +97,10 @@ namespace Tests
             Sql(db, "INSERT INTO tblITEM VALUES ('COKE', 2.00, 0, 1, 1.50, '049000000443', NULL, 24, 0, 0)");
             Sql(db, "INSERT INTO tblITEM VALUES ('CHIPS', 1.00, 0, 1, 0.40, NULL, NULL, 40, 0, 0)");
 
-            Call("ClassOposPrinter", "Initialize");
-            Call("ClassOposPrinter", "PrintItems", "1", "GROCERY");
-            Call("ClassOposPrinter", "CutPaper");
-            Call("ClassOposPrinter", "Dispose");
+            ClassOposPrinter.Initialize();
+            ClassOposPrinter.PrintItems("1", "GROCERY");
+            ClassOposPrinter.CutPaper();
+            ClassOposPrinter.Dispose();
 
             string text = File.ReadAllText(journal);
             Assert.Contains("\nITEM REPORT\nDEPARTMENT: GROCERY\n\n", text);
@@ -118,13 +113,13 @@ namespace Tests
         {
             string db = UseNewDatabase(), journal = NewJournal();
             DateTime open = new DateTime(2026, 12, 14, 6, 0, 0);
-            Sql(db, "INSERT INTO tblBATCH VALUES (5551, 'VISA', '4242', 10.00, 'A1B2', @p0, 'CAPTURED', 'vm')", open.AddHours(2));
-            Sql(db, "INSERT INTO tblBATCH VALUES (5552, 'AMEX', '0005', 3.00, 'C3D4', @p0, 'VOIDED', 'vm')", open.AddHours(3));
-            Sql(db, "INSERT INTO tblBATCH VALUES (5550, 'VISA', '1111', 7.00, 'OLD1', @p0, 'CAPTURED', 'vm')", open.AddHours(-1));
+            Sql(db, "INSERT INTO tblBATCH VALUES (5551, 'VISA', '4242', 10.00, 'A1B2', @p0, 'CAPTURED', @p1)", open.AddHours(2), Environment.MachineName);
+            Sql(db, "INSERT INTO tblBATCH VALUES (5552, 'AMEX', '0005', 3.00, 'C3D4', @p0, 'VOIDED', @p1)", open.AddHours(3), Environment.MachineName);
+            Sql(db, "INSERT INTO tblBATCH VALUES (5550, 'VISA', '1111', 7.00, 'OLD1', @p0, 'CAPTURED', @p1)", open.AddHours(-1), Environment.MachineName);
 
-            Call("ClassOposPrinter", "Initialize");
-            Call("ClassOposPrinter", "PrintSettlementReport", open.ToString("G"), open.AddDays(1).ToString("G"));
-            Call("ClassOposPrinter", "Dispose");
+            ClassOposPrinter.Initialize();
+            ClassOposPrinter.PrintSettlementReport(open.ToString("G"), open.AddDays(1).ToString("G"));
+            ClassOposPrinter.Dispose();
 
             string text = File.ReadAllText(journal);
             Assert.Contains("[bold][wide]SETTLEMENT REPORT\n", text);
@@ -145,9 +140,9 @@ namespace Tests
             Sale(db, open.AddMinutes(5), 1, 1, "COKE", 2, 1.50m, 0.21m);
             Sql(db, "INSERT INTO tblPAYMENT VALUES (@p0, @p1, 1, 'CASH', 3.21, NULL, NULL, NULL, NULL, NULL, 0, NULL, NULL)", open.AddMinutes(5), Environment.MachineName);
 
-            Call("ClassOposPrinter", "Initialize");
-            Assert.True((bool)Call("DBClass", "CloseShift", "7", timeOpen));
-            Call("ClassOposPrinter", "Dispose");
+            ClassOposPrinter.Initialize();
+            Assert.True(DBClass.CloseShift("7", timeOpen));
+            ClassOposPrinter.Dispose();
 
             string text = File.ReadAllText(journal);
             Assert.Contains("[bold][wide]SHIFT REPORT\n", text);
