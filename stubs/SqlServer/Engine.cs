@@ -1,6 +1,6 @@
 // Stand-in for SQL Server (not the real server): runs the T-SQL a client sends on SQLite files,
 // one per database, rewriting what SQLite does not take (TOP, DATEPART, positional INSERT with
-// IDENTITY, TRUNCATE, USE, CREATE/BACKUP/RESTORE DATABASE, ...). Dates are stored as ISO text.
+// IDENTITY, TRUNCATE, USE, CREATE/DROP/BACKUP/RESTORE DATABASE, ...). Dates are stored as ISO text.
 using System.Globalization;
 using System.Text;
 using System.Text.RegularExpressions;
@@ -110,7 +110,7 @@ namespace SqlServerStandIn
             string first = cur[0].Text.ToUpperInvariant(), prev = cur[^1].Text.ToUpperInvariant();
             switch (t.Text.ToUpperInvariant())
             {
-                case "INSERT": case "CREATE": case "TRUNCATE": case "USE": case "BACKUP": case "RESTORE": case "PRINT": case "COMMIT": case "ROLLBACK":
+                case "INSERT": case "CREATE": case "DROP": case "TRUNCATE": case "USE": case "BACKUP": case "RESTORE": case "PRINT": case "COMMIT": case "ROLLBACK":
                     return true;
                 case "ALTER": case "BEGIN": return prev != "END";
                 case "UPDATE": case "DELETE": return prev != "ON" && prev != "FOR";
@@ -205,7 +205,7 @@ namespace SqlServerStandIn
                 if (!Use(Name(t[1]), w)) throw new SqlError(911, "Database '" + Name(t[1]) + "' does not exist. Make sure that the name is entered correctly.");
                 return (0, -1);
             }
-            if (k1 == "DATABASE" && (k0 == "CREATE" || k0 == "BACKUP" || k0 == "RESTORE"))
+            if (k1 == "DATABASE" && (k0 == "CREATE" || k0 == "DROP" || k0 == "BACKUP" || k0 == "RESTORE"))
                 return Database(k0, Name(t[2]), t.Count > 6 ? t[6].Text : null);
             if (k0 == "ALTER" && (k1 == "DATABASE" || k1 == "LOGIN" || k1 == "USER") || k0 == "SET" || k0 == "PRINT" || (k0 == "CREATE" && (k1 == "LOGIN" || k1 == "USER")))
             {
@@ -250,6 +250,10 @@ namespace SqlServerStandIn
                 case "CREATE":
                     if (File.Exists(file)) throw new SqlError(1801, "Database '" + name + "' already exists. Choose a different database name.");
                     Open(file).Dispose();
+                    break;
+                case "DROP":
+                    if (!File.Exists(file)) throw new SqlError(3701, "Cannot drop the database '" + name + "', because it does not exist or you do not have permission.");
+                    File.Delete(file);
                     break;
                 case "BACKUP":
                 case "RESTORE":

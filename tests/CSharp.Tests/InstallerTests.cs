@@ -16,6 +16,7 @@ namespace Tests
         public void DatabaseStepMakesTheGalnotiaDatabaseWithTheCompanyThatThePosReads()
         {
             File.Delete(Config);
+            TestDatabase.Drop("galnotia");
             RXPPM.LICENSED_ENTITY = "Test Fuel Co";
             RXPPM.STREET_ADDRESS = "1 O'Hare Rd";
             RXPPM.NUM_LICENSE = 3;

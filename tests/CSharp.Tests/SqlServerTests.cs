@@ -34,25 +34,18 @@ namespace Tests
         [Fact]
         public void ManagerBackUpThenRestoreBringsBackTheBackedUpData()
         {
-            try { Ui.Sql("master", "DROP DATABASE galnotia"); } catch (SqlException) { }    // the installer's test makes one too
+            TestDatabase.Drop("galnotia");    // the installer's test and the start-up restore make one too
             TestDatabase.Create("001_GALNOTIA/src/Database/galnotia.sql", "galnotia");
-            try
-            {
-                Program.DB_LOCATION = "Server=" + TestDatabase.Server + ";database=galnotia";
-                Ui.Sql("galnotia", "INSERT INTO tblDEPARTMENT VALUES(@p0, -1, 0.00, 0)", "FUEL");
-                using (var form = Ui.Show(new FormManager("1")))
-                    Ui.Click(form, "btnBackup");
-                Assert.Equal("Backup succeeded.", Ui.Messages[Ui.Messages.Count - 1]);
-                Ui.Sql("galnotia", "TRUNCATE TABLE [tblDEPARTMENT]");
-                // The Restore button first looks for the backup file in the POS's own folder, which here is not
-                // the stand-in's data folder: the test runs what the button runs once that file is found.
-                Assert.True(DBClass.RestoreDB());
-                Assert.Equal("FUEL", Ui.Sql("galnotia", "SELECT DPMTNAME FROM tblDEPARTMENT"));
-            }
-            finally
-            {
-                Ui.Sql("master", "DROP DATABASE galnotia");
-            }
+            Program.DB_LOCATION = "Server=" + TestDatabase.Server + ";database=galnotia";
+            Ui.Sql("galnotia", "INSERT INTO tblDEPARTMENT VALUES(@p0, -1, 0.00, 0)", "FUEL");
+            using (var form = Ui.Show(new FormManager("1")))
+                Ui.Click(form, "btnBackup");
+            Assert.Equal("Backup succeeded.", Ui.Messages[Ui.Messages.Count - 1]);
+            Ui.Sql("galnotia", "TRUNCATE TABLE [tblDEPARTMENT]");
+            // The Restore button first looks for the backup file in the POS's own folder, which here is not
+            // the stand-in's data folder: the test runs what the button runs once that file is found.
+            Assert.True(DBClass.RestoreDB());
+            Assert.Equal("FUEL", Ui.Sql("galnotia", "SELECT DPMTNAME FROM tblDEPARTMENT"));
         }
     }
 }

@@ -56,5 +56,17 @@ namespace Tests
             }
             return name;
         }
+
+        /// <summary>Drops the database of that name if there is one (galnotia, the name that the POS's backup,
+        /// the start-up restore and the installer use), with no pooled session left on it.</summary>
+        public static void Drop(string name)
+        {
+            SqlConnection.ClearAllPools();
+            using (var con = new SqlConnection(ConnectionString("master")))
+            {
+                con.Open();
+                try { new SqlCommand("DROP DATABASE " + name, con).ExecuteNonQuery(); } catch (SqlException) { }
+            }
+        }
     }
 }
