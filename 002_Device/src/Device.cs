@@ -751,11 +751,14 @@ namespace Device
                             m_aEventSinkHelpers.RemoveAt(i);
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             // cnt was read before the removal, so 1 here means the list is now
-                            // empty. The connection point is then released and both fields are
-                            // reset, so the next add call runs Init again.
+                            // empty. The connection point is then released (when it is a COM
+                            // object: a managed one, as the stand-in's under Mono, has no COM
+                            // reference to release) and both fields are reset, so the next add
+                            // call runs Init again.
                             if ((cnt <= 1))
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }
@@ -821,7 +824,8 @@ namespace Device
                             m_ConnectionPoint.Unadvise(helper.m_dwCookie);
                             if ((cnt <= 1))
                             {
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
                                 m_ConnectionPoint = null;
                                 m_aEventSinkHelpers = null;
                             }

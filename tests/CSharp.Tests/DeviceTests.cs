@@ -1,4 +1,7 @@
+using System;
 using System.IO;
+using System.Runtime.InteropServices;
+using Device;
 using Xunit;
 
 namespace Tests
@@ -20,6 +23,29 @@ namespace Tests
         public void UnreadableSwipeRaisesErrorWithCodeAndText()
         {
             Assert.Contains("Error 2: Error reading track data", Run("no card data", 1));
+        }
+
+        [Fact]
+        public void RemovedHandlersAreNotCalled()
+        {
+            string port = Path.GetTempFileName();
+            File.WriteAllText(port, "%B4111111111111111^DOE/JOHN^25121010000000000000?\n");
+            var ocx = (_OCXDevice)DeviceExample.Program.CreateByProgId("Device.OCXDevice");
+            var cei = (ComEventInterfaceAttribute)Attribute.GetCustomAttribute(typeof(__OCXDevice_Event), typeof(ComEventInterfaceAttribute));
+            var events = (__OCXDevice_Event)Activator.CreateInstance(cei.EventProvider, ocx);
+            int calls = 0;
+            __OCXDevice_CardSwipeEventHandler onSwipe = () => calls++;
+            __OCXDevice_ErrorEventHandler onError = () => calls++;
+            events.CardSwipe += onSwipe;
+            events.CardSwipe -= onSwipe;
+            events.Error += onError;
+            events.Error -= onError;
+            ocx.Port = port;
+            Assert.True(ocx.Initialize(true) && ocx.GetCardSwipe());
+            Assert.False(ocx.GetCardSwipe());
+            ocx.ShutdownApp();
+            File.Delete(port);
+            Assert.Equal(0, calls);
         }
 
         private static string Run(string swipe, int exitCode)
