@@ -11,12 +11,14 @@ namespace Tests
     public class DeviceTests
     {
         [Fact]
-        public void SwipeGivesCardNameAndExpiry()
+        public void SwipeGivesCardNameAndExpiryThenPinEntryAndReceipt()
         {
-            string output = Run("%B4111111111111111^DOE/JOHN^25121010000000000000?;4111111111111111=25121010000000000000?", 0);
+            string output = Run("%B4111111111111111^DOE/JOHN^25121010000000000000?;4111111111111111=25121010000000000000?\n4321", 0, "Thank you");
             Assert.Contains("Card: 4111111111111111", output);
             Assert.Contains("Name: DOE/JOHN", output);
             Assert.Contains("Expiry: 2512", output);
+            Assert.Contains("PIN: 4321", output);
+            Assert.Contains("Receipt written to ", output);
         }
 
         [Fact]
@@ -48,12 +50,16 @@ namespace Tests
             Assert.Equal(0, calls);
         }
 
-        private static string Run(string swipe, int exitCode)
+        private static string Run(string swipe, int exitCode, string receipt = "")
         {
             string port = Path.GetTempFileName();
             File.WriteAllText(port, swipe + "\n");
             var output = new StringWriter();
-            Assert.Equal(exitCode, DeviceExample.Program.Run(port, output));
+            Assert.Equal(exitCode, DeviceExample.Program.Run(port, new StringReader(receipt), output));
+            string receiptFile = Path.ChangeExtension(port, ".receipt");
+            if (receipt != "")
+                Assert.Equal(receipt + "\n", File.ReadAllText(receiptFile));
+            File.Delete(receiptFile);
             File.Delete(port);
             return output.ToString();
         }
