@@ -19,7 +19,12 @@ Module Program
 
         ' Swipe
         Dim tp As New TrackParser()
-        tp.ParseTracks(swipe, "")
+        Try
+            tp.ParseTracks(swipe, "")
+        Catch ex As Exception
+            Console.WriteLine("Error: {0}", ex.Message)
+            Return 1
+        End Try
         Console.WriteLine("Track 1: card {0}, holder {1}, expiry {2}", tp.Track1Card, tp.Track1Cardholder, tp.Track1Expiry)
         Console.WriteLine("Track 2: card {0}, expiry {1}", tp.Track2Card, tp.Track2Expiry)
 
