@@ -32,7 +32,7 @@ namespace VELMERIX
             for (int i = 0; i < 7; i++)
             {
                 day = dtpFrom.Value.Date.AddDays(i);
-                sales = DBClass.GetDailySales(day.ToString());
+                sales = DBClass.GetPeriodicSales(day.ToString(), day.AddDays(1).ToString());
                 total += sales;
                 listViewReport.Items.Add(new ListViewItem(new string[] { day.ToString("ddd, MMM d, yyyy"), sales.ToString("N") }));
             }

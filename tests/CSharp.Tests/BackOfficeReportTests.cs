@@ -106,7 +106,8 @@ namespace Tests
         public void WeeklySalesPerDay()
         {
             string[][] rows = Report(new VELMERIX.FormReportWeeklySales(), Days(Day1.AddDays(-1), default(DateTime)));
-            Assert.Equal(new[] { "0.00", "53.21", "34.74", "0.00", "0.00", "0.00", "0.00", "87.95" }, rows.Select(r => r[1]).ToArray());
+            // The ADD CASH paid in on Day1 is no sale, as on the Month chart.
+            Assert.Equal(new[] { "0.00", "3.21", "34.74", "0.00", "0.00", "0.00", "0.00", "37.95" }, rows.Select(r => r[1]).ToArray());
         }
 
         [Fact]
