@@ -75,9 +75,10 @@ namespace Tests
         {
             string db = PosDevicesTests.UseNewDatabase();
             int year = DateTime.Now.Year;
-            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSECATEGORY VALUES ('RENT', 'EXPENSES'), ('POWER', 'EXPENSES')");
-            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSE VALUES ('EXPENSES', 'RENT', 'Rent', @p0, 300, 'CHECK', 'vm', 'No', '1', '1', NULL)", new DateTime(year, 1, 5));
-            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSE VALUES ('EXPENSES', 'POWER', 'Power', @p0, 100, 'CASH', 'vm', 'No', '1', '1', NULL)", new DateTime(year, 1, 9));
+            // The seeded PAYROLL EXPENSES and a second category of type EXPENSES.
+            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSECATEGORY VALUES ('RENT', 'EXPENSES')");
+            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSE VALUES ('EXPENSES', 'PAYROLL EXPENSES', 'Payroll', @p0, 300, 'CHECK', 'vm', 'No', '1', '1', NULL)", new DateTime(year, 1, 5));
+            PosDevicesTests.Sql(db, "INSERT INTO tblEXPENSE VALUES ('EXPENSES', 'RENT', 'Rent', @p0, 100, 'CASH', 'vm', 'No', '1', '1', NULL)", new DateTime(year, 1, 9));
             using (var form = new GALNOTIA.FormChartIncome())
             {
                 form.Show();

@@ -209,6 +209,23 @@ namespace Tests
         }
 
         [Fact]
+        public void ExpenseIsAddedWithACategorySeededInTheNewDatabase()
+        {
+            string db = Ui.NewDatabase();
+            using (var form = Ui.Show(new FormExpense()))
+            {
+                Ui.Get<ComboBox>(form, "comboBoxType").SelectedItem = "COST OF GOODS SOLD";
+                Ui.Get<ComboBox>(form, "comboBoxCategory").SelectedIndex = 0;
+                Ui.Get<ComboBox>(form, "comboBoxTitle").Text = "SNACKS";
+                Ui.Get<TextBox>(form, "txtAmount").Text = "100";
+                Ui.Get<ComboBox>(form, "comboBoxPaidBy").SelectedItem = "CASH";
+                Ui.Click(form, "btnAddNew");
+            }
+            Assert.Equal(new[] { "A new expense record added." }, Ui.Messages);
+            Assert.Equal(100m, Ui.Dec(db, "SELECT AMOUNT FROM tblEXPENSE WHERE TYPE = 'COST OF GOODS SOLD' AND CATEGORY = 'PURCHASES' AND TITLE = 'SNACKS'"));
+        }
+
+        [Fact]
         public void UpcLabelsPrintTheUpcAOfAUpcECodeAndTheListWithItsTotal()
         {
             Grocery(Ui.NewDatabase());

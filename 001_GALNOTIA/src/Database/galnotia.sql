@@ -1,5 +1,6 @@
 -- The station database of the POS and the back office: its tables, in the column order that the
--- positional INSERTs need, and the settings rows that the programs read without a check.
+-- positional INSERTs need, the settings rows that the programs read without a check, and the expense
+-- categories that FormExpense offers (it takes no typed one): one for each of its types.
 -- Run on master (the installer's database step, the tests); batches are separated by GO.
 CREATE DATABASE galnotia
 GO
@@ -60,4 +61,6 @@ INSERT INTO tblCONFIG VALUES ('COMPANY_NAME', ''), ('ADDRESS', ''), ('CITY', '')
     ('PAYWARE_ADMIN_PASS', NULL), ('SMTP', 'localhost'), ('SMTP_PORT', '25'), ('ENABLE_SSL', 'false');
 INSERT INTO tblRECEIPTLINE VALUES ('H1', ''), ('H2', ''), ('H3', ''), ('H4', ''), ('H5', ''), ('H6', ''),
     ('F1', ''), ('F2', ''), ('F3', ''), ('F4', ''), ('F5', ''), ('F6', '');
+INSERT INTO tblEXPENSECATEGORY VALUES ('PAYROLL EXPENSES', 'EXPENSES'), ('PURCHASES', 'COST OF GOODS SOLD'),
+    ('SALES TAX', 'TAXES');
 GO
