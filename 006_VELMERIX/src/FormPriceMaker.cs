@@ -205,7 +205,7 @@ namespace VELMERIX
             txtItem.Text = k.GetValue()?.ToUpper();
 
             /* When user inputs item name. */
-            if (txtItem.Text != null)
+            if (k.GetValue() != null)
             {
                 /* Get case code information */
                 FormNumberPad num = new FormNumberPad(11); num.ShowDialog();

@@ -22,11 +22,9 @@ namespace Tests
         static void Call(object form, string method, params object[] args) =>
             form.GetType().GetMethod(method, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(form, args);
 
-        [Fact]
-        public void StartReadsTheSavedLocationAndTheCompany()
+        /// <summary>Starts the back office on the database saved as its location, and runs use on it.</summary>
+        static void Start(string db, Action<VELMERIX.FormStart> use)
         {
-            string db = NewDatabase();
-            Sql(db, "UPDATE tblCONFIG SET VALUE = 'CORNER GAS' WHERE TYPE = 'COMPANY_NAME'");
             VELMERIX.Program.DB_LOCATION = null;
             // The data folder's file: under Mono a file of that literal name in the current folder.
             File.WriteAllText("C:\\GALNOTIA\\Data\\CXP-SERVER.dat", "Server=" + TestDatabase.Server + ";database=" + db + Environment.NewLine);
@@ -35,14 +33,42 @@ namespace Tests
                 using (var start = new VELMERIX.FormStart())
                 {
                     start.Show();
-                    Assert.Equal("CORNER GAS", RXPPM.LICENSED_ENTITY);
-                    Assert.Equal(1, RXPPM.NUM_LICENSE);
+                    use(start);
                 }
             }
             finally
             {
                 File.Delete("C:\\GALNOTIA\\Data\\CXP-SERVER.dat");
             }
+        }
+
+        [Fact]
+        public void StartReadsTheSavedLocationAndTheCompany()
+        {
+            string db = NewDatabase();
+            Sql(db, "UPDATE tblCONFIG SET VALUE = 'CORNER GAS' WHERE TYPE = 'COMPANY_NAME'");
+            Start(db, start =>
+            {
+                Assert.Equal("CORNER GAS", RXPPM.LICENSED_ENTITY);
+                Assert.Equal(1, RXPPM.NUM_LICENSE);
+            });
+        }
+
+        [Fact]
+        public void PriceMakerInsertsNothingWhenTheItemNameIsCancelled()
+        {
+            string db = NewDatabase();
+            Sql(db, "INSERT INTO tblDEPARTMENT VALUES ('GROCERY', '', 0, 0)");
+            using (var form = Ui.Show(new VELMERIX.FormPriceMaker()))
+            {
+                Get<ComboBox>(form, "cboxDpmt").SelectedIndex = 0;
+                Get<TextBox>(form, "txtCaseCost").Text = "12.00";
+                Get<TextBox>(form, "txtCaseCount").Text = "12";
+                Get<TextBox>(form, "txtBarcode").Text = "012345678905\n";
+                // The name keyboard is cancelled (CLR); the case code and count pads would take 777 and 6.
+                Ui.Click(form, "CHANGE_GAP_TIMER_Tick", (Action<Form>)(k => Ui.Get<Button>(k, "b_CLEAR").PerformClick()), "777", "6");
+            }
+            Assert.Equal(0, Ui.Int(db, "SELECT COUNT(ID) FROM tblITEM"));
         }
 
         [Fact]
