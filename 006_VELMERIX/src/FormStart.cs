@@ -151,6 +151,8 @@ namespace VELMERIX
                 RXPPM.STREET_ADDRESS = DBClass.getConfig("ADDRESS");
                 // Convert.ToInt32 throws on a non-numeric value; a null config value yields 0.
                 RXPPM.NUM_LICENSE = Convert.ToInt32(DBClass.getConfig("NUMBER_OF_LICENSES"));
+                // The printer that Item > Inventory and Scratch print to, as the POS's start opens it.
+                ClassOposPrinter.Initialize();
             }
             else
                 MessageBox.Show("Cannot establish database connection.", "Back Office", MessageBoxButtons.OK);

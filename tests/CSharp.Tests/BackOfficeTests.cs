@@ -55,6 +55,23 @@ namespace Tests
         }
 
         [Fact]
+        public void ItemMenuPrintsInventoryAndScratchReportsToThePrinterTheStartOpens()
+        {
+            string db = Ui.NewDatabase();
+            // The POS's start is not run: no printer is open until the back office's start opens it.
+            PosDevicesTests.Call("ClassOposPrinter", "Dispose");
+            Sql(db, "INSERT INTO tblDEPARTMENT VALUES ('SCRATCH', '', 0, 0)");
+            Sql(db, "INSERT INTO tblITEM VALUES ('LUCKY 7', 5.00, 0, 1, 0, '7777', '7777', 60, 60, 0)");
+            Start(db, start =>
+            {
+                Ui.Click(start, "inventoryToolStripMenuItem_Click", (Action<Form>)(f => { Ui.Click(f, "btnPrint"); f.Close(); }));
+                Ui.Click(start, "scratchToolStripMenuItem_Click", (Action<Form>)(f => { Ui.Click(f, "btnReport"); f.Close(); }));
+            });
+            Assert.Contains("ITEM REPORT", Ui.Journal);
+            Assert.Contains("SCRATCH REPORT", Ui.Journal);
+        }
+
+        [Fact]
         public void PriceMakerInsertsNothingWhenTheItemNameIsCancelled()
         {
             string db = NewDatabase();
