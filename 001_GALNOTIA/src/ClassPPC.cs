@@ -9,6 +9,9 @@ using System.ServiceModel.Channels;
 using System.ServiceProcess;
 using System.Net;
 using System.Net.Sockets;
+using System.Runtime.Remoting;
+using System.Runtime.Remoting.Messaging;
+using System.Runtime.Remoting.Proxies;
 using System.Text.RegularExpressions;
 using System.Threading;
 using FormStart = GALNOTIA.FormSignOff;
@@ -250,12 +253,59 @@ namespace GALNOTIA
             cBinding.SendTimeout = TimeSpan.MaxValue;
             cBinding.ReceiveTimeout = TimeSpan.MaxValue;
 
-            client = channelFactory.CreateChannel();
+            // Mono's net.tcp host serves no new connection while one it accepted has sent nothing,
+            // so the channel this one replaces is closed first.
+            if (client != null)
+            {
+                ((IClientChannel)client).Abort();
+            }
+            try
+            {
+                client = channelFactory.CreateChannel();
+            }
+            catch (SocketException e)
+            {
+                // Mono's channel connects as it is made, .NET's at its first call: with the payment
+                // server down, each call on the channel that takes its place throws the failure there.
+                client = (IPAYwarePCServiceEndpoint)new UnconnectedChannel(e).GetTransparentProxy();
+            }
             // Mono's net.tcp channel factory opens a TransactionScope that it never closes; the
             // ambient transaction it leaves would make every later SqlConnection ask for DTC.
             System.Transactions.Transaction.Current = null;
 
             ((IContextChannel)client).OperationTimeout = new TimeSpan(0, 30, 0);
+        }
+
+        /// <summary>
+        /// The channel whose connection failed: every call of IPAYwarePCServiceEndpoint throws that
+        /// failure, and the channel's own members (State, Abort, OperationTimeout) answer as a
+        /// channel not yet opened.
+        /// </summary>
+        private class UnconnectedChannel : RealProxy, IRemotingTypeInfo
+        {
+            private readonly Exception failure;
+
+            public UnconnectedChannel(Exception failure) : base(typeof(IPAYwarePCServiceEndpoint))
+            {
+                this.failure = failure;
+            }
+
+            public string TypeName { get; set; }
+
+            public bool CanCastTo(Type fromType, object o)
+            {
+                return true;
+            }
+
+            public override IMessage Invoke(IMessage msg)
+            {
+                IMethodCallMessage call = (IMethodCallMessage)msg;
+                if (call.MethodBase.DeclaringType == typeof(IPAYwarePCServiceEndpoint))
+                {
+                    return new ReturnMessage(failure, call);
+                }
+                return new ReturnMessage(call.MethodName == "get_State" ? (object)CommunicationState.Created : null, null, 0, call.LogicalCallContext, call);
+            }
         }
 
         /// <summary>

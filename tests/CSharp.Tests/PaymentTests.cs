@@ -6,6 +6,7 @@ using System.Linq;
 using System.Net;
 using System.Net.Sockets;
 using System.Threading;
+using System.Windows.Forms;
 using GALNOTIA;
 using Xunit;
 
@@ -91,6 +92,34 @@ namespace Tests
             Assert.NotEqual(first, ClassPPC.GetStrongPassword());
             Assert.Equal(ClassPPC.GetStrongPassword(), DBClass.getStationValue(Environment.MachineName, "PPC_USER_PW"));
             Assert.Contains("RESPONSE_TEXT=PASSWORD CHANGED", Journal("ProcessSystemCommand", "COMMAND=CHANGE_PW"));
+        }
+
+        /// <summary>The start opens the payment channel (FormSignOff), then Environment > PAYwarePC > Apply
+        /// runs the admin check on a new one; the messages after "Are you sure..." and "Updated.".</summary>
+        string[] ApplyRightAfterAStart()
+        {
+            var endPoint = new Uri(DBClass.getConfig("PAYWARE_END_POINT"));
+            ClassPPC.InitializeConnection();
+            Ui.Messages.Clear();
+            // a call the server never answers fails when the server is stopped, instead of blocking the run
+            using (new System.Threading.Timer(_ => Stop(), null, 30000, Timeout.Infinite))
+            using (var form = Ui.Show(new FormEnvironment()))
+            {
+                Ui.Get<TabControl>(form, "tabControl").SelectedIndex = 3;
+                Ui.Get<TextBox>(form, "txtPPCEndPoint").Text = endPoint.Host;
+                Ui.Get<TextBox>(form, "txtPPCPort").Text = endPoint.Port.ToString();
+                Ui.Click(form, "btnPPCApply");
+            }
+            return Ui.Messages.Skip(2).ToArray();
+        }
+
+        [Fact]
+        public void PAYwarePCApplyRightAfterAStartIsAnsweredAndAfterAStartWithTheServerDownReportsTheFailure()
+        {
+            Assert.Equal(new[] { "Information updated." }, ApplyRightAfterAStart());
+
+            Stop();
+            Assert.Equal(new[] { "Connection refused", "Information updated." + Environment.NewLine + "However, PAYware admin passwod is not correct." }, ApplyRightAfterAStart());
         }
 
         [Fact]
