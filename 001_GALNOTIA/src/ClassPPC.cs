@@ -462,8 +462,18 @@ namespace GALNOTIA
                 responses = client.ProcessSystemCommand(txs);
                 if (ClassUtility.IsNumber(responses.RESPONSE_TEXT))
                 {
-                    // A numeric reply is the expiry date of a password the server accepted.
-                    result = true;
+                    // A numeric reply is made into a date by inserting slashes after the 2nd and
+                    // 4th digits, so "010225" becomes "01/02/25". Convert.ToDateTime then reads it
+                    // with the current culture. Days is truncated toward zero, so the expiry day
+                    // itself gives 0 and counts, and a past date gives a negative value, which
+                    // does not.
+                    String s = responses.RESPONSE_TEXT.Insert(2, "/");
+                    s = s.Insert(5, "/");
+                    int days = Convert.ToDateTime(s).Subtract(DateTime.Now).Days;
+                    if (days >= 0)
+                    {
+                        result = true;
+                    }
                 }
                 else if (responses.RESPONSE_TEXT.ToUpper().Contains("EXPIRED"))
                 {
