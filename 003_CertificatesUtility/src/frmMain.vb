@@ -141,7 +141,7 @@ Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
 
         If Me.optCurrentUser.Checked = True Then
             _storeLocation = StoreLocation.CurrentUser
@@ -159,8 +159,8 @@ Public Class frmMain
             _storeName = StoreName.Root
         End If
 
-        ' Flags are cleared before checking so the indicators follow the stores each time the
-        ' window regains focus.
+        ' Flags are cleared before checking so the indicators follow the stores when the window
+        ' is first shown and each time it regains focus.
         _rootCerExists = False
         _myPfxExists = False
 

@@ -3,7 +3,8 @@ Imports System.Security.Cryptography.X509Certificates
 Imports System.Windows.Forms
 
 ' 003's frmMain run as a user runs it (as root, under Mono and Xvfb): pick the certificate type,
-' Remove, then Install; after each click the machine store and the "installed" mark agree.
+' Remove, start it again, then Install; after each click and at the start the machine store and the
+' "installed" mark agree.
 Public Class CertificatesUtilityTests
 
     <Theory>
@@ -18,6 +19,13 @@ Public Class CertificatesUtilityTests
             CType(Find(form, "btnRemove"), Button).PerformClick()
             Assert.False(InStore(store, subject))
             Assert.False(Find(form, mark).Visible)
+        End Using
+        Using form As New CertificatesUtility.frmMain()
+            ' a window just started marks what the store holds
+            form.Show()
+            Application.DoEvents()
+            Assert.False(Find(form, mark).Visible)
+            CType(Find(form, opt), RadioButton).Checked = True
             CType(Find(form, "btnInstall"), Button).PerformClick()
             Assert.True(InStore(store, subject))
             Assert.True(Find(form, mark).Visible)
