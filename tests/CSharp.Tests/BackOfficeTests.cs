@@ -33,6 +33,7 @@ namespace Tests
                 using (var start = new VELMERIX.FormStart())
                 {
                     start.Show();
+                    Ui.NoClickSound();
                     use(start);
                 }
             }

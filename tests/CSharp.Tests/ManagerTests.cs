@@ -47,6 +47,11 @@ namespace Tests
 
         public static decimal Dec(string db, string sql, params object[] values) => Convert.ToDecimal(Sql(db, sql, values));
 
+        /// <summary>Leaves the click sound that a start loads unplayed: Mono's SoundPlayer plays on a thread-pool
+        /// thread, spins for ever where there is no sound device and fails when plays overlap, as the tests' clicks do.</summary>
+        public static void NoClickSound() =>
+            typeof(ClassSound).GetField("_default", BindingFlags.NonPublic | BindingFlags.Static).SetValue(null, null);
+
         public static T Show<T>(T form) where T : Form
         {
             form.Show();

@@ -65,7 +65,9 @@ namespace Tests
         {
             Ui.Sql(db, "INSERT INTO tblEMPLOYEE VALUES ('1', 'ANN', 'LEE', 'MANAGER', 'true', 'S', 'C', 'ST', '0', '0', NULL, 'SINGLE', 0, 0, 'YES', 8.00, NULL, NULL, 'WORKING', NULL)");
             File.WriteAllText("C:\\GALNOTIA\\Data\\CXP-SERVER.dat", "Server=" + TestDatabase.Server + ";database=" + db + Environment.NewLine);
-            return new FormSignOff();
+            var form = new FormSignOff();
+            form.Load += (sender, e) => Ui.NoClickSound();
+            return form;
         }
 
         [Fact]
@@ -114,6 +116,7 @@ namespace Tests
             {
                 using (var form = Start(db))
                     Ui.Click(form, "FormSignOff_Load", splash, closeEnvironment, DialogResult.Yes, chooseFolder);
+                Ui.NoClickSound();
                 Assert.Contains("Import completed.", Ui.Messages);
                 Assert.Equal("backup " + db, File.ReadAllText("c:\\GALNOTIA\\Data\\Backup\\galnotia_backup.bak"));
             }
