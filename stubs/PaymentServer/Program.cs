@@ -8,6 +8,7 @@ using System;
 using System.Globalization;
 using System.IO;
 using System.ServiceModel;
+using System.ServiceModel.Description;
 using System.Security.Cryptography.X509Certificates;
 using System.Threading;
 using Ixdara.PAYwarePC.Server;
@@ -59,6 +60,10 @@ namespace PaymentServer
             // Under Mono a net.tcp host named localhost listens on every address of this machine.
             var host = new ServiceHost(service, new Uri("net.tcp://localhost:" + port + "/PAYwarePC"));
             host.AddServiceEndpoint(typeof(IPAYwarePCServiceEndpoint), binding, "");
+            // One session at a time, each closed before the next is accepted: Mono's net.tcp host loses
+            // a connection that comes while another session is open or closing (the POS closes its
+            // channel before it opens the next one).
+            host.Description.Behaviors.Add(new ServiceThrottlingBehavior { MaxConcurrentSessions = 1 });
             host.Credentials.ServiceCertificate.Certificate = ServiceCertificate(pfx, pfxPassword);
             // The clients' certificate is the same one (PPCSignedByCA2), issued by the CA that 003 installs.
             host.Credentials.ClientCertificate.Authentication.CertificateValidationMode = System.ServiceModel.Security.X509CertificateValidationMode.ChainTrust;
