@@ -278,8 +278,9 @@ namespace GALNOTIA
 
         /// <summary>
         /// The channel whose connection failed: every call of IPAYwarePCServiceEndpoint throws that
-        /// failure, and the channel's own members (State, Abort, OperationTimeout) answer as a
-        /// channel not yet opened.
+        /// failure, and the channel's own members (Abort, OperationTimeout) do nothing. Its State is
+        /// Closed, so GetClient makes a new channel at the next call, which reaches the server once
+        /// it is up, as .NET's channel made while the server was down does.
         /// </summary>
         private class UnconnectedChannel : RealProxy, IRemotingTypeInfo
         {
@@ -304,7 +305,7 @@ namespace GALNOTIA
                 {
                     return new ReturnMessage(failure, call);
                 }
-                return new ReturnMessage(call.MethodName == "get_State" ? (object)CommunicationState.Created : null, null, 0, call.LogicalCallContext, call);
+                return new ReturnMessage(call.MethodName == "get_State" ? (object)CommunicationState.Closed : null, null, 0, call.LogicalCallContext, call);
             }
         }
 

@@ -104,12 +104,24 @@ namespace Tests
         }
 
         [Fact]
-        public void PAYwarePCApplyRightAfterAStartIsAnsweredAndAfterAStartWithTheServerDownReportsTheFailure()
+        public void PAYwarePCApplyRightAfterAStartIsAnsweredAndAfterAStartWithTheServerDownReportsTheFailureUntilTheServerIsUp()
         {
+            Register("100010002");
             Assert.Equal(new[] { "Information updated." }, ApplyRightAfterAStart());
 
             Stop();
             Assert.Equal(new[] { "Connection refused", "Information updated." + Environment.NewLine + "However, PAYware admin passwod is not correct." }, ApplyRightAfterAStart());
+
+            // the server started after the POS: Force Settle, with no Apply before it, reaches it
+            StartServer(AdminPassword);
+            Ui.Messages.Clear();
+            using (var form = Ui.Show(new FormEnvironment()))
+            {
+                Ui.Get<TabControl>(form, "tabControl").SelectedIndex = 3;
+                Ui.Click(form, "btnForceSettle", DialogResult.OK);
+            }
+            Assert.Equal("Force settle successful.", Ui.Messages.Last());
+            Assert.NotNull(Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
         }
 
         [Fact]
