@@ -1,6 +1,7 @@
 // The POS Environment window and the forms it opens (issue 11), driven through their buttons on a fresh
 // galnotia database; mails are read from the SMTP stand-in's folder (MIVITIA_MAIL_DIR, run-tests.sh).
 using System;
+using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using System.Threading;
@@ -271,6 +272,40 @@ namespace Tests
                 Ui.Click(form, "listViewExpense_Click");
                 Assert.Equal(DateTime.Today.AddDays(-DateTime.Today.Day + 1), Ui.Get<DateTimePicker>(form, "dateTimePicker1").Value);
             }
+        }
+
+        [Fact]
+        public void AboutSysInfoStartsSystemInformationAndTheFormStaysOpen()
+        {
+            Ui.NewDatabase();
+            // Mono starts msinfo32.exe from the current folder, where the README's POS start puts the stand-in
+            string folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName;
+            File.Copy(Path.Combine(TestDatabase.Root, "out", "msinfo32.exe"), Path.Combine(folder, "msinfo32.exe"));
+            var before = Process.GetProcesses().Select(p => p.Id).ToList();
+            string current = Environment.CurrentDirectory;
+            Environment.CurrentDirectory = folder;
+            try
+            {
+                using (var form = Ui.Show(new FormEnvironment()))
+                {
+                    Ui.Get<TabControl>(form, "tabControl").SelectedTab = Ui.Get<TabPage>(form, "tabPageAbout");
+                    Ui.Click(form, "btnAboutSysInfo");
+                    Assert.True(form.Visible);
+                }
+            }
+            finally
+            {
+                Environment.CurrentDirectory = current;
+            }
+            string CommandLine(int id)
+            {
+                try { return File.ReadAllText("/proc/" + id + "/cmdline"); }
+                catch (IOException) { return ""; }
+            }
+            var started = Process.GetProcesses().Where(p => !before.Contains(p.Id) && CommandLine(p.Id).Contains("msinfo32.exe")).ToList();
+            Assert.Single(started);
+            started[0].Kill();
+            Directory.Delete(folder, true);
         }
     }
 }
