@@ -47,10 +47,15 @@ namespace GALNOTIA {
         public static void OpenDrawer() {
             try {
                 myDrawer.OpenDrawer();
-                // Polls every 100 ms until the device reports open, so the close wait starts on an
-                // open drawer.
+                // Polls every 100 ms, for at most 20 s, until the device reports open, so the close
+                // wait starts on an open drawer.
+                int waited = 0;
                 while (!myDrawer.DrawerOpened) {
+                    if (waited >= 20000) {
+                        return;
+                    }
                     Thread.Sleep(100);
+                    waited += 100;
                 }
                 // Blocks until closed; after 20 s open it beeps at 2000 Hz for 100 ms every
                 // second.
