@@ -204,8 +204,8 @@ namespace GALNOTIA
                         }
                         else
                         {
-                            // Items with only a first cell print just that cell.
-                            if (listView.Items[i].SubItems.Count > 1)
+                            // Items print only the cells they have.
+                            if (listView.Items[i].SubItems.Count > j)
                             {
                                 line = line + listView.Items[i].SubItems[j].Text.PadLeft(18);
                             }
@@ -308,7 +308,7 @@ namespace GALNOTIA
                         }
                         else
                         {
-                            if (listView.Items[i].SubItems.Count > 1)
+                            if (listView.Items[i].SubItems.Count > j)
                             {
                                 line = line + listView.Items[i].SubItems[j].Text.PadLeft(12);
                             }
