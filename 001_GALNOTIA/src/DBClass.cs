@@ -977,7 +977,7 @@ namespace GALNOTIA
             ds = new DataSet();
             con = getConnection();
             da.SelectCommand = new SqlCommand("SELECT SUM((PRICE * COUNT) + TAX) AS TOTAL FROM tblTX WHERE DPMTNUM < 100 " +
-                "AND STATE <> 'WINNING' AND " + targetString, con);
+                "AND ITEMNAME <> 'WINNING' AND " + targetString, con);
             da.Fill(ds);
             dt = ds.Tables[0];
             foundRows = null;
