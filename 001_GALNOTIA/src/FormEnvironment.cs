@@ -1111,7 +1111,7 @@ namespace GALNOTIA
         {
             this.txtPPCPassword.Text = DBClass.getConfig("PAYWARE_ADMIN_PASS");
             this.txtPPCEndPoint.Text = DBClass.getConfig("PAYWARE_END_POINT").Replace("net.tcp://","");
-            this.txtPPCEndPoint.Text = this.txtPPCEndPoint.Text.Replace(":31405/PAYwarePC","");
+            this.txtPPCEndPoint.Text = this.txtPPCEndPoint.Text.Replace(":" + DBClass.getConfig("PAYWARE_PORT") + "/PAYwarePC","").Replace(":31405/PAYwarePC","");
             this.txtPPCPort.Text = DBClass.getConfig("PAYWARE_PORT");
         }
 
