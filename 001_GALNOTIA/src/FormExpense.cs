@@ -352,7 +352,13 @@ namespace GALNOTIA
 
                     if (txtCheckNumber.Text.Length > 0)
                     {
-                        checkNum = Convert.ToInt32(txtCheckNumber.Text).ToString();
+                        int checkNumber;
+                        if (!int.TryParse(txtCheckNumber.Text, out checkNumber))
+                        {
+                            MessageBox.Show("Insert a valid check number.", "Expense Manager", MessageBoxButtons.OK);
+                            return;
+                        }
+                        checkNum = checkNumber.ToString();
                     }
                     else
                     {
@@ -430,6 +436,8 @@ namespace GALNOTIA
 
                 if (buttonClicked == DialogResult.Yes)
                 {
+                    id = listViewExpense.SelectedItems[0].Text;
+                    foundItem = dt.Select("ID = " + id);
                     deleteString = "DELETE FROM tblEXPENSE WHERE ID = " + id;
                     if (DBClass.DeleteData(deleteString))
                     {
@@ -479,7 +487,13 @@ namespace GALNOTIA
 
                         if (txtCheckNumber.Text.Length > 0)
                         {
-                            checkNum = Convert.ToInt32(txtCheckNumber.Text).ToString();
+                            int checkNumber;
+                            if (!int.TryParse(txtCheckNumber.Text, out checkNumber))
+                            {
+                                MessageBox.Show("Insert a valid check number.", "Expense Manager", MessageBoxButtons.OK);
+                                return;
+                            }
+                            checkNum = checkNumber.ToString();
                         }
                         else
                         {
