@@ -1403,7 +1403,7 @@ namespace GALNOTIA
                             if (DBClass.UpdateData(myString))
                             {
                                 myString = "UPDATE tblTX SET DPMTNUM = " + newDpmtNum.ToString() + " WHERE DPMTNUM = " + dpmtNum.ToString() +
-                                    " AND ITEMNAME = '" + NAME.Replace("'", "''") + "' AND PRICE = " + PRICE;
+                                    " AND ITEMNAME = '" + listViewItem.SelectedItems[i].SubItems[1].Text.Replace("'", "''") + "' AND PRICE = " + listViewItem.SelectedItems[i].SubItems[2].Text;
                                 if (DBClass.UpdateData(myString))
                                     successCount++;
                                 else
