@@ -444,10 +444,10 @@ namespace GALNOTIA
 			dsGid = DBClass.GetDataSet(myString);
 			dtGid  = dsGid.Tables[0];
 			foundGid = dtGid.Select();
-			// While a grade change is pending, INDEX keeps its value so the reload after the
-			// update stays on the same receipt; otherwise the newest receipt (last GID in
-			// ascending order) is shown first.
-			if(foundGid.Length > 0 && ChangeGrade == false)
+			// While a grade change is pending, INDEX keeps its value if still in range so the
+			// reload after the update stays on the same receipt; otherwise the newest receipt
+			// (last GID in ascending order) is shown first.
+			if(foundGid.Length > 0 && (ChangeGrade == false || INDEX >= foundGid.Length))
 			{
 				INDEX = foundGid.Length - 1;
 			}			
@@ -762,10 +762,20 @@ namespace GALNOTIA
 
 						if(DBClass.UpdateData(myString))
 						{
-							// DoCollect reloads by date with ChangeGrade still true, so INDEX is
-							// kept; this applies to the date list even if the receipt was found by
-							// card or barcode.
-							DoCollect();
+							// The list is reloaded by the same search that found the receipt, with
+							// ChangeGrade still true, so INDEX is kept.
+							if(cBoxCard.Checked)
+							{
+								DoCollectByCard();
+							}
+							else if(cBoxGid.Checked)
+							{
+								DoCollectByGid();
+							}
+							else
+							{
+								DoCollect();
+							}
 							SetHolder();
 							GetPayment();
 							ShowReceipt();
