@@ -233,10 +233,10 @@ namespace GALNOTIA
                             updateString = "UPDATE tblITEM SET " + priceOrCost + " = " + amountString + " WHERE DPMTNUM = " + dpmtNumString + " AND PRICE =  " + byPriceString;
                             if (DBClass.UpdateData(updateString))
                             {
-                                // Re-selects by PRICE equal to the new amount, so when Cost or 2
-                                // For Price was the target, the list shows items whose price
-                                // equals that amount.
-                                selectString = "SELECT NAME, PRICE, FORPRICE, COST FROM tblITEM WHERE DPMTNUM = " + dpmtNumString + " AND PRICE = " + amountString;
+                                // Re-selects the updated items: their PRICE is the new amount when
+                                // Price was the target, and is still the target price when Cost or
+                                // 2 For Price was the target.
+                                selectString = "SELECT NAME, PRICE, FORPRICE, COST FROM tblITEM WHERE DPMTNUM = " + dpmtNumString + " AND PRICE = " + (priceOrCost == "PRICE" ? amountString : byPriceString);
                                 UpdateListView();
                             }
 
