@@ -364,6 +364,10 @@ namespace GALNOTIA
 
         private void btnAccepted_Click(object sender, EventArgs e)
         {
+            if (CLOSING == true)
+            {
+                return;
+            }
             ClassSound.PlayDefault();
             // Cash back is handed out, not paid: 32.50 minus 20.00 leaves 12.50 paid.
             paidAmount = TRANS_AMOUNT - cashBackAmount;
