@@ -256,8 +256,8 @@ namespace GALNOTIA
                 try
                 {
                     // Opened in append mode, so the file is created on first use. The line goes to
-                    // the selected year's file. A write failure is swallowed and no message is
-                    // shown.
+                    // the selected year's file. A write failure shows a message and keeps the
+                    // inputs.
                     Sw = new StreamWriter("c:\\GALNOTIA\\Data\\Log\\" + cBoxYear.Text + "_TANK.log", true);
                     Sw.WriteLine(Description);
                     Sw.Close();
@@ -266,6 +266,8 @@ namespace GALNOTIA
                 {
                     if (Sw != null)
                         Sw.Close();
+                    MessageBox.Show("Could not save the entry.", "Tank Monitor", MessageBoxButtons.OK);
+                    return;
                 }
                 // The log is reloaded so the new line shows, and the inputs are reset for the next
                 // entry.
