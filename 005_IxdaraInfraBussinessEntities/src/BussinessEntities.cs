@@ -401,7 +401,6 @@ namespace Ixdara.Infra.BussinessEntities
     public class DBNullValues
     {
         // Dedicated DB-NULLs
-        private const string XML_LOCAL_DATE_TIME_FORMAT = "yyyy-MM-ddTHH:mm:ss.fffffffzzz";
 
         public const sbyte NULL_SBYTE = sbyte.MaxValue;
         public const byte NULL_BYTE = byte.MaxValue;
@@ -598,10 +597,10 @@ namespace Ixdara.Infra.BussinessEntities
                 case "DateTime":
  		            {
                         DateTime ldt_NULL_DATETIME = DateTime.MinValue;
-                        // The DateTime placeholder is MinValue written with a zone offset. The zzz
-                        // part depends on the machine's local time zone, so the text differs
-                        // between machines.
-                        lsAttrValue = ldt_NULL_DATETIME.ToString(XML_LOCAL_DATE_TIME_FORMAT);
+                        // The DateTime placeholder is MinValue written as the XML writer writes a
+                        // local time. The zone offset depends on the machine's local time zone, so
+                        // the text differs between machines.
+                        lsAttrValue = XmlConvert.ToString(ldt_NULL_DATETIME, XmlDateTimeSerializationMode.Local);
  		            }
                     break;
                 default:
