@@ -40,6 +40,7 @@ namespace VELMERIX
         /// One channel shared by every call in this class; Initialize replaces it each time.
         /// </summary>
         private static IPAYwarePCServiceEndpoint client = null;
+        private static ChannelFactory<IPAYwarePCServiceEndpoint> clientFactory = null;
         /// <summary>
         /// Shared request and response used by the password checks. DoSettle declares its own
         /// locals with the same names, which hide these.
@@ -66,9 +67,8 @@ namespace VELMERIX
         /// <returns></returns>
         public static IPAYwarePCServiceEndpoint GetClient()
         {
-            // Only a Closed channel is rebuilt. A Faulted channel is returned as it is, and a null
-            // client throws here.
-            if (((IClientChannel)client).State == CommunicationState.Closed)
+            // A Closed or Faulted channel is rebuilt, and a null client throws here.
+            if (((IClientChannel)client).State == CommunicationState.Closed || ((IClientChannel)client).State == CommunicationState.Faulted)
             {
                 InitializeConnection();
             }
@@ -180,6 +180,9 @@ namespace VELMERIX
             binding.SendTimeout = TimeSpan.MaxValue;
             binding.ReceiveTimeout = TimeSpan.MaxValue;
 
+            if (client != null) { ((IClientChannel)client).Abort(); }
+            if (clientFactory != null) { clientFactory.Abort(); }
+            clientFactory = factory;
             client = factory.CreateChannel();
             ((IContextChannel)client).OperationTimeout = new TimeSpan(0, 30, 0);
             #endregion
@@ -296,7 +299,7 @@ namespace VELMERIX
             bool settleFlag = false;
             bool hcFlag = false;
 
-            // Keeps the shared client, so a channel left Faulted by an earlier call is reused.
+            // Keeps the shared client; a channel left Faulted by an earlier call is rebuilt.
             client = GetClient();
 
             BatchTransaction txs = new BatchTransaction();
@@ -304,9 +307,10 @@ namespace VELMERIX
 
             txs.SOURCE = "CLIENT";
             txs.FUNCTION_TYPE = FunctionType.BATCH;
-            // Throws before the try blocks if the client id is not numeric, so ForceSettle is
-            // aborted.
-            txs.CLIENT_ID = Convert.ToInt64(clientId);
+            // A client id that is not numeric fails this station only.
+            long parsedClientId;
+            if (!long.TryParse(clientId, out parsedClientId)) { return false; }
+            txs.CLIENT_ID = parsedClientId;
             txs.USER_ID = station;
             txs.USER_PW = pass;
 
