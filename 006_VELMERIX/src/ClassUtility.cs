@@ -302,7 +302,7 @@ namespace VELMERIX
                 _storeid = ((Convert.ToInt32(_tempvalue) + _tempaddress.Length)).ToString();
                 // The digit value times (digit count + 1) can pass int.MaxValue when the address
                 // has many digits; the overflow exception then falls back to "9999".
-                _storeid = (Convert.ToInt32(_storeid) * (_tempvalue.Length + 1)).ToString();
+                _storeid = checked(Convert.ToInt32(_storeid) * (_tempvalue.Length + 1)).ToString();
 
                 _storeid = (Convert.ToInt32(_storeid) + (Convert.ToInt32(_storeid) % (_tempvalue.Length + 1))).ToString();
 
