@@ -1053,7 +1053,7 @@ namespace VELMERIX
             con = getConnection();
 
             da.SelectCommand = new SqlCommand("SELECT SUM((PRICE * COUNT) + TAX) AS TOTAL FROM tblTX " +
-                "WHERE STATE <> 'SAFE' AND STATE <> 'WINNING' AND " + whereClause, con);
+                "WHERE STATE <> 'SAFE' AND ITEMNAME <> 'WINNING' AND " + whereClause, con);
 
             da.Fill(dts);
             dt = dts.Tables[0];
