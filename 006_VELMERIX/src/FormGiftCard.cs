@@ -1,5 +1,6 @@
 using System;
 using System.Data;
+using System.Globalization;
 using System.Linq;
 using System.Windows.Forms;
 
@@ -197,10 +198,14 @@ namespace VELMERIX
             FormNumberPad nf = new FormNumberPad(5);
             nf.ShowDialog();
             // The value from the number pad is taken as the new rate without a range check, and
-            // SetRate runs even if the pad was closed without a new entry.
-            this.RewardRate = nf.GetAmount();
+            // SetRate runs only after the user confirms the value.
+            decimal rate = nf.GetAmount();
 
-            SetRate();
+            if (MessageBox.Show("Change reward rate to " + rate.ToString("F2") + "%?", "Gift Card", MessageBoxButtons.OKCancel).Equals(DialogResult.OK))
+            {
+                this.RewardRate = rate;
+                SetRate();
+            }
         }
 
         private void btnMailAddress_Click(object sender, EventArgs e)
@@ -285,7 +290,7 @@ namespace VELMERIX
                     // The balance is written as an absolute value with two decimals, e.g. 12.5
                     // becomes "BALANCE = 12.50". It is not added to the current balance.
                     this.myString = "UPDATE tblGIFT SET " +
-                                    "BALANCE = " + amount.ToString("F2") + " " +
+                                    "BALANCE = " + amount.ToString("F2", CultureInfo.InvariantCulture) + " " +
                                     "WHERE ID = '" + SqlText(this.ACCOUNT) + "'";
                     // The card list is reloaded only when UpdateData reports success, so the
                     // BALANCE column reflects the database.
