@@ -40,6 +40,7 @@ namespace VELMERIX
         private string gidStr = "";
         private string EmpName = "";
         private bool ChangeGrade = false;
+        private int searchMode = 0;
         #endregion
 
         #region constructor
@@ -81,7 +82,7 @@ namespace VELMERIX
             {
                 // During a grade change INDEX is kept so the same sale is shown again after the
                 // reload.
-                if (!ChangeGrade)
+                if (!ChangeGrade || INDEX >= foundGid.Length)
                 {
                     // Gids are ordered ascending, so the newest sale of the result is shown first.
                     INDEX = foundGid.Length - 1;
@@ -270,6 +271,7 @@ namespace VELMERIX
         private void DoCollect()
         {
             //show the list of items of selected time period
+            searchMode = 0;
 
             //collect the data
             timeFrom = Convert.ToDateTime(dateTimePicker1.Text).ToString("G");
@@ -307,6 +309,7 @@ namespace VELMERIX
 
         private void DoCollectByCard()
         {
+            searchMode = 1;
             // Card search covers the year up to now, whatever date is picked.
             timeFrom = DateTime.Now.AddYears(-1).ToString("G");
             timeTo = DateTime.Now.ToString("G");
@@ -340,6 +343,7 @@ namespace VELMERIX
         {
             listViewCheck.Items.Clear();
             long gidNum;
+            searchMode = 2;
             // Empty or non-numeric scans are dropped and the list stays cleared.
             if (gidStr == null || !long.TryParse(gidStr.Trim(), out gidNum))
             {
@@ -427,7 +431,18 @@ namespace VELMERIX
                                 // ChangeGrade is still true here, so LoadGids keeps INDEX and the
                                 // reload stays on the sale being corrected instead of jumping to
                                 // the last one.
-                                DoCollect();
+                                if (searchMode == 1)
+                                {
+                                    DoCollectByCard();
+                                }
+                                else if (searchMode == 2)
+                                {
+                                    DoCollectByGid();
+                                }
+                                else
+                                {
+                                    DoCollect();
+                                }
                                 SetHolder();
                                 GetPayment();
                                 ShowReceipt();
