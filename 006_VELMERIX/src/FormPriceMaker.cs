@@ -502,6 +502,10 @@ namespace VELMERIX
                             txtBarcode.ReadOnly = false;
                         }
                     }
+                    else
+                    {
+                        txtBarcode.ReadOnly = true;
+                    }
                 }
             }
             catch
@@ -536,9 +540,9 @@ namespace VELMERIX
             {
                 if (ClassUtility.IsNumber(txtRate.Text))
                 {
-                    // Rates are accepted only in [0, 100). At 100 the divisor 1 - rate/100 becomes
-                    // zero.
-                    if (Convert.ToDecimal(txtRate.Text) >= 0 && Convert.ToDecimal(txtRate.Text) < 100)
+                    // Rates are accepted only below 100, and negative only while the minus box is
+                    // checked. At 100 the divisor 1 - rate/100 becomes zero.
+                    if ((checkBoxMinus.Checked || Convert.ToDecimal(txtRate.Text) >= 0) && Convert.ToDecimal(txtRate.Text) < 100)
                     {
                         ProjectPrice();
                     }
