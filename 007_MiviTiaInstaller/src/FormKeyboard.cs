@@ -258,7 +258,7 @@ namespace MiviTia_Installer
             this.b_SPACE.TabStop = false;
             this.b_SPACE.Text = "SPACE";
             this.b_SPACE.UseVisualStyleBackColor = false;
-            this.b_SPACE.Click += new System.EventHandler(this.b_clear_Click);
+            this.b_SPACE.Click += new System.EventHandler(this.b_SPACE_Click);
             // 
             // b_Alt
             // 
@@ -960,8 +960,7 @@ namespace MiviTia_Installer
 		}
 
 		/// <summary>
-		/// b_SPACE is wired here, so the key captioned "SPACE" empties the text and forgets any
-		/// earlier reply, leaving the dialog open.
+		/// Empties the text and forgets any earlier reply, leaving the dialog open.
 		/// </summary>
 		private void b_clear_Click(object sender, EventArgs e)
 		{
