@@ -154,13 +154,12 @@ namespace GALNOTIA
         }
 
         /// <summary>
-        /// Returns the shared channel and rebuilds it only when it is Closed. A channel in any
-        /// other state, including Faulted, is returned as it is. Initialize or InitializeConnection
-        /// must have run first, because a null client throws here.
+        /// Returns the shared channel and rebuilds it when it is Closed or Faulted. Initialize or
+        /// InitializeConnection must have run first, because a null client throws here.
         /// </summary>
         public static IPAYwarePCServiceEndpoint GetClient()
         {
-            if (((IClientChannel)client).State == CommunicationState.Closed)
+            if (((IClientChannel)client).State == CommunicationState.Closed || ((IClientChannel)client).State == CommunicationState.Faulted)
             {
                 InitializeConnection();
             }
@@ -568,9 +567,10 @@ namespace GALNOTIA
             tx.SOURCE = "CLIENT";
 
             tx.FUNCTION_TYPE = FunctionType.BATCH;
-            // clientId must be numeric, or Convert.ToInt64 throws outside any try block and the
-            // exception reaches the caller.
-            tx.CLIENT_ID = Convert.ToInt64(clientId);
+            // A client id that is not numeric fails this station only.
+            long parsedClientId;
+            if (!long.TryParse(clientId, out parsedClientId)) { return false; }
+            tx.CLIENT_ID = parsedClientId;
             tx.USER_ID = station;
             tx.USER_PW = pass;
 
