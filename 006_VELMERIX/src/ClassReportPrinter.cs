@@ -248,9 +248,9 @@ namespace VELMERIX
                         }
                         else  //right justify the rest of the columns
                         {
-                            // Rows with only a main item add no further cells, leaving that line
-                            // shorter than the header.
-                            if (listView.Items[k].SubItems.Count > 1)
+                            // Rows with fewer cells than columns add only the cells they have,
+                            // leaving that line shorter than the header.
+                            if (listView.Items[k].SubItems.Count > j)
                             {
                                 line = line + listView.Items[k].SubItems[j].Text.PadLeft(18);
                             }
@@ -363,7 +363,7 @@ namespace VELMERIX
                         }
                         else  //right justify the rest of the columns
                         {
-                            if (listView.Items[k].SubItems.Count > 1)
+                            if (listView.Items[k].SubItems.Count > j)
                             {
                                 line = line + listView.Items[k].SubItems[j].Text.PadLeft(12);
                             }
