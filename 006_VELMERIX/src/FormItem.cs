@@ -1541,7 +1541,7 @@ namespace VELMERIX
                             myString = "UPDATE tblITEM SET DPMTNUM = " + dpmtNumber.ToString() + " WHERE ID = " + listViewItem.SelectedItems[i].Text;
                             if (DBClass.UpdateData(myString))
                             {
-                                myString = "UPDATE tblTX SET DPMTNUM = " + dpmtNumber.ToString() + " WHERE DPMTNUM = " + dpmtNum.ToString() + " AND ITEMNAME = '" + NAME.Replace("'", "''") + "' AND PRICE = " + PRICE;
+                                myString = "UPDATE tblTX SET DPMTNUM = " + dpmtNumber.ToString() + " WHERE DPMTNUM = " + dpmtNum.ToString() + " AND ITEMNAME = '" + listViewItem.SelectedItems[i].SubItems[1].Text.Replace("'", "''") + "' AND PRICE = " + listViewItem.SelectedItems[i].SubItems[2].Text;
                                 if (DBClass.UpdateData(myString))
                                 {
                                     successCnt = successCnt + 1;                                
