@@ -391,8 +391,8 @@ namespace GALNOTIA
             // The row's amount is TRANS_AMOUNT including cash back, which also goes in its own
             // column. Single quotes in the text values are doubled.
             myString = "INSERT INTO tblPAYMENT VALUES ('" + (GTXTime ?? "").Replace("'", "''") + "', '" + Environment.MachineName.Replace("'", "''") +
-                "', " + GID + ", 'T2CB', " + TRANS_AMOUNT.ToString("F2") + ", NULL, NULL, NULL, NULL, NULL, "
-                + cashBackAmount.ToString("F2") + ", 0.00, 0.00)";
+                "', " + GID + ", 'T2CB', " + TRANS_AMOUNT.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) + ", NULL, NULL, NULL, NULL, NULL, "
+                + cashBackAmount.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) + ", 0.00, 0.00)";
 
             // At most 10 attempts. Each failure waits on the message box before retrying, and
             // false is returned after the tenth.
