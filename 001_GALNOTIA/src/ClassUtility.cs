@@ -48,7 +48,7 @@ namespace GALNOTIA
                 }
 
                 checksum = ((Convert.ToInt32(checksum) + _hospW.Length)).ToString();
-                retVal = ((Convert.ToInt32(checksum)) * (checksum.Length + 1)).ToString();
+                retVal = checked((Convert.ToInt32(checksum)) * (checksum.Length + 1)).ToString();
                 retVal = ((Convert.ToInt32(retVal) + (Convert.ToInt32(retVal) % (checksum.Length + 1)))).ToString();
                 if (retVal.Length > 4)
                 {
