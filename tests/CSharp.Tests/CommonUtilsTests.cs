@@ -1,4 +1,5 @@
 // Tests of 005: IxdaraBaseDS's Errors table and BE_CommonUtilsMgr's XML jobs (with CommonUtils).
+using System;
 using System.Data;
 using Ixdara.Infra.BussinessEntities;
 using Xunit;
@@ -84,12 +85,13 @@ namespace Tests
         public void LegacyXmlWritesNullsAsEmpty()
         {
             IxdaraBaseDS ds = new IxdaraBaseDS();
+            ds.Errors.Columns.Add("error_time", typeof(DateTime));
             DataRow row = ds.Errors.NewRow();
             row["error_name"] = "nack";
             ds.Errors.Rows.Add(row);
             string xml;
             Assert.Equal(0, BE_CommonUtilsMgr.Legacy_IxdaraBaseDSToXml(ds, out xml));
-            Assert.Contains("<Errors error_name=\"nack\" error_code=\"\" error_text=\"\" />", xml);
+            Assert.Contains("<Errors error_name=\"nack\" error_code=\"\" error_text=\"\" error_time=\"\" />", xml);
         }
     }
 }

@@ -214,7 +214,7 @@ namespace Tests
         }
 
         [Fact]
-        public void ExpenseIsAddedWithACategorySeededInTheNewDatabase()
+        public void ExpenseIsAddedWithACategorySeededInTheNewDatabaseAndTheSelectedOneIsDeleted()
         {
             string db = Ui.NewDatabase();
             using (var form = Ui.Show(new FormExpense()))
@@ -225,9 +225,39 @@ namespace Tests
                 Ui.Get<TextBox>(form, "txtAmount").Text = "100";
                 Ui.Get<ComboBox>(form, "comboBoxPaidBy").SelectedItem = "CASH";
                 Ui.Click(form, "btnAddNew");
+                Assert.Equal(new[] { "A new expense record added." }, Ui.Messages);
+                Assert.Equal(100m, Ui.Dec(db, "SELECT AMOUNT FROM tblEXPENSE WHERE TYPE = 'COST OF GOODS SOLD' AND CATEGORY = 'PURCHASES' AND TITLE = 'SNACKS'"));
+                Ui.Get<ComboBox>(form, "comboBoxTitle").Text = "DRINKS";
+                Ui.Click(form, "btnAddNew");
+                // One record clicked, then another selected with the keyboard: Delete removes the selected one.
+                var list = Ui.Get<ListView>(form, "listViewExpense");
+                Ui.Select(form, "listViewExpense", 0);
+                Ui.Click(form, "listViewExpense_Click");
+                list.Items[0].Selected = false;
+                Ui.Select(form, "listViewExpense", 1);
+                Ui.Click(form, "btnDelete", DialogResult.Yes);
             }
-            Assert.Equal(new[] { "A new expense record added." }, Ui.Messages);
-            Assert.Equal(100m, Ui.Dec(db, "SELECT AMOUNT FROM tblEXPENSE WHERE TYPE = 'COST OF GOODS SOLD' AND CATEGORY = 'PURCHASES' AND TITLE = 'SNACKS'"));
+            Assert.Equal(1, Ui.Int(db, "SELECT COUNT(*) FROM tblEXPENSE"));
+            Assert.Equal("SNACKS", Ui.Sql(db, "SELECT TITLE FROM tblEXPENSE"));
+        }
+
+        [Fact]
+        public void NavigatorShowsTheNewestSaleOfADayWithFewerSalesPickedAfterChangeFuelGrade()
+        {
+            string db = Ui.NewDatabase();
+            DateTime day = DateTime.Today.AddDays(-1);
+            PosDevicesTests.Sale(db, day.AddHours(9), 1, 1, "CHIPS", 1, 2.49m, 0.21m);
+            PosDevicesTests.Sale(db, day.AddHours(10), 2, 1, "COLA", 1, 1.99m, 0.16m);
+            PosDevicesTests.Sale(db, DateTime.Today.AddHours(9), 3, 1, "CHIPS", 1, 2.49m, 0.21m);
+            using (var form = Ui.Show(new FormNavigator(day)))
+            {
+                Assert.Equal("Gid: 2", Ui.Get<Label>(form, "lblGid").Text);
+                Ui.Click(form, "btnChangeGrade");
+                // Mono's picker raises no TextChanged when its value is set, so the handler wired to it is called.
+                Ui.Get<DateTimePicker>(form, "dateTimePicker1").Value = DateTime.Today;
+                Ui.Click(form, "dateTimePicker1_TextChanged");
+                Assert.Equal("Gid: 3", Ui.Get<Label>(form, "lblGid").Text);
+            }
         }
 
         [Fact]

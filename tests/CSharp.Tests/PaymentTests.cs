@@ -154,5 +154,14 @@ namespace Tests
             Assert.Contains("RESULT=SETTLED", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
             Assert.Contains("SALES_COUNT=0", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
         }
+
+        [Fact]
+        public void ForceSettleGoesOnPastAStationWithoutAClientId()
+        {
+            Ui.Sql(db, "INSERT INTO tblSTATION VALUES ('AAA', NULL, NULL)");
+            Register("100010002");
+            Assert.False(ClassPPC.ForceSettle());
+            Assert.Contains("RESULT=SETTLED", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
+        }
     }
 }
