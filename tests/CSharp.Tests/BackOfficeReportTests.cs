@@ -1,4 +1,4 @@
-// The back office's report forms (006, issue 13) on a fresh galnotia database holding sales over two days
+// The back office's report forms (006) on a fresh galnotia database holding sales over two days
 // and three departments, a void, a refund, cash and check payments, an ADD CASH line, expenses and shifts.
 using System;
 using System.Data.SqlClient;

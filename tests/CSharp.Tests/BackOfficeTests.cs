@@ -1,4 +1,4 @@
-// The back office's start and item jobs (006, issue 12) through its own forms on a fresh galnotia database.
+// The back office's start and item jobs (006) through its own forms on a fresh galnotia database.
 using System;
 using System.IO;
 using System.Linq;

@@ -1,4 +1,4 @@
-// The chart forms (issue 10) through 001's own forms and ClassChartPrinter, on a fresh galnotia database:
+// The chart forms through 001's own forms and ClassChartPrinter, on a fresh galnotia database:
 // the chart drawn (Control.DrawToBitmap of the stand-in Chart) shows the numbers the form computed, and
 // Print leaves a PDF from CUPS' cups-pdf queue, the default printer that run-tests.sh sets.
 using System;

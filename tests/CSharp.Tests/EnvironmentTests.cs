@@ -1,4 +1,4 @@
-// The POS Environment window and the forms it opens (issue 11), driven through their buttons on a fresh
+// The POS Environment window and the forms it opens, driven through their buttons on a fresh
 // galnotia database; mails are read from the SMTP stand-in's folder (MIVITIA_MAIL_DIR, run-tests.sh).
 using System;
 using System.Diagnostics;

@@ -1,4 +1,4 @@
-// The POS manager menu (issue 9): FormManager and the forms it opens, driven as a user would through
+// The POS manager menu: FormManager and the forms it opens, driven as a user would through
 // their buttons, on a fresh galnotia database; printed text is read from the POS devices' journal.
 using System;
 using System.Collections.Generic;

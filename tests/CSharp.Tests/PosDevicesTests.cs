@@ -1,4 +1,4 @@
-// The POS devices (issue 7) through 001's own ClassOposPrinter, ClassDrawer, ClassDisplay and DBClass, on a
+// The POS devices through 001's own ClassOposPrinter, ClassDrawer, ClassDisplay and DBClass, on a
 // fresh galnotia database; what the devices did is read back from the stand-ins' journal (POS_JOURNAL).
 using System;
 using System.Data.SqlClient;
