@@ -37,12 +37,12 @@ namespace Ixdara.Infra.BussinessEntities
                     }
                 }
 
-                return (int)ReturnValues.ok;
+                return ReturnValues.ok;
             }
             catch (Exception loException)
             {
-                Log.LogExceptionV((int)ReturnValues.iTRACE, loException, "FillDataSetWithDbNullValues fails");
-                return (int)ReturnValues.general_exception;
+                Log.LogExceptionV(ReturnValues.iTRACE, loException, "FillDataSetWithDbNullValues fails");
+                return ReturnValues.general_exception;
             }
         } // FillDataSetWithDbNullValues
 
@@ -58,7 +58,7 @@ namespace Ixdara.Infra.BussinessEntities
                 int liRetCode = CommonUtilsMgr.SetDatasetXMLFormat(aCriteriaDS);
 
                 if (ReturnValues.Failed(liRetCode))
-                    return (int)ReturnValues.general_exception;
+                    return ReturnValues.general_exception;
             }
 
             try
@@ -76,8 +76,8 @@ namespace Ixdara.Infra.BussinessEntities
             }
             catch (Exception loException)
             {
-                Log.LogException((int)ReturnValues.iTRACE, loException, "CriteriaXmlToDS failed");
-                return (int)ReturnValues.general_exception;
+                Log.LogException(ReturnValues.iTRACE, loException, "CriteriaXmlToDS failed");
+                return ReturnValues.general_exception;
             }
 
             if (abFillDSNulls)
@@ -87,7 +87,7 @@ namespace Ixdara.Infra.BussinessEntities
                 FillDataSetWithDbNullValues(aCriteriaDS);
             }
 
-            return (int)ReturnValues.ok;
+            return ReturnValues.ok;
         } // XmlToDS
 
         // Same as the function above, but with abAttrXMLFormat always IN IT'S TRUE SETTING.
@@ -134,17 +134,17 @@ namespace Ixdara.Infra.BussinessEntities
             {
                 if (abFailOnMissing)
                 {
-                    Log.LogMessage((int)ReturnValues.iTRACE, "CriteriaXmlToDS no criteria");
-                    return (int)ReturnValues.general_exception;
+                    Log.LogMessage(ReturnValues.iTRACE, "CriteriaXmlToDS no criteria");
+                    return ReturnValues.general_exception;
                 }
                 else
                 {
-                    Log.LogMessage((int)ReturnValues.eDEBUG, "CriteriaXmlToDS no criteria");
-                    return (int)ReturnValues.ok;
+                    Log.LogMessage(ReturnValues.eDEBUG, "CriteriaXmlToDS no criteria");
+                    return ReturnValues.ok;
                 }
             }
 
-            return (int)ReturnValues.ok;
+            return ReturnValues.ok;
         } // CriteriaXmlToDS
 
         // Same as the function below, but assumes no Table Name (as in not specified),
@@ -165,8 +165,8 @@ namespace Ixdara.Infra.BussinessEntities
             {
                 if (aDataSet.Tables.Count == 0)
                 {
-                    Log.LogMessage((int)ReturnValues.iTRACE, "GetDataTable no tables found");
-                    return (int)ReturnValues.general_exception;
+                    Log.LogMessage(ReturnValues.iTRACE, "GetDataTable no tables found");
+                    return ReturnValues.general_exception;
                 }
 
                 aDataTable = aDataSet.Tables[0];
@@ -179,22 +179,22 @@ namespace Ixdara.Infra.BussinessEntities
                 }
                 catch (Exception loException)
                 {
-                    Log.LogExceptionV((int)ReturnValues.iTRACE, loException, "GetDataTable table {0} not found", asTableName);
+                    Log.LogExceptionV(ReturnValues.iTRACE, loException, "GetDataTable table {0} not found", asTableName);
 
-                    return (int)ReturnValues.general_exception;
+                    return ReturnValues.general_exception;
                 }
 
                 // DataTableCollection's string indexer returns null for an unknown name, so this
                 // check is what usually catches a missing table.
                 if (aDataTable == null)
                 {
-                    Log.LogMessageV((int)ReturnValues.iTRACE, "GetDataTable table {0} not found", asTableName);
+                    Log.LogMessageV(ReturnValues.iTRACE, "GetDataTable table {0} not found", asTableName);
 
-                    return (int)ReturnValues.general_exception;
+                    return ReturnValues.general_exception;
                 }
             }
 
-            return (int)ReturnValues.ok;
+            return ReturnValues.ok;
         } // GetDataTable
 
         // Transfers the XML into the DataSet and returns the first row of the table
@@ -210,21 +210,21 @@ namespace Ixdara.Infra.BussinessEntities
             int liRetCode = XmlToDS(asXmlIn, false, aDataSet);
 
             if (ReturnValues.Failed(liRetCode))
-                return (int)ReturnValues.general_exception;
+                return ReturnValues.general_exception;
 
             DataTable loDataTable;
 
             liRetCode = GetDataTable(aDataSet, asTableName, out loDataTable);
 
             if (ReturnValues.Failed(liRetCode))
-                return (int)ReturnValues.general_exception;
+                return ReturnValues.general_exception;
 
             if (loDataTable.Rows.Count == 0)
             {
                 if (abFailOnMissing)
                 {
-                    Log.LogMessageV((int)ReturnValues.iTRACE, "XmlToDSRow missing first row. asXmlIn={0}, asTableName={1}", asXmlIn, asTableName);
-                    return (int)ReturnValues.general_exception;
+                    Log.LogMessageV(ReturnValues.iTRACE, "XmlToDSRow missing first row. asXmlIn={0}, asTableName={1}", asXmlIn, asTableName);
+                    return ReturnValues.general_exception;
                 }
 
                 // The added row starts with column defaults, usually DBNull, and is added before
@@ -237,7 +237,7 @@ namespace Ixdara.Infra.BussinessEntities
                 aRow = loDataTable.Rows[0];
             }
 
-            return (int)ReturnValues.ok;
+            return ReturnValues.ok;
         } // XmlToDSRow
 
         // Determines if a valid response comes from outside (DB, external entities, etc) which is
@@ -261,7 +261,7 @@ namespace Ixdara.Infra.BussinessEntities
                 abValidDBResponse = true;
             }
 
-            return (int)ReturnValues.ok;
+            return ReturnValues.ok;
         } // IsValidDBResponse
 
         // Determines if the DataSet holds a valid response from the DB, which is
@@ -294,7 +294,7 @@ namespace Ixdara.Infra.BussinessEntities
 
             if (ReturnValues.Failed(aiErrorCode))
             {
-                Log.LogMessage((int)ReturnValues.iTRACE, "DB internal error");
+                Log.LogMessage(ReturnValues.iTRACE, "DB internal error");
 
                 return false;
             }
@@ -304,7 +304,7 @@ namespace Ixdara.Infra.BussinessEntities
                 return true;
             }
 
-            Log.LogMessageV((int)ReturnValues.iTRACE, "DB applicative error: {0}", aIxdaraBaseDS.Errors[0].error_name);
+            Log.LogMessageV(ReturnValues.iTRACE, "DB applicative error: {0}", aIxdaraBaseDS.Errors[0].error_name);
 
             // The incoming error code is overwritten. On success, aiErrorCode becomes
             // SetDatasetXMLFormat's return value, not the code passed in.
@@ -329,7 +329,7 @@ namespace Ixdara.Infra.BussinessEntities
             int liRetCode = CommonUtilsMgr.SetDatasetXMLFormat(aIxdaraBaseDS);
 
             if (ReturnValues.Failed(liRetCode))
-                return (int)ReturnValues.general_exception;
+                return ReturnValues.general_exception;
 
             // Nest all child tables (relations).
 
@@ -349,10 +349,10 @@ namespace Ixdara.Infra.BussinessEntities
             // still returns ok.
             if (aIxdaraBaseDS.Errors[0].error_name != "ack")
             {
-                Log.LogMessageV((int)ReturnValues.iTRACE, "DB applicative error: {0}", aIxdaraBaseDS.Errors[0].error_name);
+                Log.LogMessageV(ReturnValues.iTRACE, "DB applicative error: {0}", aIxdaraBaseDS.Errors[0].error_name);
             }
 
-            return (int)ReturnValues.ok;
+            return ReturnValues.ok;
         } // IxdaraBaseDSToXml
 
         // Transfers aIxdaraBaseDS to asXmlOut, replacing 255/MAX etc with "",
@@ -368,14 +368,14 @@ namespace Ixdara.Infra.BussinessEntities
             int liRetCode = FillDataSetWithDbNullValues(aIxdaraBaseDS);
 
             if (ReturnValues.Failed(liRetCode))
-                return (int)ReturnValues.general_exception;
+                return ReturnValues.general_exception;
 
             // After this call, every field holds a placeholder value or real data, with none left
             // as DBNull.
             liRetCode = IxdaraBaseDSToXml(aIxdaraBaseDS, out asXmlOut);
 
             if (ReturnValues.Failed(liRetCode))
-                return (int)ReturnValues.general_exception;
+                return ReturnValues.general_exception;
 
             foreach (DataTable loDataTable in aIxdaraBaseDS.Tables)
             {
@@ -391,7 +391,7 @@ namespace Ixdara.Infra.BussinessEntities
                 }
             }
 
-            return (int)ReturnValues.ok;
+            return ReturnValues.ok;
         }
 
     } // BE_CommonUtilsMgr
@@ -428,34 +428,34 @@ namespace Ixdara.Infra.BussinessEntities
 	        switch (aType.Name)
             {
                 case "Byte":
-                    return (Byte)NULL_BYTE;
+                    return NULL_BYTE;
                 case "SByte":
-                    return (SByte)NULL_SBYTE;
+                    return NULL_SBYTE;
                 case "Int16":
-                    return (Int16)NULL_SHORT;
+                    return NULL_SHORT;
                 case "UInt16":
-                    return (UInt16)NULL_USHORT;
+                    return NULL_USHORT;
                 case "Int32":
-                    return (Int32)NULL_INT;
+                    return NULL_INT;
                 case "UInt32":
-                    return (UInt32)NULL_UINT;
+                    return NULL_UINT;
                 case "Int64":
-                    return (Int64)NULL_LONG;
+                    return NULL_LONG;
                 case "UInt64":
-                    return (UInt64)NULL_ULONG;
+                    return NULL_ULONG;
                 case "Single":
-                    return (float)NULL_FLOAT;
+                    return NULL_FLOAT;
                 case "Double":
-                    return (double)NULL_DOUBLE;
+                    return NULL_DOUBLE;
                 case "String":
-                    return (String)NULL_STRING;
+                    return NULL_STRING;
                 case "DateTime":
                     return DateTime.MinValue;
                 // Unknown column types, such as Decimal or Boolean, get an Int32 placeholder.
                 // Assigning it to such a column goes through DataRow conversion and may throw,
                 // which FillDataSetWithDbNullValues turns into general_exception.
                 default:
-                    return (Int32)NULL_INT;
+                    return NULL_INT;
             }
         } // GetDbNullValue
 
@@ -531,67 +531,57 @@ namespace Ixdara.Infra.BussinessEntities
             {
                 case "Byte":
 		            {
-                    Byte li_NULL_BYTE = NULL_BYTE;
-                    lsAttrValue = li_NULL_BYTE.ToString();
+                    lsAttrValue = NULL_BYTE.ToString();
  		            }
                     break;
                 case "SByte":
 		            {
-                    SByte li_NULL_SBYTE = NULL_SBYTE;
-                    lsAttrValue = li_NULL_SBYTE.ToString();
+                    lsAttrValue = NULL_SBYTE.ToString();
  		            }
                     break;
                 case "Int16":
 		            {
-                    Int16 li_NULL_SHORT = NULL_SHORT;
-                    lsAttrValue = li_NULL_SHORT.ToString();
+                    lsAttrValue = NULL_SHORT.ToString();
  		            }
                     break;
                 case "UInt16":
 		            {
-                    UInt16 li_NULL_USHORT = NULL_USHORT;
-                    lsAttrValue = li_NULL_USHORT.ToString();
+                    lsAttrValue = NULL_USHORT.ToString();
  		            }
                     break;
                 case "Int32":
 		            {
-                    Int32 li_NULL_INT = NULL_INT;
-                    lsAttrValue = li_NULL_INT.ToString();
+                    lsAttrValue = NULL_INT.ToString();
  		            }
                     break;
                 case "UInt32":
 		            {
-                    UInt32 lui_NULL_UINT = NULL_UINT;
-                    lsAttrValue = lui_NULL_UINT.ToString();
+                    lsAttrValue = NULL_UINT.ToString();
  		            }
                     break;
                 case "Int64":
 		            {
-                    Int64 li_NULL_LONG = NULL_LONG;
-                    lsAttrValue = li_NULL_LONG.ToString();
+                    lsAttrValue = NULL_LONG.ToString();
  		            }
                     break;
                 case "UInt64":
 		            {
-                    UInt64 lui_NULL_ULONG = NULL_ULONG;
-                    lsAttrValue = lui_NULL_ULONG.ToString();
+                    lsAttrValue = NULL_ULONG.ToString();
  		            }
                     break;
                 case "Single":
 		            {
-                    float li_NULL_FLOAT = NULL_FLOAT;
-                    lsAttrValue = li_NULL_FLOAT.ToString();
+                    lsAttrValue = NULL_FLOAT.ToString();
  		            }
                     break;
                 case "Double":
 		            {
-                    double li_NULL_DOUBLE = NULL_DOUBLE;
-                    lsAttrValue = li_NULL_DOUBLE.ToString();
+                    lsAttrValue = NULL_DOUBLE.ToString();
  		            }
                     break;
                 case "String":
  		            {
-                        lsAttrValue = NULL_STRING.ToString();
+                        lsAttrValue = NULL_STRING;
  		            }
                     break;
                 case "DateTime":
@@ -605,8 +595,7 @@ namespace Ixdara.Infra.BussinessEntities
                     break;
                 default:
  		            {
-                        Int32 li_NULL_INT = NULL_INT;
-                        lsAttrValue = li_NULL_INT.ToString();
+                        lsAttrValue = NULL_INT.ToString();
  		            }
                     break;
             }
