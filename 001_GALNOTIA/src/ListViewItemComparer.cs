@@ -16,7 +16,7 @@ namespace GALNOTIA
         }
         public int Compare(object x, object y)
         {
-            if (Information.IsNumeric((object)((System.Windows.Forms.ListViewItem)x).SubItems[col].Text) == true && Information.IsNumeric((object)((System.Windows.Forms.ListViewItem)y).SubItems[col].Text) == true)
+            if (Information.IsNumeric(((System.Windows.Forms.ListViewItem)x).SubItems[col].Text) == true && Information.IsNumeric(((System.Windows.Forms.ListViewItem)y).SubItems[col].Text) == true)
                 return decimal.Compare(decimal.Parse(((System.Windows.Forms.ListViewItem)x).SubItems[col].Text), decimal.Parse(((System.Windows.Forms.ListViewItem)y).SubItems[col].Text));
             else            
                 return string.Compare(((System.Windows.Forms.ListViewItem)x).SubItems[col].Text, ((System.Windows.Forms.ListViewItem)y).SubItems[col].Text);
