@@ -190,8 +190,8 @@ Public Class TrackParser
 
             If (processor.ToUpper() = "SVDOT") Then
                 Try
-                    track2Card = _track2.Substring(_track2.IndexOf("=") + 13, 8)
-                    newTrack = _track2.Substring(1, _track2.IndexOf("=") - 2)
+                    track2Card = _track2.Substring(_track2.IndexOf(DELIMIT_TRACK2) + 13, 8)
+                    newTrack = _track2.Substring(1, _track2.IndexOf(DELIMIT_TRACK2) - 2)
                     _track2Card = track2Card.Substring(0, 1) & track2Card.Substring(2, 2) & newTrack.Substring(5, 9) & track2Card.Substring(track2Card.Length - 4, 4)
                     track2Begin = _track2.LastIndexOf(DELIMIT_TRACK2) + 1
                     _track2Expiry = _track2.Substring(track2Begin, 4)
@@ -202,8 +202,8 @@ Public Class TrackParser
                 Dim BIN As String = _track2.Substring(0, 6)
                 If (BIN = "601056") Then
                     Try
-                        track2Card = _track2.Substring(_track2.IndexOf("=") + 13, 8)
-                        newTrack = _track2.Substring(1, _track2.IndexOf("=") - 2)
+                        track2Card = _track2.Substring(_track2.IndexOf(DELIMIT_TRACK2) + 13, 8)
+                        newTrack = _track2.Substring(1, _track2.IndexOf(DELIMIT_TRACK2) - 2)
                         _track2Card = track2Card.Substring(0, 1) & track2Card.Substring(2, 2) & newTrack.Substring(5, 9) & track2Card.Substring(track2Card.Length - 4, 4)
                         track2Begin = _track2.LastIndexOf(DELIMIT_TRACK2) + 1
                         _track2Expiry = "4912"
