@@ -103,7 +103,7 @@ namespace GALNOTIA
         private string notify;
         private DataSet ds = new DataSet();
         private DataTable dt = new DataTable();
-        private decimal cBoxWage = 30.00M;
+        private decimal nextWage = 30.00M;
         private ListViewItem[] items;
         private DataRow[] foundRows;
         private DialogResult result;
@@ -1160,8 +1160,8 @@ namespace GALNOTIA
         {
             for (int i = 0; i < 3000; i++)
             {
-                domainUpDownWage.Items.Add(cBoxWage);
-                cBoxWage = cBoxWage - 0.01M;
+                domainUpDownWage.Items.Add(nextWage);
+                nextWage = nextWage - 0.01M;
             }
             domainUpDownWage.SelectedIndex = 2500;
         }

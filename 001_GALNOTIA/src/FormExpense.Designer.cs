@@ -574,7 +574,7 @@ namespace GALNOTIA
             this.Name = "FormExpense";
             this.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
             this.Text = "Expense Manager";
-            this.Load += new System.EventHandler(this.FormPayOut_Load);
+            this.Load += new System.EventHandler(this.FormExpense_Load);
             this.panelMain.ResumeLayout(false);
             this.panelMain.PerformLayout();
             this.ResumeLayout(false);

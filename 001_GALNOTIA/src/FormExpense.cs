@@ -13,7 +13,7 @@ namespace GALNOTIA
             InitializeComponent();
         }
 
-        private void FormPayOut_Load(object sender, EventArgs e)
+        private void FormExpense_Load(object sender, EventArgs e)
         {
             clearAll();
             populateComboBoxYear();
