@@ -396,7 +396,7 @@ namespace GALNOTIA
             // One row per accepted payment: TRANS_AMOUNT is the gross amount including cash back,
             // stored with cash back as a separate column. Single quotes in the text values are
             // doubled so a quote in the time or machine name cannot end the literal early.
-            myString = myString = "INSERT INTO tblPAYMENT VALUES ('" + SqlText(GTXTime) + "', '" + SqlText(System.Environment.MachineName) + "', " + GID + ", 'T1', " + TRANS_AMOUNT.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) + ", NULL, NULL, NULL, NULL, NULL, " + cashBackAmount.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) + ", 0.00, 0.00)";
+            myString = "INSERT INTO tblPAYMENT VALUES ('" + SqlText(GTXTime) + "', '" + SqlText(System.Environment.MachineName) + "', " + GID + ", 'T1', " + TRANS_AMOUNT.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) + ", NULL, NULL, NULL, NULL, NULL, " + cashBackAmount.ToString("F2", System.Globalization.CultureInfo.InvariantCulture) + ", 0.00, 0.00)";
             // At most 10 attempts; each failure shows a message the cashier must dismiss before
             // the next try. Returns false after the tenth failure and the window stays open.
             while (isAdded == false && loop < 10)
