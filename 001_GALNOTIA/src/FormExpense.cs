@@ -170,6 +170,14 @@ namespace GALNOTIA
                     return state;
                 }
 
+                int checkNumber;
+                if (txtCheckNumber.Text.Length > 0 && !int.TryParse(txtCheckNumber.Text, out checkNumber))
+                {
+                    state = false;
+                    MessageBox.Show("Insert a valid check number.", "Expense Manager", MessageBoxButtons.OK);
+                    return state;
+                }
+
                 return state;
             }
             catch (Exception exceptionObj)
@@ -352,13 +360,7 @@ namespace GALNOTIA
 
                     if (txtCheckNumber.Text.Length > 0)
                     {
-                        int checkNumber;
-                        if (!int.TryParse(txtCheckNumber.Text, out checkNumber))
-                        {
-                            MessageBox.Show("Insert a valid check number.", "Expense Manager", MessageBoxButtons.OK);
-                            return;
-                        }
-                        checkNum = checkNumber.ToString();
+                        checkNum = Convert.ToInt32(txtCheckNumber.Text).ToString();
                     }
                     else
                     {
@@ -487,13 +489,7 @@ namespace GALNOTIA
 
                         if (txtCheckNumber.Text.Length > 0)
                         {
-                            int checkNumber;
-                            if (!int.TryParse(txtCheckNumber.Text, out checkNumber))
-                            {
-                                MessageBox.Show("Insert a valid check number.", "Expense Manager", MessageBoxButtons.OK);
-                                return;
-                            }
-                            checkNum = checkNumber.ToString();
+                            checkNum = Convert.ToInt32(txtCheckNumber.Text).ToString();
                         }
                         else
                         {
