@@ -1110,9 +1110,9 @@ namespace GALNOTIA
         private void InitializeTabPagePaywarePC()
         {
             this.txtPPCPassword.Text = DBClass.getConfig("PAYWARE_ADMIN_PASS");
-            this.txtPPCEndPoint.Text = DBClass.getConfig("PAYWARE_END_POINT").Replace("net.tcp://","");
-            this.txtPPCEndPoint.Text = this.txtPPCEndPoint.Text.Replace(":" + DBClass.getConfig("PAYWARE_PORT") + "/PAYwarePC","").Replace(":31405/PAYwarePC","");
             this.txtPPCPort.Text = DBClass.getConfig("PAYWARE_PORT");
+            this.txtPPCEndPoint.Text = DBClass.getConfig("PAYWARE_END_POINT").Replace("net.tcp://","");
+            this.txtPPCEndPoint.Text = this.txtPPCEndPoint.Text.Replace(":" + this.txtPPCPort.Text + "/PAYwarePC","").Replace(":31405/PAYwarePC","");
         }
 
         private void btnPPCApply_Click(object sender, EventArgs e)
