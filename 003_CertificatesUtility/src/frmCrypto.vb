@@ -124,7 +124,13 @@ Public Class frmCrypto
         txtToEncrypt.Clear()
         txtToEncrypt.Refresh()
         Thread.Sleep(500)
-        txtToEncrypt.Text = Decrypt(txtToDecrypt.Text)
+        Try
+            txtToEncrypt.Text = Decrypt(txtToDecrypt.Text)
+        Catch ex As FormatException
+            MessageBox.Show("The text is not a valid encrypted value.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch ex As CryptographicException
+            MessageBox.Show("The text is not a valid encrypted value.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     Public Shared Function GetUser(ByVal UserName As String) As DirectoryServices.DirectoryEntry
@@ -133,6 +139,7 @@ Public Class frmCrypto
         Try
             User = AD.Children.Find(UserName, "user")
         Catch ex As Runtime.InteropServices.COMException
+            AD.Close()
             Return Nothing
         End Try
         AD.Close()
@@ -153,15 +160,23 @@ Public Class frmCrypto
         End If
 
         Dim args() As Object = New Object() {txtUpdatePassword.Text}
-        Dim result As Object = User.Invoke("SetPassword", args)
+        Try
+            Dim result As Object = User.Invoke("SetPassword", args)
 
-        User.CommitChanges()
-        User.Close()
+            User.CommitChanges()
+        Catch ex As Reflection.TargetInvocationException
+            MessageBox.Show("Password could not be updated.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch ex As Runtime.InteropServices.COMException
+            MessageBox.Show("Password could not be updated.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            User.Close()
+        End Try
     End Sub
 
     Private Function ValidateLoginCredentials() As Boolean
-        Dim p As New PrincipalContext(ContextType.Machine, Environment.MachineName)
-        Return p.ValidateCredentials("svc_app_account", txtVerifyPassword.Text)
+        Using p As New PrincipalContext(ContextType.Machine, Environment.MachineName)
+            Return p.ValidateCredentials("svc_app_account", txtVerifyPassword.Text)
+        End Using
     End Function
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
