@@ -216,7 +216,8 @@ Namespace CommercialDataSetTableAdapters
                 "_AMOUNT] = @Original_FREIGHT_AMOUNT)) AND ((@IsNull_DUTY_AMOUNT = 1 AND [DUTY_AM"& _ 
                 "OUNT] IS NULL) OR ([DUTY_AMOUNT] = @Original_DUTY_AMOUNT)) AND ((@IsNull_SHIP_FR"& _ 
                 "OM_ZIP_CODE = 1 AND [SHIP_FROM_ZIP_CODE] IS NULL) OR ([SHIP_FROM_ZIP_CODE] = @Or"& _ 
-                "iginal_SHIP_FROM_ZIP_CODE)) AND ((@IsNull_DEST_COUNTRY_CODE = 1 AND [DEST_COUNTR"& _ 
+                "iginal_SHIP_FROM_ZIP_CODE)) AND ((@IsNull_DEST_ZIP_CODE = 1 AND [DEST_ZIP_CODE] IS NULL) OR ("& _ 
+                "[DEST_ZIP_CODE] = @Original_DEST_ZIP_CODE)) AND ((@IsNull_DEST_COUNTRY_CODE = 1 AND [DEST_COUNTR"& _ 
                 "Y_CODE] IS NULL) OR ([DEST_COUNTRY_CODE] = @Original_DEST_COUNTRY_CODE)) AND ((@"& _ 
                 "IsNull_ALT_TAX_AMOUNT = 1 AND [ALT_TAX_AMOUNT] IS NULL) OR ([ALT_TAX_AMOUNT] = @"& _ 
                 "Original_ALT_TAX_AMOUNT)) AND ((@IsNull_ALT_TAX_ID = 1 AND [ALT_TAX_ID] IS NULL"& _ 
