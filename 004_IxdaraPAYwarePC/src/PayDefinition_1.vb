@@ -10,8 +10,7 @@ Partial Public Class [required]
     
     ''' <summary>
     ''' Holds the id exactly as read from the XML attribute. It stays Nothing when the attribute is
-    ''' absent, and GetString throws ArgumentNullException for a Nothing key, so reading
-    ''' msgresourceid then fails.
+    ''' absent, and msgresourceid then returns Nothing without a resource lookup.
     ''' </summary>
     Private msgresourceidField As String
     
@@ -28,6 +27,7 @@ Partial Public Class [required]
             ' The getter turns the stored id into display text. It looks the id up in
             ' PayDefResources under the current UI culture on every read, so the text changes if
             ' the culture changes after loading.
+            If Me.msgresourceidField Is Nothing Then Return Nothing
             Dim value1 As String = Global.Ixdara.PAYwarePC.My.Resources.PayDefResources.ResourceManager.GetString(Me.msgresourceidField)
             ' When no resource has that key, the raw id is returned as the text. A missing
             ' resource therefore shows up as the id itself, not as an error.
@@ -392,7 +392,8 @@ Partial Public Class [PaymentFieldFormat]
     Public Property msgresourceid() As String
         Get
             ' Same lookup as in required: resolved text if the key exists, otherwise the raw id,
-            ' and an ArgumentNullException if the attribute was absent.
+            ' and Nothing if the attribute was absent.
+            If Me.msgresourceidField Is Nothing Then Return Nothing
             Dim value1 As String = Global.Ixdara.PAYwarePC.My.Resources.PayDefResources.ResourceManager.GetString(Me.msgresourceidField)
             Return CType(IIf((value1 Is Nothing), Me.msgresourceidField, value1),String)
         End Get
@@ -429,6 +430,7 @@ Partial Public Class [PaymentFieldPrompt]
         Get
             ' The prompt carries only a resource id, so this getter is the only source of prompt
             ' text. It falls back to the id when no resource matches.
+            If Me.msgresourceidField Is Nothing Then Return Nothing
             Dim value1 As String = Global.Ixdara.PAYwarePC.My.Resources.PayDefResources.ResourceManager.GetString(Me.msgresourceidField)
             Return CType(IIf((value1 Is Nothing), Me.msgresourceidField, value1),String)
         End Get
@@ -530,6 +532,7 @@ Partial Public Class [UIDisplay]
         Get
             ' Resolves the display label the same way as the other msgresourceid getters, per read
             ' and per current UI culture.
+            If Me.msgresourceidField Is Nothing Then Return Nothing
             Dim value1 As String = Global.Ixdara.PAYwarePC.My.Resources.PayDefResources.ResourceManager.GetString(Me.msgresourceidField)
             Return CType(IIf((value1 Is Nothing), Me.msgresourceidField, value1),String)
         End Get
@@ -579,6 +582,7 @@ Partial Public Class [PicklistItem]
         Get
             ' Only the label is resolved; the item's value is returned unchanged. This keeps the
             ' stored value independent of the display language.
+            If Me.msgresourceidField Is Nothing Then Return Nothing
             Dim value1 As String = Global.Ixdara.PAYwarePC.My.Resources.PayDefResources.ResourceManager.GetString(Me.msgresourceidField)
             Return CType(IIf((value1 Is Nothing), Me.msgresourceidField, value1),String)
         End Get
@@ -604,6 +608,7 @@ Partial Public Class [UITooltip]
         Get
             ' Tooltip text comes entirely from this lookup, with the raw id shown when no resource
             ' exists.
+            If Me.msgresourceidField Is Nothing Then Return Nothing
             Dim value1 As String = Global.Ixdara.PAYwarePC.My.Resources.PayDefResources.ResourceManager.GetString(Me.msgresourceidField)
             Return CType(IIf((value1 Is Nothing), Me.msgresourceidField, value1),String)
         End Get
