@@ -163,6 +163,7 @@ Namespace Server
         ''' <summary>
         ''' Setting this False suppresses FUNCTION_TYPE, even though the constructor raised it.
         ''' </summary>
+        <System.Xml.Serialization.XmlIgnoreAttribute()> _
         Public Property FUNCTION_TYPESpecified() As Boolean
             Get
                 Return fUNCTION_TYPEFieldSpecified
