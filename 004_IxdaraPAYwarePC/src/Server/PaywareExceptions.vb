@@ -591,7 +591,7 @@ Public Class PYMT_CONFIG
         End Set
     End Property
 
-    <Xml.Serialization.XmlIgnore()> _
+    <System.Runtime.Serialization.DataMember()> _
     public Property CAT_LEVEL() as String
         Get
             Return cAT_LEVELField
@@ -601,7 +601,7 @@ Public Class PYMT_CONFIG
         End Set
     End Property
 
-    <Xml.Serialization.XmlIgnore()> _
+    <System.Runtime.Serialization.DataMember()> _
     public Property PARTIAL_AUTH() as String
         Get
             Return pARTIAL_AUTHField
