@@ -40,6 +40,6 @@ Public Enum TransactionStatusCode
     <XmlEnum("9001")> NOT_PROCESSED = 9001
     <XmlEnum("440")> VOICE_AUTH_REQUIRED = 440
     <XmlEnum("441")> MGR_OVERRIDE_REQUIRED = 441
-    <XmlEnum("442")> MAC_REJECTED = 42
+    <XmlEnum("442")> MAC_REJECTED = 442
 End Enum
 End Namespace
