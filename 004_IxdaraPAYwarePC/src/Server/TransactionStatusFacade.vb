@@ -56,12 +56,11 @@ Namespace Server
             If String.IsNullOrEmpty(statusId) Then
                 Throw New ArgumentNullException("statusId")
             End If
-            If Not _currentTransactions.ContainsKey(statusId) Then
-                Throw New ArgumentException(String.Format("No current transaction found with Status ID '{0}'", statusId))
-            End If
-
             Dim result As List(Of EventEntry)
             SyncLock _currentTransactions
+                If Not _currentTransactions.ContainsKey(statusId) Then
+                    Throw New ArgumentException(String.Format("No current transaction found with Status ID '{0}'", statusId))
+                End If
                 result = _currentTransactions(statusId)
             End SyncLock
 
@@ -72,13 +71,12 @@ Namespace Server
             If String.IsNullOrEmpty(statusId) Then
                 Throw New ArgumentNullException("statusId")
             End If
-            If Not _currentTransactions.ContainsKey(statusId) Then
-                Throw New ArgumentException(String.Format("No current transaction found with Status ID '{0}'", statusId))
-            End If
-
             Dim result As EventEntry
             Dim lastIndex As Integer
             SyncLock _currentTransactions
+                If Not _currentTransactions.ContainsKey(statusId) Then
+                    Throw New ArgumentException(String.Format("No current transaction found with Status ID '{0}'", statusId))
+                End If
                 ' Count - 1 cannot be -1 here, since no key is ever stored with an empty list.
                 lastIndex = _currentTransactions(statusId).Count - 1
                 result = _currentTransactions(statusId)(lastIndex)
@@ -99,17 +97,15 @@ Namespace Server
                 Throw New ArgumentNullException("ee")
             End If
 
-            If _currentTransactions.ContainsKey(statusId) Then
-                SyncLock _currentTransactions
+            SyncLock _currentTransactions
+                If _currentTransactions.ContainsKey(statusId) Then
                     _currentTransactions(statusId).Add(ee)
-                End SyncLock
-            Else
-                Dim eventList As New List(Of EventEntry)()
-                eventList.Add(ee)
-                SyncLock _currentTransactions
+                Else
+                    Dim eventList As New List(Of EventEntry)()
+                    eventList.Add(ee)
                     _currentTransactions.Add(statusId, eventList)
-                End SyncLock
-            End If
+                End If
+            End SyncLock
         End Sub
 
         ''' <summary>
