@@ -118,6 +118,7 @@ Namespace Server
         End Property
 
         '''<remarks/>
+        <System.Xml.Serialization.XmlIgnoreAttribute()> _
         Public Property FUNCTION_TYPESpecified() As Boolean
             Get
                 Return Me.fUNCTION_TYPEFieldSpecified
