@@ -61,8 +61,8 @@ Namespace SystemServices.Security.UserManagement
         ''' only once. The FunctionType prefix keeps PAYMENT.DEACTIVATE and SYSTEM.DEACTIVATE apart.
         ''' </summary>
         Private Shared Sub BuildDictionary()
-            _privs = New Dictionary(Of String, Privilege)
-            With _privs
+            Dim privs As New Dictionary(Of String, Privilege)
+            With privs
                 .Add("PAYMENT.SALE", Privilege.ProcessSales)
                 .Add("PAYMENT.PRE_AUTH", Privilege.ProcessSales)
                 .Add("PAYMENT.COMPLETION", Privilege.ProcessSales)
@@ -146,6 +146,7 @@ Namespace SystemServices.Security.UserManagement
                 .Add("SYSTEM.REACTIVATE", Privilege.ProcessSystemCommands)
                 .Add("SYSTEM.PW_EXP", Privilege.ProcessSystemCommands)
             End With
+            _privs = privs
         End Sub
 
     End Class
