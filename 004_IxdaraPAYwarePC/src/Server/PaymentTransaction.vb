@@ -739,6 +739,7 @@ Public Class PaymentTransaction
     ''' The constructor sets this True. Assigning False is the only way to leave FUNCTION_TYPE out
     ''' of the XML.
     ''' </summary>
+    <System.Xml.Serialization.XmlIgnoreAttribute()> _
     Public Property FUNCTION_TYPESpecified() As Boolean
         Get
             Return Me.fUNCTION_TYPEFieldSpecified
