@@ -128,6 +128,8 @@ Public Class PAYwarePCTests
         Assert.Equal("*SENSITIVE DATA REMOVED*", tx.SafeClone().ACCT_NUM)
         Dim xml As String = tx.ToString()
         Assert.Contains("<TRANS_AMOUNT>25.5</TRANS_AMOUNT>", xml)
+        Assert.Contains("<FUNCTION_TYPE>PAYMENT</FUNCTION_TYPE>", xml)
+        Assert.DoesNotContain("FUNCTION_TYPESpecified", xml)
         Assert.DoesNotContain("4111111111111111", xml)
         Assert.Equal("4111111111111111", tx.ACCT_NUM)
     End Sub
@@ -183,6 +185,13 @@ Public Class PAYwarePCTests
         headers.Update(other)
         header.FREIGHT_AMOUNT = 1D
         Assert.Throws(Of DBConcurrencyException)(Function() headers.Update(h))
+        ' nor one whose destination zip code someone else set
+        Dim mine = headers.GetData()
+        Dim theirs = headers.GetData()
+        theirs.FindByTROUTD(1001).DEST_ZIP_CODE = "30301"
+        headers.Update(theirs)
+        mine.FindByTROUTD(1001).FREIGHT_AMOUNT = 2D
+        Assert.Throws(Of DBConcurrencyException)(Function() headers.Update(mine))
     End Sub
 
 End Class
