@@ -161,7 +161,7 @@ Public Class frmCrypto
 
         Dim args() As Object = New Object() {txtUpdatePassword.Text}
         Try
-            Dim result As Object = User.Invoke("SetPassword", args)
+            User.Invoke("SetPassword", args)
 
             User.CommitChanges()
         Catch ex As Reflection.TargetInvocationException
