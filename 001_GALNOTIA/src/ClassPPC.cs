@@ -549,10 +549,20 @@ namespace GALNOTIA
         }
 
         /// <summary>
+        /// A batch response that the server did not process fails its stage, as an exception does.
+        /// </summary>
+        static void CheckBatch(BatchResponse response)
+        {
+            if (response.TERMINATION_STATUS != ResponseTerminationStatus.SUCCESS)
+            {
+                throw new Exception(response.RESULT + ": " + response.RESPONSE_TEXT);
+            }
+        }
+
+        /// <summary>
         /// Settles one station's cashier in two stages: a batch report, then a host close, each
         /// sent for six payment types in a fixed order. The method returns true if either stage got
-        /// through all six calls. The responses are not examined, so only an exception counts as a
-        /// failure.
+        /// through all six calls. An exception or a response that was not processed fails a stage.
         /// </summary>
         public static bool DoSettle(string dayOpenTime, string station, string clientId, string pass)
         {
@@ -584,22 +594,22 @@ namespace GALNOTIA
                 tx.START_TRANS_DATE = Convert.ToDateTime(dayOpenTime).ToString("u").Remove(10).Replace('-', '.');
 
                 tx.PAYMENT_TYPE = PaymentType.CREDIT;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.DEBIT;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.AMXACRED;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.CHECK;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.GIFT;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.UNKNOWN;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
                 reprotCmdSuccess = true;
             }
             catch (Exception e)
@@ -617,22 +627,22 @@ namespace GALNOTIA
                 tx.START_TRANS_DATE = Convert.ToDateTime(dayOpenTime).ToString("u").Remove(10).Replace('-', '.');
 
                 tx.PAYMENT_TYPE = PaymentType.CREDIT;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.DEBIT;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.AMXACRED;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.CHECK;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.GIFT;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 tx.PAYMENT_TYPE = PaymentType.UNKNOWN;
-                client.ProcessBatch(tx);
+                CheckBatch(client.ProcessBatch(tx));
 
                 hostCloseSuccess = true;
             }

@@ -290,6 +290,18 @@ namespace VELMERIX
         }
 
         /// <summary>
+        /// A batch response that the server did not process fails its phase, as an exception does.
+        /// </summary>
+        static BatchResponse CheckBatch(BatchResponse response)
+        {
+            if (response.TERMINATION_STATUS != ResponseTerminationStatus.SUCCESS)
+            {
+                throw new Exception(response.RESULT + ": " + response.RESPONSE_TEXT);
+            }
+            return response;
+        }
+
+        /// <summary>
         /// Runs terminal settle and then host close for each payment type, in a fixed order.
         /// Returns true if either phase completed all six calls.
         /// </summary>
@@ -321,20 +333,19 @@ namespace VELMERIX
                 // dashes become dots to give yyyy.MM.dd.
                 txs.START_TRANS_DATE = Convert.ToDateTime(dayOpenTime).ToString("u").Remove(10).Replace('-', '.');
                 txs.PAYMENT_TYPE = PaymentType.GIFT_CERTIFICATE;
-                // Each response overwrites the last and is never inspected, so only exceptions
-                // count as failure. The first exception skips the remaining payment types for this
-                // phase.
-                responses = client.ProcessBatch(txs);
+                // An exception or a response that was not processed fails the phase and skips
+                // the remaining payment types for it.
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.BUSINESS_ACCT;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.DEBIT_CARD;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.CHECK_GATEWAY;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.HEARTLAND;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.CREDIT_CARD;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 settleFlag = true;
             }
             catch (Exception ex)
@@ -350,17 +361,17 @@ namespace VELMERIX
                 txs.COMMAND = BatchCommand.HOST_CLOSE;
                 txs.START_TRANS_DATE = Convert.ToDateTime(dayOpenTime).ToString("u").Remove(10).Replace('-', '.');
                 txs.PAYMENT_TYPE = PaymentType.GIFT_CERTIFICATE;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.BUSINESS_ACCT;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.DEBIT_CARD;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.CHECK_GATEWAY;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.HEARTLAND;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 txs.PAYMENT_TYPE = PaymentType.CREDIT_CARD;
-                responses = client.ProcessBatch(txs);
+                responses = CheckBatch(client.ProcessBatch(txs));
                 hcFlag = true;
             }
             catch (Exception ex)

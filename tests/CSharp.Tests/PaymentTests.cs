@@ -112,7 +112,8 @@ namespace Tests
             Stop();
             Assert.Equal(new[] { "Connection refused", "Information updated." + Environment.NewLine + "However, PAYware admin passwod is not correct." }, ApplyRightAfterAStart());
 
-            // the server started after the POS: Force Settle, with no Apply before it, reaches it
+            // the server started after the POS: Force Settle, with no Apply before it, reaches it; the new
+            // server does not know the station's cashier, so its FAILED answers fail the settle
             StartServer(AdminPassword);
             Ui.Messages.Clear();
             using (var form = Ui.Show(new FormEnvironment()))
@@ -120,8 +121,9 @@ namespace Tests
                 Ui.Get<TabControl>(form, "tabControl").SelectedIndex = 3;
                 Ui.Click(form, "btnForceSettle", DialogResult.OK);
             }
-            Assert.Equal("Force settle successful.", Ui.Messages.Last());
-            Assert.NotNull(Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
+            Assert.Contains("FAILED: INVALID USER_ID OR PASSWORD", Ui.Messages);
+            Assert.Equal("Force settle failed.", Ui.Messages.Last());
+            Assert.Contains("RESULT=FAILED", Journal("ProcessBatch", "COMMAND=CLOSE PAYMENT_TYPE=CREDIT "));
         }
 
         [Fact]
