@@ -207,7 +207,10 @@ namespace GALNOTIA
                     myString = null;
                     for (int j = 0; j < dt.Columns.Count; j++)
                     {
-                        myString = myString + row.ItemArray[j].ToString() + ",";
+                        // A value with a comma or a quote is quoted, so the restore reads it as one field.
+                        string field = row.ItemArray[j].ToString();
+                        if (field.Contains(",") || field.Contains("\"")) { field = "\"" + field.Replace("\"", "\"\"") + "\""; }
+                        myString = myString + field + ",";
                     }
                     //remove last character (COMMA)
                     myString = myString.Remove(myString.Length - 1);

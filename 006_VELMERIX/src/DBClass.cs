@@ -6,6 +6,7 @@ using System.Linq;
 using System.Windows.Forms;
 using System.Runtime.InteropServices;
 using System.IO;
+using Microsoft.VisualBasic.FileIO;
 using GALNOTIA;
 
 namespace VELMERIX
@@ -225,7 +226,10 @@ namespace VELMERIX
                     
                     for (int j = 0; j < dt.Columns.Count; j++)
                     {
-                        line = line + dr.ItemArray[j].ToString() + ",";
+                        // A value with a comma or a quote is quoted, so the restore reads it as one field.
+                        string field = dr.ItemArray[j].ToString();
+                        if (field.Contains(",") || field.Contains("\"")) { field = "\"" + field.Replace("\"", "\"\"") + "\""; }
+                        line = line + field + ",";
                     }
                     // remove the extra comma (,) at the end
                     line = line.Remove(line.Length - 1);
@@ -2733,8 +2737,13 @@ namespace VELMERIX
                             startPoint = 1;
                         }
 
-                        // SPlit string by delimiter comma (,)
-                        strSplit = line.Split(',');
+                        // SPlit string by delimiter comma (,); a quoted field keeps its commas
+                        using (TextFieldParser fields = new TextFieldParser(new StringReader(line)))
+                        {
+                            fields.SetDelimiters(",");
+                            fields.TrimWhiteSpace = false;
+                            strSplit = fields.ReadFields();
+                        }
                         cmd.Parameters.Clear();
 
                         // REcreate string to generate SQL query
