@@ -620,10 +620,7 @@ namespace GALNOTIA
                                         myPrinter.PrintNormal(PrinterStation.Receipt, "\u001b|cA" + foundPayment[i][8].ToString() + "\n");
                                     }
 
-                                    // Convert.ToDecimal throws on a DBNull cashback. The whole
-                                    // receipt then stops at this point, because the surrounding
-                                    // catch is empty.
-                                    if (Convert.ToDecimal(foundPayment[i][10]) > 0)
+                                    if (!DBNull.Value.Equals(foundPayment[i][10]) && Convert.ToDecimal(foundPayment[i][10]) > 0)
                                     {
                                         myPrinter.PrintNormal(PrinterStation.Receipt, "\u001b|rA" + "CASHBACK: " + foundPayment[i][10].ToString().PadLeft(10) + "\n");
                                     }
@@ -695,8 +692,14 @@ namespace GALNOTIA
                             myPrinter.PrintNormal(PrinterStation.Receipt, "\u001b|fP");
                             myPrinter.TransactionPrint(PrinterStation.Receipt, PrinterTransactionControl.Normal);
                         }
-                        catch
-                        { }
+                        catch (Exception er)
+                        {
+                            // Ends the transaction, so what was held prints and the next receipt
+                            // starts on its own.
+                            try { myPrinter.TransactionPrint(PrinterStation.Receipt, PrinterTransactionControl.Normal); }
+                            catch { }
+                            MessageBox.Show(er.Message, "printer error", MessageBoxButtons.OK);
+                        }
                     }
                 }
             }
@@ -1534,8 +1537,10 @@ namespace GALNOTIA
                             myPrinter.PrintNormal(PrinterStation.Receipt, printString + "\n");
                             FormStart.WriteLogFile(printString);
 
-                            // startCashNext is not queried here. It holds the value left by the
-                            // last shift report run in this process, or 0 if none ran.
+                            // End cash is the float carried out of this day: STARTCASH of the latest
+                            // shift with DAYCLOSED set that opened before this day's close.
+                            foundRows = DBClass.GetDataRows("SELECT STARTCASH FROM tblSHIFT WHERE (TIMEOPEN = (SELECT MAX(TIMEOPEN) FROM tblSHIFT WHERE (TIMEOPEN < @timeClose AND DAYCLOSED IS NOT NULL)))", new System.Data.SqlClient.SqlParameter("@timeClose", timeClose));
+                            startCashNext = foundRows.Length > 0 && !DBNull.Value.Equals(foundRows[0][0]) ? Convert.ToDecimal(foundRows[0][0]) : 0;
                             printString = MakePrintString(myPrinter.RecLineChars, "END CASH:", startCashNext.ToString("N"));
                             myPrinter.PrintNormal(PrinterStation.Receipt, printString + "\n");
                             FormStart.WriteLogFile(printString);

@@ -73,6 +73,14 @@ namespace Tests
             Assert.Contains("card, according to card issuer agreement.\n", text);
             Assert.Contains("\nTHANK YOU\nGID:41\n", text);
             Assert.EndsWith("[barcode Codabar: A41A]\n---- cut ----", text);
+
+            // a card payment stored without a cashback still prints its whole receipt
+            Sale(db, time, 42, 1, "COKE", 1, 1.50m, 0.11m);
+            Sql(db, "INSERT INTO tblPAYMENT VALUES (@p0, @p1, 42, 'VISA', 1.61, 5552, NULL, '4242', NULL, 'A1B3', NULL, NULL, NULL)", time, Environment.MachineName);
+            ClassOposPrinter.Initialize();
+            ClassOposPrinter.PrintReceipt(42, "RECEIPT", "ALICE", false);
+            ClassOposPrinter.Dispose();
+            Assert.EndsWith("[barcode Codabar: A42A]\n---- cut ----", string.Join("\n", File.ReadAllLines(journal)));
         }
 
         [Fact]
