@@ -32,6 +32,13 @@ Public Class PAYwarePCTests
         tp.ParseTracks(";6011000000000004?", "")
         Assert.Equal("6011000000000004", tp.Track2Card)
         Assert.Equal("4912", tp.Track2Expiry)
+        ' and so does one for the BPS processor
+        tp.ParseTracks(";6011000000000004?", "BPS")
+        Assert.Equal("6011000000000004", tp.Track2Card)
+        Assert.Equal("4912", tp.Track2Expiry)
+        ' the same parser keeps nothing of an earlier swipe
+        Assert.Equal("", tp.Track1Card)
+        Assert.False(tp.HasStandardTrack1)
         Assert.Throws(Of Exception)(Sub() tp.ParseTracks("not a card", ""))
     End Sub
 

@@ -91,9 +91,15 @@ Public Class TrackParser
         Dim track2Card As String
 
         _hasTrack1 = False
+        _hasStandardTrack1 = False
         _hasTrack2 = False
         _track1 = ""
+        _track1Card = ""
+        _track1Cardholder = ""
+        _track1Expiry = ""
         _track2 = ""
+        _track2Card = ""
+        _track2Expiry = ""
 
         _tracks = t
 
@@ -188,7 +194,7 @@ Public Class TrackParser
                 End If
             End If
 
-            If (processor.ToUpper() = "SVDOT") Then
+            If (processor.ToUpper() = "SVDOT") AndAlso _track2.IndexOf(DELIMIT_TRACK2) > -1 Then
                 Try
                     track2Card = _track2.Substring(_track2.IndexOf(DELIMIT_TRACK2) + 13, 8)
                     newTrack = _track2.Substring(1, _track2.IndexOf(DELIMIT_TRACK2) - 2)
@@ -198,7 +204,7 @@ Public Class TrackParser
                 Catch ex As Exception
                     _track2Card = _track2.Substring(0, _track2.IndexOf(DELIMIT_TRACK2))
                 End Try
-            ElseIf (processor.ToUpper() = "BPS") Then
+            ElseIf (processor.ToUpper() = "BPS") AndAlso _track2.IndexOf(DELIMIT_TRACK2) > -1 Then
                 Dim BIN As String = _track2.Substring(0, 6)
                 If (BIN = "601056") Then
                     Try
