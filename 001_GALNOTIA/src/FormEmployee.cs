@@ -1370,9 +1370,9 @@ namespace GALNOTIA
                 result = MessageBox.Show(this, message, "Employee Manager", MessageBoxButtons.YesNo);
                 if (result.Equals(DialogResult.Yes))
                 {
-                    int id = Convert.ToInt32(comboBoxUserId.Text);
+                    string id = comboBoxUserId.Text;
                     string strSql = null;
-                    strSql = "DELETE FROM tblEMPLOYEE WHERE USERID = " + id;
+                    strSql = "DELETE FROM tblEMPLOYEE WHERE USERID = '" + SqlEscape(id) + "'";
                     if (DBClass.DeleteData(strSql) == true)
                     {
                         populateEmployeeId();

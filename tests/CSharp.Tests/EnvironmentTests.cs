@@ -235,6 +235,26 @@ namespace Tests
         }
 
         [Fact]
+        public void EmployeeDeleteRemovesOnlyTheSelectedUserId()
+        {
+            string db = Ui.NewDatabase();
+            foreach (string id in new[] { "007", "7", "A7" })
+                Ui.Sql(db, "INSERT INTO tblEMPLOYEE VALUES (@p0, 'ANN', 'LEE', 'CASHIER', 'true', 'S', 'C', 'ST', '0', '0', NULL, 'SINGLE', 0, 0, 'YES', 8.00, NULL, NULL, 'WORKING', NULL)", id);
+            using (var form = Ui.Show(new FormEmployee()))
+            {
+                var userId = Ui.Get<ComboBox>(form, "comboBoxUserId");
+                foreach (string id in new[] { "A7", "007" })
+                {
+                    userId.SelectedIndex = userId.Items.IndexOf(id);
+                    Ui.Click(form, "btnDelete", DialogResult.Yes);
+                }
+            }
+            Assert.Equal(new[] { "Removed A7.", "Removed 007." }, Ui.Messages.Where(m => m.StartsWith("Removed")));
+            Assert.Equal(1, Ui.Int(db, "SELECT COUNT(USERID) FROM tblEMPLOYEE"));
+            Assert.Equal("7", Ui.Sql(db, "SELECT USERID FROM tblEMPLOYEE"));
+        }
+
+        [Fact]
         public void DataTransferCopiesThePoolItemsWhoseBarcodeIsNew()
         {
             string db = Ui.NewDatabase();
