@@ -259,7 +259,7 @@ Public Class frmMain
             End If
 
 
-            _checkStore.Open(OpenFlags.ReadWrite)
+            _checkStore.Open(OpenFlags.ReadOnly)
 
             _certColl = New X509Certificate2Collection
             ' With validOnly False, expired or untrusted certificates also count as installed.
