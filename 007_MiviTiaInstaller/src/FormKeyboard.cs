@@ -534,7 +534,7 @@ namespace MiviTia_Installer
             this.b_O.TabStop = false;
             this.b_O.Text = "ESC";
             this.b_O.UseVisualStyleBackColor = false;
-            this.b_O.Click += new System.EventHandler(this.b_fKey_Click);
+            this.b_O.Click += new System.EventHandler(this.b_del_Click);
             // 
             // b_U
             // 
@@ -604,7 +604,7 @@ namespace MiviTia_Installer
             this.b_escape.TabStop = false;
             this.b_escape.Text = "ESC";
             this.b_escape.UseVisualStyleBackColor = false;
-            this.b_escape.Click += new System.EventHandler(this.b_fKey_Click);
+            this.b_escape.Click += new System.EventHandler(this.b_del_Click);
             // 
             // b_rsquareBrace
             // 
@@ -786,7 +786,7 @@ namespace MiviTia_Installer
             this.b_D.TabStop = false;
             this.b_D.Text = "Enter";
             this.b_D.UseVisualStyleBackColor = false;
-            this.b_D.Click += new System.EventHandler(this.b_fKey_Click);
+            this.b_D.Click += new System.EventHandler(this.b_enter_Click);
             // 
             // b_A
             // 
@@ -893,16 +893,16 @@ namespace MiviTia_Installer
 			catch
 			{
 			}
-			// Every key routed here types only the first character of its current caption, so
-			// "F10", "Enter" and "ESC" each add just "F" or "E". Changing a caption therefore
-			// changes what the key types.
+			// A key routed here types its caption when that is one character; the function,
+			// TAB and modifier keys type nothing. Changing a caption therefore changes what the
+			// key types.
 			lastKey = (Button)sender;
 			// Input stops once MaxLength is reached, which the constructor overrides from the 30
 			// set in the designer. With a maxLength of 0 or less, no tapped character is ever
 			// added.
-			if (textBox1.Text.Length < textBox1.MaxLength)
+			if (textBox1.Text.Length < textBox1.MaxLength && lastKey.Text.Length == 1)
 			{
-				textBox1.Text += lastKey.Text.Substring(0, 1);
+				textBox1.Text += lastKey.Text;
 			}
 		}
 
