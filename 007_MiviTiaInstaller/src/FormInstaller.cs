@@ -235,7 +235,7 @@ namespace MiviTia_Installer
             {
                 removeRXPFilesAppDir();
                 Dispose(true);
-                base.OnClosing(e);
+                base.OnFormClosing(e);
             }
             catch
             {
